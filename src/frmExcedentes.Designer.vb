@@ -1,0 +1,262 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmExcedentes
+    Inherits System.Windows.Forms.Form
+
+    'Form reemplaza a Dispose para limpiar la lista de componentes.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Requerido por el Diseñador de Windows Forms
+    Private components As System.ComponentModel.IContainer
+
+    'NOTA: el Diseñador de Windows Forms necesita el siguiente procedimiento
+    'Se puede modificar usando el Diseñador de Windows Forms.  
+    'No lo modifique con el editor de código.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmExcedentes))
+        Me.GroupBox3 = New System.Windows.Forms.GroupBox
+        Me.Label1 = New System.Windows.Forms.Label
+        Me.cmbCuenta = New System.Windows.Forms.ComboBox
+        Me.cmbCliente = New System.Windows.Forms.ComboBox
+        Me.Label2 = New System.Windows.Forms.Label
+        Me.LblNumReg = New System.Windows.Forms.Label
+        Me.tlbInusualesDivisas = New System.Windows.Forms.ToolBar
+        Me.btnConsultar = New System.Windows.Forms.ToolBarButton
+        Me.btnExportar = New System.Windows.Forms.ToolBarButton
+        Me.btnRefrescar = New System.Windows.Forms.ToolBarButton
+        Me.btnSalir = New System.Windows.Forms.ToolBarButton
+        Me.ImageList1 = New System.Windows.Forms.ImageList(Me.components)
+        Me.GroupBox1 = New System.Windows.Forms.GroupBox
+        Me.dtpFechaInicio = New System.Windows.Forms.DateTimePicker
+        Me.lblFin = New System.Windows.Forms.Label
+        Me.lblInicio = New System.Windows.Forms.Label
+        Me.dtpFechaFin = New System.Windows.Forms.DateTimePicker
+        Me.C1TrueDBGrid1 = New C1.Win.C1TrueDBGrid.C1TrueDBGrid
+        Me.GroupBox3.SuspendLayout()
+        Me.GroupBox1.SuspendLayout()
+        CType(Me.C1TrueDBGrid1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'GroupBox3
+        '
+        Me.GroupBox3.Controls.Add(Me.Label1)
+        Me.GroupBox3.Controls.Add(Me.cmbCuenta)
+        Me.GroupBox3.Controls.Add(Me.cmbCliente)
+        Me.GroupBox3.Controls.Add(Me.Label2)
+        Me.GroupBox3.Location = New System.Drawing.Point(202, 42)
+        Me.GroupBox3.Name = "GroupBox3"
+        Me.GroupBox3.Size = New System.Drawing.Size(540, 70)
+        Me.GroupBox3.TabIndex = 42
+        Me.GroupBox3.TabStop = False
+        Me.GroupBox3.Text = "Parámetros de consulta"
+        '
+        'Label1
+        '
+        Me.Label1.ForeColor = System.Drawing.Color.MidnightBlue
+        Me.Label1.Location = New System.Drawing.Point(10, 20)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(50, 20)
+        Me.Label1.TabIndex = 19
+        Me.Label1.Text = "Cliente"
+        Me.Label1.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'cmbCuenta
+        '
+        Me.cmbCuenta.Items.AddRange(New Object() {"", "", "", ""})
+        Me.cmbCuenta.Location = New System.Drawing.Point(70, 40)
+        Me.cmbCuenta.Name = "cmbCuenta"
+        Me.cmbCuenta.Size = New System.Drawing.Size(270, 21)
+        Me.cmbCuenta.TabIndex = 18
+        '
+        'cmbCliente
+        '
+        Me.cmbCliente.DropDownWidth = 490
+        Me.cmbCliente.Location = New System.Drawing.Point(70, 20)
+        Me.cmbCliente.Name = "cmbCliente"
+        Me.cmbCliente.Size = New System.Drawing.Size(270, 21)
+        Me.cmbCliente.TabIndex = 17
+        '
+        'Label2
+        '
+        Me.Label2.ForeColor = System.Drawing.Color.MidnightBlue
+        Me.Label2.Location = New System.Drawing.Point(10, 40)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(50, 20)
+        Me.Label2.TabIndex = 20
+        Me.Label2.Text = "Cuenta"
+        Me.Label2.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'LblNumReg
+        '
+        Me.LblNumReg.Font = New System.Drawing.Font("Verdana", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LblNumReg.Location = New System.Drawing.Point(460, 354)
+        Me.LblNumReg.Name = "LblNumReg"
+        Me.LblNumReg.Size = New System.Drawing.Size(280, 20)
+        Me.LblNumReg.TabIndex = 41
+        Me.LblNumReg.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'tlbInusualesDivisas
+        '
+        Me.tlbInusualesDivisas.Buttons.AddRange(New System.Windows.Forms.ToolBarButton() {Me.btnConsultar, Me.btnExportar, Me.btnRefrescar, Me.btnSalir})
+        Me.tlbInusualesDivisas.ButtonSize = New System.Drawing.Size(75, 40)
+        Me.tlbInusualesDivisas.DropDownArrows = True
+        Me.tlbInusualesDivisas.ImageList = Me.ImageList1
+        Me.tlbInusualesDivisas.Location = New System.Drawing.Point(0, 0)
+        Me.tlbInusualesDivisas.Name = "tlbInusualesDivisas"
+        Me.tlbInusualesDivisas.ShowToolTips = True
+        Me.tlbInusualesDivisas.Size = New System.Drawing.Size(750, 42)
+        Me.tlbInusualesDivisas.TabIndex = 32
+        '
+        'btnConsultar
+        '
+        Me.btnConsultar.ImageIndex = 1
+        Me.btnConsultar.Name = "btnConsultar"
+        Me.btnConsultar.Text = "Buscar"
+        '
+        'btnExportar
+        '
+        Me.btnExportar.ImageIndex = 2
+        Me.btnExportar.Name = "btnExportar"
+        Me.btnExportar.Text = "Exportar"
+        '
+        'btnRefrescar
+        '
+        Me.btnRefrescar.ImageIndex = 0
+        Me.btnRefrescar.Name = "btnRefrescar"
+        Me.btnRefrescar.Text = "Limpiar"
+        '
+        'btnSalir
+        '
+        Me.btnSalir.ImageIndex = 3
+        Me.btnSalir.Name = "btnSalir"
+        Me.btnSalir.Text = "Cerrar"
+        '
+        'ImageList1
+        '
+        Me.ImageList1.ImageStream = CType(resources.GetObject("ImageList1.ImageStream"), System.Windows.Forms.ImageListStreamer)
+        Me.ImageList1.TransparentColor = System.Drawing.Color.Transparent
+        Me.ImageList1.Images.SetKeyName(0, "")
+        Me.ImageList1.Images.SetKeyName(1, "")
+        Me.ImageList1.Images.SetKeyName(2, "")
+        Me.ImageList1.Images.SetKeyName(3, "")
+        '
+        'GroupBox1
+        '
+        Me.GroupBox1.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+                    Or System.Windows.Forms.AnchorStyles.Left) _
+                    Or System.Windows.Forms.AnchorStyles.Right, System.Windows.Forms.AnchorStyles)
+        Me.GroupBox1.Controls.Add(Me.dtpFechaInicio)
+        Me.GroupBox1.Controls.Add(Me.lblFin)
+        Me.GroupBox1.Controls.Add(Me.lblInicio)
+        Me.GroupBox1.Controls.Add(Me.dtpFechaFin)
+        Me.GroupBox1.Location = New System.Drawing.Point(2, 42)
+        Me.GroupBox1.Name = "GroupBox1"
+        Me.GroupBox1.Size = New System.Drawing.Size(198, 70)
+        Me.GroupBox1.TabIndex = 33
+        Me.GroupBox1.TabStop = False
+        Me.GroupBox1.Text = "Periodo"
+        '
+        'dtpFechaInicio
+        '
+        Me.dtpFechaInicio.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
+        Me.dtpFechaInicio.Location = New System.Drawing.Point(94, 17)
+        Me.dtpFechaInicio.Name = "dtpFechaInicio"
+        Me.dtpFechaInicio.Size = New System.Drawing.Size(90, 20)
+        Me.dtpFechaInicio.TabIndex = 5
+        '
+        'lblFin
+        '
+        Me.lblFin.ForeColor = System.Drawing.Color.MidnightBlue
+        Me.lblFin.Location = New System.Drawing.Point(14, 37)
+        Me.lblFin.Name = "lblFin"
+        Me.lblFin.Size = New System.Drawing.Size(70, 20)
+        Me.lblFin.TabIndex = 8
+        Me.lblFin.Text = "Fecha Final"
+        Me.lblFin.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'lblInicio
+        '
+        Me.lblInicio.ForeColor = System.Drawing.Color.MidnightBlue
+        Me.lblInicio.Location = New System.Drawing.Point(14, 17)
+        Me.lblInicio.Name = "lblInicio"
+        Me.lblInicio.Size = New System.Drawing.Size(70, 20)
+        Me.lblInicio.TabIndex = 7
+        Me.lblInicio.Text = "Fecha Inicial"
+        Me.lblInicio.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'dtpFechaFin
+        '
+        Me.dtpFechaFin.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
+        Me.dtpFechaFin.Location = New System.Drawing.Point(94, 37)
+        Me.dtpFechaFin.Name = "dtpFechaFin"
+        Me.dtpFechaFin.Size = New System.Drawing.Size(90, 20)
+        Me.dtpFechaFin.TabIndex = 6
+        '
+        'C1TrueDBGrid1
+        '
+        Me.C1TrueDBGrid1.AllowUpdate = False
+        Me.C1TrueDBGrid1.FilterBar = True
+        Me.C1TrueDBGrid1.GroupByCaption = "Agrupar"
+        Me.C1TrueDBGrid1.Images.Add(CType(resources.GetObject("C1TrueDBGrid1.Images"), System.Drawing.Image))
+        Me.C1TrueDBGrid1.Location = New System.Drawing.Point(2, 116)
+        Me.C1TrueDBGrid1.Name = "C1TrueDBGrid1"
+        Me.C1TrueDBGrid1.PreviewInfo.Location = New System.Drawing.Point(0, 0)
+        Me.C1TrueDBGrid1.PreviewInfo.Size = New System.Drawing.Size(0, 0)
+        Me.C1TrueDBGrid1.PreviewInfo.ZoomFactor = 75
+        Me.C1TrueDBGrid1.PrintInfo.PageSettings = CType(resources.GetObject("C1TrueDBGrid1.PrintInfo.PageSettings"), System.Drawing.Printing.PageSettings)
+        Me.C1TrueDBGrid1.Size = New System.Drawing.Size(740, 229)
+        Me.C1TrueDBGrid1.TabIndex = 30
+        Me.C1TrueDBGrid1.Text = "Resultados"
+        Me.C1TrueDBGrid1.Visible = False
+        Me.C1TrueDBGrid1.PropBag = resources.GetString("C1TrueDBGrid1.PropBag")
+        '
+        'frmExcedentes
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(750, 463)
+        Me.Controls.Add(Me.GroupBox3)
+        Me.Controls.Add(Me.LblNumReg)
+        Me.Controls.Add(Me.tlbInusualesDivisas)
+        Me.Controls.Add(Me.GroupBox1)
+        Me.Controls.Add(Me.C1TrueDBGrid1)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.Name = "frmExcedentes"
+        Me.Text = "Reporte de Excedentes de BT"
+        Me.GroupBox3.ResumeLayout(False)
+        Me.GroupBox1.ResumeLayout(False)
+        CType(Me.C1TrueDBGrid1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents cmbCuenta As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbCliente As System.Windows.Forms.ComboBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents LblNumReg As System.Windows.Forms.Label
+    Friend WithEvents tlbInusualesDivisas As System.Windows.Forms.ToolBar
+    Friend WithEvents btnConsultar As System.Windows.Forms.ToolBarButton
+    Friend WithEvents btnExportar As System.Windows.Forms.ToolBarButton
+    Friend WithEvents btnRefrescar As System.Windows.Forms.ToolBarButton
+    Friend WithEvents btnSalir As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents C1TrueDBGrid1 As C1.Win.C1TrueDBGrid.C1TrueDBGrid
+    Friend WithEvents dtpFechaInicio As System.Windows.Forms.DateTimePicker
+    Friend WithEvents lblFin As System.Windows.Forms.Label
+    Friend WithEvents lblInicio As System.Windows.Forms.Label
+    Friend WithEvents dtpFechaFin As System.Windows.Forms.DateTimePicker
+
+End Class

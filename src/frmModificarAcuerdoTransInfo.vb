@@ -1,0 +1,71 @@
+''' <summary>
+''' Edits the three fields of objTransferenciaInt, which the caller must set before Guardar is
+''' clicked.
+''' </summary>
+Public Class frmModificarAcuerdoTransInfo
+    Dim notAuditoria As ClassMyUtils
+    Public objTransferenciaInt As transferenciaInternacional
+    Private Sub btnCerrar_Click(sender As System.Object, e As System.EventArgs) Handles btnCerrar.Click
+        Me.Close()
+    End Sub
+
+    Private Sub btnGuardar_Click(sender As System.Object, e As System.EventArgs) Handles btnGuardar.Click
+        If validar() Then
+            Dim objComplejo As New clsComplejo
+            Dim strCons As String
+            Dim strRpta As String = ""
+            notAuditoria = New ClassMyUtils
+            ' Old values are logged before saving, so the audit keeps them even if the save fails.
+            notAuditoria.RT_Auditoria(varUsuario, 125, 28, "Acuerdo Transferncia de Información Datos Anteriores: IDTRANSFERENCIA=" & objTransferenciaInt.idTransfencia & ",FECHA=" & objTransferenciaInt.fechaTransferencia & ",CAMPO1=" & objTransferenciaInt.campo1 & ",CAMPO2=" & objTransferenciaInt.campo2 & ",CAMPO3=" & objTransferenciaInt.campo3)
+            ' Doubling single quotes keeps each value inside its quoted SQL literal.
+            strCons = "sp_CargarTransfeInternacional " & objTransferenciaInt.idTransfencia & ",'" & txtC1.Text.Replace("'", "''") & "','" & txtC2.Text.Replace("'", "''") & "','" & txtC3.Text.Replace("'", "''") & "'"
+
+            strRpta = objComplejo.fnInserta(strCons)
+            ' An empty reply means success; otherwise the form stays open, values intact.
+            If (strRpta = "") Then
+                notAuditoria.RT_Auditoria(varUsuario, 125, 28, "Acuerdo Transferncia de Información Datos Actuales: IDTRANSFERENCIA=" & objTransferenciaInt.idTransfencia & ",FECHA=" & objTransferenciaInt.fechaTransferencia & ",CAMPO1=" & txtC1.Text & ",CAMPO2=" & txtC2.Text & ",CAMPO3=" & txtC3.Text)
+
+                notAuditoria = Nothing
+                MsgBox("Operación correcta.")
+                Me.Close()
+            Else
+                notAuditoria = Nothing
+            End If
+        Else
+            Exit Sub
+        End If
+    End Sub
+    Private Sub frmModificarTI_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+        notAuditoria = New ClassMyUtils
+        notAuditoria.RT_Auditoria(varUsuario, 125, 28, "Ingreso a Modificar Datos Acuerdo de Transferencia de Información")
+        notAuditoria = Nothing
+
+    End Sub
+    ''' <summary>
+    ''' Focuses the first empty field, checked C1 to C3; spaces alone count as filled.
+    ''' </summary>
+    Private Function validar() As Boolean
+
+        If txtC1.Text = "" Then
+
+            txtC1.Focus()
+            Return False
+
+
+        ElseIf txtC2.Text = "" Then
+
+            txtC2.Focus()
+            Return False
+
+        ElseIf txtC3.Text = "" Then
+
+            txtC3.Focus()
+            Return False
+
+
+        Else
+            Return True
+        End If
+
+    End Function
+End Class

@@ -1,0 +1,267 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmSucursal
+    Inherits System.Windows.Forms.Form
+
+    'Form reemplaza a Dispose para limpiar la lista de componentes.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Requerido por el Diseñador de Windows Forms
+    Private components As System.ComponentModel.IContainer
+
+    'NOTA: el Diseñador de Windows Forms necesita el siguiente procedimiento
+    'Se puede modificar usando el Diseñador de Windows Forms.  
+    'No lo modifique con el editor de código.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmSucursal))
+        Me.GridMaster = New C1.Win.C1TrueDBGrid.C1TrueDBGrid
+        Me.txtNombre = New System.Windows.Forms.TextBox
+        Me.Label2 = New System.Windows.Forms.Label
+        Me.chkActivo = New System.Windows.Forms.CheckBox
+        Me.BtnAgregar = New System.Windows.Forms.Button
+        Me.BtnOk = New System.Windows.Forms.Button
+        Me.Button1 = New System.Windows.Forms.Button
+        Me.BtnEditar = New System.Windows.Forms.Button
+        Me.lblAlias = New System.Windows.Forms.Label
+        Me.lblCP = New System.Windows.Forms.Label
+        Me.txtAlias = New System.Windows.Forms.TextBox
+        Me.txtCP = New System.Windows.Forms.TextBox
+        Me.cboEstado = New System.Windows.Forms.ComboBox
+        Me.lblEdo = New System.Windows.Forms.Label
+        Me.cboPlaza = New System.Windows.Forms.ComboBox
+        Me.d = New System.Windows.Forms.Label
+        CType(Me.GridMaster, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'GridMaster
+        '
+        Me.GridMaster.AllowUpdate = False
+        Me.GridMaster.AllowUpdateOnBlur = False
+        Me.GridMaster.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.GridMaster.EditDropDown = False
+        Me.GridMaster.FilterBar = True
+        Me.GridMaster.GroupByCaption = "Drag a column header here to group by that column"
+        Me.GridMaster.Images.Add(CType(resources.GetObject("GridMaster.Images"), System.Drawing.Image))
+        Me.GridMaster.Location = New System.Drawing.Point(12, 12)
+        Me.GridMaster.Name = "GridMaster"
+        Me.GridMaster.PreviewInfo.Location = New System.Drawing.Point(0, 0)
+        Me.GridMaster.PreviewInfo.Size = New System.Drawing.Size(0, 0)
+        Me.GridMaster.PreviewInfo.ZoomFactor = 75
+        Me.GridMaster.PrintInfo.PageSettings = CType(resources.GetObject("GridMaster.PrintInfo.PageSettings"), System.Drawing.Printing.PageSettings)
+        Me.GridMaster.Size = New System.Drawing.Size(482, 229)
+        Me.GridMaster.TabIndex = 77
+        Me.GridMaster.Text = "C1TrueDBGrid1"
+        Me.GridMaster.PropBag = resources.GetString("GridMaster.PropBag")
+        '
+        'txtNombre
+        '
+        Me.txtNombre.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtNombre.Location = New System.Drawing.Point(97, 254)
+        Me.txtNombre.MaxLength = 50
+        Me.txtNombre.Name = "txtNombre"
+        Me.txtNombre.Size = New System.Drawing.Size(316, 20)
+        Me.txtNombre.TabIndex = 78
+        '
+        'Label2
+        '
+        Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label2.ForeColor = System.Drawing.Color.MidnightBlue
+        Me.Label2.Location = New System.Drawing.Point(12, 257)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(63, 16)
+        Me.Label2.TabIndex = 79
+        Me.Label2.Text = "Nombre:"
+        '
+        'chkActivo
+        '
+        Me.chkActivo.Enabled = False
+        Me.chkActivo.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.chkActivo.ForeColor = System.Drawing.Color.Red
+        Me.chkActivo.Location = New System.Drawing.Point(422, 257)
+        Me.chkActivo.Name = "chkActivo"
+        Me.chkActivo.Size = New System.Drawing.Size(72, 21)
+        Me.chkActivo.TabIndex = 80
+        Me.chkActivo.Text = "Activa"
+        '
+        'BtnAgregar
+        '
+        Me.BtnAgregar.BackColor = System.Drawing.SystemColors.Control
+        Me.BtnAgregar.ForeColor = System.Drawing.Color.MidnightBlue
+        Me.BtnAgregar.Image = My.Resources.Resources.botonAdd
+        Me.BtnAgregar.Location = New System.Drawing.Point(502, 208)
+        Me.BtnAgregar.Name = "BtnAgregar"
+        Me.BtnAgregar.Size = New System.Drawing.Size(106, 33)
+        Me.BtnAgregar.TabIndex = 90
+        Me.BtnAgregar.Text = "Agregar"
+        Me.BtnAgregar.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.BtnAgregar.UseVisualStyleBackColor = False
+        '
+        'BtnOk
+        '
+        Me.BtnOk.ForeColor = System.Drawing.Color.MidnightBlue
+        Me.BtnOk.Image = My.Resources.Resources.botonOK
+        Me.BtnOk.Location = New System.Drawing.Point(502, 286)
+        Me.BtnOk.Name = "BtnOk"
+        Me.BtnOk.Size = New System.Drawing.Size(106, 33)
+        Me.BtnOk.TabIndex = 89
+        Me.BtnOk.Text = "OK"
+        Me.BtnOk.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.BtnOk.UseVisualStyleBackColor = True
+        '
+        'Button1
+        '
+        Me.Button1.ForeColor = System.Drawing.Color.MidnightBlue
+        Me.Button1.Image = My.Resources.Resources.botonExit
+        Me.Button1.Location = New System.Drawing.Point(502, 326)
+        Me.Button1.Name = "Button1"
+        Me.Button1.Size = New System.Drawing.Size(106, 33)
+        Me.Button1.TabIndex = 88
+        Me.Button1.Text = "Cerrar"
+        Me.Button1.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.Button1.UseVisualStyleBackColor = True
+        '
+        'BtnEditar
+        '
+        Me.BtnEditar.ForeColor = System.Drawing.Color.MidnightBlue
+        Me.BtnEditar.Image = My.Resources.Resources.botonEdit
+        Me.BtnEditar.Location = New System.Drawing.Point(502, 247)
+        Me.BtnEditar.Name = "BtnEditar"
+        Me.BtnEditar.Size = New System.Drawing.Size(106, 33)
+        Me.BtnEditar.TabIndex = 87
+        Me.BtnEditar.Text = "Editar"
+        Me.BtnEditar.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.BtnEditar.UseVisualStyleBackColor = True
+        '
+        'lblAlias
+        '
+        Me.lblAlias.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblAlias.ForeColor = System.Drawing.Color.MidnightBlue
+        Me.lblAlias.Location = New System.Drawing.Point(12, 283)
+        Me.lblAlias.Name = "lblAlias"
+        Me.lblAlias.Size = New System.Drawing.Size(63, 16)
+        Me.lblAlias.TabIndex = 91
+        Me.lblAlias.Text = "Alias:"
+        '
+        'lblCP
+        '
+        Me.lblCP.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblCP.ForeColor = System.Drawing.Color.MidnightBlue
+        Me.lblCP.Location = New System.Drawing.Point(245, 284)
+        Me.lblCP.Name = "lblCP"
+        Me.lblCP.Size = New System.Drawing.Size(83, 16)
+        Me.lblCP.TabIndex = 92
+        Me.lblCP.Text = "C.P"
+        '
+        'txtAlias
+        '
+        Me.txtAlias.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtAlias.Location = New System.Drawing.Point(97, 280)
+        Me.txtAlias.MaxLength = 50
+        Me.txtAlias.Name = "txtAlias"
+        Me.txtAlias.Size = New System.Drawing.Size(101, 20)
+        Me.txtAlias.TabIndex = 93
+        '
+        'txtCP
+        '
+        Me.txtCP.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtCP.Location = New System.Drawing.Point(327, 280)
+        Me.txtCP.MaxLength = 5
+        Me.txtCP.Name = "txtCP"
+        Me.txtCP.Size = New System.Drawing.Size(86, 20)
+        Me.txtCP.TabIndex = 94
+        '
+        'cboEstado
+        '
+        Me.cboEstado.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboEstado.Location = New System.Drawing.Point(97, 306)
+        Me.cboEstado.Name = "cboEstado"
+        Me.cboEstado.Size = New System.Drawing.Size(316, 21)
+        Me.cboEstado.TabIndex = 95
+        '
+        'lblEdo
+        '
+        Me.lblEdo.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblEdo.ForeColor = System.Drawing.Color.MidnightBlue
+        Me.lblEdo.Location = New System.Drawing.Point(12, 309)
+        Me.lblEdo.Name = "lblEdo"
+        Me.lblEdo.Size = New System.Drawing.Size(71, 16)
+        Me.lblEdo.TabIndex = 96
+        Me.lblEdo.Text = "Estado:"
+        '
+        'cboPlaza
+        '
+        Me.cboPlaza.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboPlaza.Location = New System.Drawing.Point(97, 333)
+        Me.cboPlaza.Name = "cboPlaza"
+        Me.cboPlaza.Size = New System.Drawing.Size(316, 21)
+        Me.cboPlaza.TabIndex = 97
+        '
+        'd
+        '
+        Me.d.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.d.ForeColor = System.Drawing.Color.MidnightBlue
+        Me.d.Location = New System.Drawing.Point(12, 336)
+        Me.d.Name = "d"
+        Me.d.Size = New System.Drawing.Size(71, 16)
+        Me.d.TabIndex = 98
+        Me.d.Text = "Plaza:"
+        '
+        'frmSucursal
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(610, 364)
+        Me.Controls.Add(Me.cboPlaza)
+        Me.Controls.Add(Me.d)
+        Me.Controls.Add(Me.cboEstado)
+        Me.Controls.Add(Me.lblEdo)
+        Me.Controls.Add(Me.txtCP)
+        Me.Controls.Add(Me.txtAlias)
+        Me.Controls.Add(Me.lblCP)
+        Me.Controls.Add(Me.lblAlias)
+        Me.Controls.Add(Me.BtnAgregar)
+        Me.Controls.Add(Me.BtnOk)
+        Me.Controls.Add(Me.Button1)
+        Me.Controls.Add(Me.BtnEditar)
+        Me.Controls.Add(Me.chkActivo)
+        Me.Controls.Add(Me.txtNombre)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.GridMaster)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "frmSucursal"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Sucursales"
+        CType(Me.GridMaster, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents GridMaster As C1.Win.C1TrueDBGrid.C1TrueDBGrid
+    Friend WithEvents txtNombre As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents chkActivo As System.Windows.Forms.CheckBox
+    Friend WithEvents BtnAgregar As System.Windows.Forms.Button
+    Friend WithEvents BtnOk As System.Windows.Forms.Button
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents BtnEditar As System.Windows.Forms.Button
+    Friend WithEvents lblAlias As System.Windows.Forms.Label
+    Friend WithEvents lblCP As System.Windows.Forms.Label
+    Friend WithEvents txtAlias As System.Windows.Forms.TextBox
+    Friend WithEvents txtCP As System.Windows.Forms.TextBox
+    Friend WithEvents cboEstado As System.Windows.Forms.ComboBox
+    Friend WithEvents lblEdo As System.Windows.Forms.Label
+    Friend WithEvents cboPlaza As System.Windows.Forms.ComboBox
+    Friend WithEvents d As System.Windows.Forms.Label
+End Class
