@@ -70,13 +70,13 @@ Public Class ClassMyUtils
 
         Select Case UCase(strFormato)
             Case "DD/MM/YYYY"
-                ObtenFecha = Format(Day(FOriginal), "00") & "/" & Format(Month(FOriginal), "00") & "/" & Year(FOriginal)
+                ObtenFecha = Format(DateAndTime.Day(FOriginal), "00") & "/" & Format(Month(FOriginal), "00") & "/" & Year(FOriginal)
             Case "YYYY/MM/DD"
-                ObtenFecha = Year(FOriginal) & "/" & Format(Month(FOriginal), "00") & "/" & Format(Day(FOriginal), "00")
+                ObtenFecha = Year(FOriginal) & "/" & Format(Month(FOriginal), "00") & "/" & Format(DateAndTime.Day(FOriginal), "00")
             Case "MM/DD/YYYY"
-                ObtenFecha = Format(Month(FOriginal), "00") & "/" & Format(Day(FOriginal), "00") & "/" & Year(FOriginal)
+                ObtenFecha = Format(Month(FOriginal), "00") & "/" & Format(DateAndTime.Day(FOriginal), "00") & "/" & Year(FOriginal)
             Case "DDMMYYYY"
-                ObtenFecha = Format(Day(FOriginal), "00") & Format(Month(FOriginal), "00") & Year(FOriginal)
+                ObtenFecha = Format(DateAndTime.Day(FOriginal), "00") & Format(Month(FOriginal), "00") & Year(FOriginal)
             Case Else
 
         End Select

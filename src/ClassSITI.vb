@@ -58,7 +58,7 @@ Public Class ClassSITI
                                 Format(CLng(drR("idinstitucionFinanciera").ToString.Replace("-", "")), "000000") +
                                 Right(CStr(Year(fFinal)), 2) +
                                 Format(Month(fFinal), "00") +
-                                Format(Day(fFinal), "00") +
+                                Format(DateAndTime.Day(fFinal), "00") +
                                 ".002"
 
                 varNombreArchivo = operA.ds.Tables(0).Rows(0)("rutainusuales") + "\" + varArchivoTXT
@@ -140,7 +140,7 @@ Public Class ClassSITI
                             varArchivo = ""
                             strLinea = ""
                             varArchivo = varArchivo + "2" + ";"
-                            varArchivo = varArchivo + CStr(Year(fFinal)) + Format(Month(fFinal), "00") + Format(Day(fFinal), "00") + ";"   'alertas correspondientes a las últimas 24 horas 
+                            varArchivo = varArchivo + CStr(Year(fFinal)) + Format(Month(fFinal), "00") + Format(DateAndTime.Day(fFinal), "00") + ";"   'alertas correspondientes a las últimas 24 horas 
                             varArchivo = varArchivo + Format(numRep24H, "000000") + ";"
                             ' Both ids lose their dashes and are padded to six digits, as in the
                             ' file name.
@@ -182,8 +182,8 @@ Public Class ClassSITI
 
                                 varArchivo = varArchivo + drT("idmoneda") + ";"
 
-                                varArchivo = varArchivo + Format(Year(drT("fecha")), "0000") + Format(Month(drT("fecha")), "00") + Format(Day(drT("fecha")), "00") + ";"
-                                varArchivo = varArchivo + Format(Year(drT("fechadeteccion")), "0000") + Format(Month(drT("fechadeteccion")), "00") + Format(Day(drT("fechadeteccion")), "00") + ";"
+                                varArchivo = varArchivo + Format(Year(drT("fecha")), "0000") + Format(Month(drT("fecha")), "00") + Format(DateAndTime.Day(drT("fecha")), "00") + ";"
+                                varArchivo = varArchivo + Format(Year(drT("fechadeteccion")), "0000") + Format(Month(drT("fechadeteccion")), "00") + Format(DateAndTime.Day(drT("fechadeteccion")), "00") + ";"
                                 varArchivo = varArchivo + drT("nacionalidad") + ";"  ' el pais
                                 ' Types 2 and 4 are written as 1, and every other value, unknown
                                 ' ones included, as 2. The And evaluates both comparisons.
@@ -454,7 +454,7 @@ Public Class ClassSITI
 
                     strLinea = strLinea + drn("idmoneda") + ";" ' tipo de moneda usada para operación 
 
-                    strLinea = strLinea + Format(Year(drn("fecha")), "0000") + Format(Month(drn("fecha")), "00") + Format(Day(drn("fecha")), "00") + ";" ' fecha de la operación 
+                    strLinea = strLinea + Format(Year(drn("fecha")), "0000") + Format(Month(drn("fecha")), "00") + Format(DateAndTime.Day(drn("fecha")), "00") + ";" ' fecha de la operación 
                     ' The detection date is left empty in this report.
                     strLinea = strLinea + ";"
                     strLinea = strLinea + drn("nacionalidad") + ";"  ' el pais
@@ -646,8 +646,8 @@ Public Class ClassSITI
                                 .Append(drX("cuenta") + ";") ' DAC folio cuenta
                                 .Append(Format(drX("monto"), "##############0.00") + ";") ' monto en la operacion
                                 .Append(drX("idmoneda") + ";") ' tipo de moneda usada para operación
-                                .Append(Format(Year(drX("fecha")), "0000") + Format(Month(drX("fecha")), "00") + Format(Day(drX("fecha")), "00") + ";") ' fecha de operación 
-                                .Append(Format(Year(drX("fecha")), "0000") + Format(Month(drX("fecha")), "00") + Format(Day(drX("fecha")), "00") + ";") ' fecha de detección 
+                                .Append(Format(Year(drX("fecha")), "0000") + Format(Month(drX("fecha")), "00") + Format(DateAndTime.Day(drX("fecha")), "00") + ";") ' fecha de operación 
+                                .Append(Format(Year(drX("fecha")), "0000") + Format(Month(drX("fecha")), "00") + Format(DateAndTime.Day(drX("fecha")), "00") + ";") ' fecha de detección 
                                 .Append(drX("nacionalidad") + ";")  ' el pais
                                 .Append(drX("tipopersona") + ";")
                                 If drX("tipopersona") = 2 Then
@@ -725,7 +725,7 @@ Public Class ClassSITI
 
             If operA.ds.Tables(0).Rows.Count <> 0 Then
                 drR = operA.ds.Tables(0).Rows(0)
-                varArchivoTXT = "3" + Format(CLng(drR("idinstitucionFinanciera").ToString.Replace("-", "")), "000000") + Right(CStr(Year(Now)), 2) + Format(Month(fFinal), "00") + Format(Day(Now), "00") + ".002"
+                varArchivoTXT = "3" + Format(CLng(drR("idinstitucionFinanciera").ToString.Replace("-", "")), "000000") + Right(CStr(Year(Now)), 2) + Format(Month(fFinal), "00") + Format(DateAndTime.Day(Now), "00") + ".002"
                 varNombreArchivo = operA.ds.Tables(0).Rows(0)("rutapreocupantes") + "\" + varArchivoTXT
 
                 'todo este bloque de operaciones con archivos: crea el directorio, archivo, directorio y el streamwriter
@@ -790,7 +790,7 @@ Public Class ClassSITI
                             varArchivo = ""
                             strLinea = ""
                             varArchivo = varArchivo + "3" + ";"
-                            varArchivo = varArchivo + CStr(Year(fFinal)) + Format(Month(fFinal), "00") + Format(Day(fFinal), "00") + ";"   'alertas correspondientes a las últimas 24 horas
+                            varArchivo = varArchivo + CStr(Year(fFinal)) + Format(Month(fFinal), "00") + Format(DateAndTime.Day(fFinal), "00") + ";"   'alertas correspondientes a las últimas 24 horas
                             varArchivo = varArchivo + Format(numRep24H, "000000") + ";"
                             varArchivo = varArchivo + Format(CLng(drR("idorganismointernacional").ToString.Replace("-", "")), "000000") + ";"
                             varArchivo = varArchivo + Format(CLng(drR("idinstitucionfinanciera").ToString.Replace("-", "")), "000000") + ";"
@@ -824,8 +824,8 @@ Public Class ClassSITI
 
                                 varArchivo = varArchivo + drT("idmoneda") + ";"
 
-                                varArchivo = varArchivo + Format(Year(drT("fecha")), "0000") + Format(Month(drT("fecha")), "00") + Format(Day(drT("fecha")), "00") + ";"
-                                varArchivo = varArchivo + Format(Year(drT("fechadeteccion")), "0000") + Format(Month(drT("fechadeteccion")), "00") + Format(Day(drT("fechadeteccion")), "00") + ";"
+                                varArchivo = varArchivo + Format(Year(drT("fecha")), "0000") + Format(Month(drT("fecha")), "00") + Format(DateAndTime.Day(drT("fecha")), "00") + ";"
+                                varArchivo = varArchivo + Format(Year(drT("fechadeteccion")), "0000") + Format(Month(drT("fechadeteccion")), "00") + Format(DateAndTime.Day(drT("fechadeteccion")), "00") + ";"
                                 varArchivo = varArchivo + drT("nacionalidad") + ";"  ' el pais
                                 ' Types 2 and 4 are written as 1, and every other value as 2.
                                 If drT("tipopersona") <> 2 And drT("tipopersona") <> 4 Then

@@ -135,7 +135,7 @@ Public Class FRCalificacion
                             strSql = strSql & "IDESTATUSALARMA, FECHA, NOTA, RAZON, FECHADETECCION) VALUES ( "
                             strSql = strSql & varTransaccion & ", " & idproductoreal & ", " & idsubproducto & ", "
                             strSql = strSql & IDpatron & ", 2, " & Me.CBEstatus.SelectedValue & ", "
-                            strSql = strSql & "'" & Year(CDate(varFecha)) & "-" & Month(CDate(varFecha)).ToString("00") & "-" & Day(CDate(varFecha)).ToString("00") & "', "
+                            strSql = strSql & "'" & Year(CDate(varFecha)) & "-" & Month(CDate(varFecha)).ToString("00") & "-" & DateAndTime.Day(CDate(varFecha)).ToString("00") & "', "
                             strSql = strSql & "'" & TXTDescripcion.Text.Replace("'", "''") & "', "
                             strSql = strSql & "'" & TXTRazon.Text.Replace("'", "''") & "', "
                             strSql = strSql & "convert(datetime,'" & com3.ObtenFecha(Now.Date, "yyyymmdd") & "',112))"

@@ -158,7 +158,7 @@ Public Class FRMFraccionadas
     End Sub
 
     Sub sbExportar()
-        Dim clsComponentes As New clsExcel
+        Dim clsComponentes As New aExcel
         Try
             Call Exportar()
         Catch eg As Exception

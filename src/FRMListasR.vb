@@ -101,7 +101,7 @@ Public Class FRMListasR
         Dim strTheTemp As String
         Dim j As Integer, i As Integer
 
-        strList = Split(strTemp, ";")
+        strList = Strings.Split(strTemp, ";")
         strTheTemp = strTheString & "  "
         For i = 0 To UBound(strList)
             j = InStr(1, strTheTemp, strList(i))
@@ -166,7 +166,7 @@ SigProc:
             cadenaSql = My_OnlyOneSpc(My_ExtractFix(My_CleanStr(cadenaSql & " ", "*.")))
             cadenaSql = UCase(cadenaSql)
             '*************************03/07/2007 3:06 p.m.**********************
-            Campos = Split(cadenaSql, " ")
+            Campos = Strings.Split(cadenaSql, " ")
             TT = UBound(Campos)
             CadTemp = ""
             If TT > 0 Then
@@ -211,7 +211,7 @@ SigProc:
                     TI = Expediente.ds.Tables(0).Rows(j).Item(0)
                     CadComp = My_OnlyOneSpc(My_ExtractFix(My_CleanStr(Expediente.ds.Tables(0).Rows(j).Item(1) & " ", "*.")))
                     CadComp = UCase(CadComp)
-                    Field = Split(Trim(CadComp), " ")
+                    Field = Strings.Split(Trim(CadComp), " ")
                     TCadComp = UBound(Field)
                     Per = 0
 
@@ -232,8 +232,8 @@ SigProc:
                                 Per = Per + PerPals
                             End If
                         Next i
-                        TT1 = UBound(Split(Trim(cadenaSql), " ")) + 1
-                        TT2 = UBound(Split(CadComp, " ")) + 1
+                        TT1 = UBound(Strings.Split(Trim(cadenaSql), " ")) + 1
+                        TT2 = UBound(Strings.Split(CadComp, " ")) + 1
 
                         If TT2 > TT1 And Per > 0 Then
                             Per = Per * (1 - (1 / IIf(TT2 > TT1, TT2, TT1)))

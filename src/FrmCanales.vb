@@ -89,7 +89,7 @@ Public Class FrmCanales
                     cQuery = "INSERT INTO  Cat_Canal(IdCanal,Canal,AliasId,Activo) VALUES ("
                     cQuery = cQuery & txtClave.Text & ",'" & Replace(txtNombre.Text, "'", "''") & "','" & Replace(TXTAlias.Text, "'", "''") & "'," & chkActivo.CheckState & ")"
                     cs.sbInserta(cQuery)
-                    lAuditoria = clsUtilis.RT_Auditoria(varUsuario, 5, 1, txtNombre.Text)
+                    clsUtilis.RT_Auditoria(varUsuario, 5, 1, txtNombre.Text)
                     MessageBox.Show("Operacion Satisfactoria ", "ZENLERIO", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
                 End If
@@ -106,7 +106,7 @@ Public Class FrmCanales
                 cQuery = cQuery & " Canal = '" & Replace(txtNombre.Text, "'", "''") & "',Activo = " & chkActivo.CheckState
                 cQuery = cQuery & " where IdCanal = " & txtClave.Text
                 cs.sbInserta(cQuery)
-                lAuditoria = clsUtilis.RT_Auditoria(varUsuario, 15, 1, txtNombre.Text)
+                clsUtilis.RT_Auditoria(varUsuario, 15, 1, txtNombre.Text)
                 MessageBox.Show("Operacion Satisfactoria ", "ZENLERIO", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 cs = New clsComplejo
             Case "ELIMINAR"
@@ -116,7 +116,7 @@ Public Class FrmCanales
                 Else 'se inserta el Registro
                     cQuery = "UPDATE Cat_Canal SET ACTIVO = 0 where IdCanal = " & txtClave.Text
                     cs.sbInserta(cQuery)
-                    lAuditoria = clsUtilis.RT_Auditoria(varUsuario, 15, 1, txtNombre.Text)
+                    clsUtilis.RT_Auditoria(varUsuario, 15, 1, txtNombre.Text)
                     MessageBox.Show("Operacion Satisfactoria ", "ZENLERIO", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If
         End Select
@@ -171,7 +171,7 @@ Public Class FrmCanales
                 Else 'Se actualizan los datos
                     cQuery = "sp_CargarCanal " & txtClave.Text & ",'" & Replace(txtNombre.Text, "'", "''") & "'," & chkActivo.CheckState
                     cs.sbInserta(cQuery)
-                    lAuditoria = clsUtilis.RT_Auditoria(varUsuario, 15, 1, lsValAnt & " | Valores Nuevos: IdCanal: " & txtClave.Text & ", Canal = " & txtNombre.Text & ",Activo = " & chkActivo.CheckState & ",aliasid = " & TXTAlias.Text)
+                    clsUtilis.RT_Auditoria(varUsuario, 15, 1, lsValAnt & " | Valores Nuevos: IdCanal: " & txtClave.Text & ", Canal = " & txtNombre.Text & ",Activo = " & chkActivo.CheckState & ",aliasid = " & TXTAlias.Text)
                     'Se inserta en la auditoria
                     MessageBox.Show("Operacion Satisfactoria ", "ZENLERIO", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     cs = New clsComplejo

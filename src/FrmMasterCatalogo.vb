@@ -101,10 +101,10 @@ Public Class FrmMasterCatalogo
                 End If
 
                 strSql = "INSERT INTO  Pais (Id_Pais,Id_Organismo,Id_Catalogo,Nombre,NombreUs,Activo,nocooperante,restringido,paraisofiscal,pasonarcoticos,fabricantenarcoticos) VALUES ("
-                strSql = strSql & NumeroSql(txtClave.Text) & "," & cmbOrganismo.SelectedIndex & ",15,'" & Replace(txtNombre.Text, "'", "''") & "','" & Replace(txtNombreIngles.Text, "'", "''") & "'," & chkActivo.CheckState & "," & Math.Abs(CHK1.Checked) & "," & Math.Abs(CHK2.Checked) & "," & Math.Abs(CHK3.Checked) & "," & Math.Abs(CHK4.Checked) & "," & Math.Abs(CHK5.Checked) & ")"
+                strSql = strSql & NumeroSql(txtClave.Text) & "," & cmbOrganismo.SelectedIndex & ",15,'" & Replace(txtNombre.Text, "'", "''") & "','" & Replace(txtNombreIngles.Text, "'", "''") & "'," & chkActivo.CheckState & "," & Math.Abs(CInt(CHK1.Checked)) & "," & Math.Abs(CInt(CHK2.Checked)) & "," & Math.Abs(CInt(CHK3.Checked)) & "," & Math.Abs(CInt(CHK4.Checked)) & "," & Math.Abs(CInt(CHK5.Checked)) & ")"
                 clsFun.sbInserta(strSql)
 
-                ret = mifun.RT_Auditoria(varUsuario, 31, 1, "ALTA DE PAIS " + txtNombre.Text)
+                mifun.RT_Auditoria(varUsuario, 31, 1, "ALTA DE PAIS " + txtNombre.Text)
                 MessageBox.Show("Operacion Satisfactoria ", "ZENLERIO", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
             Case "ACTUALIZAR"
@@ -125,14 +125,14 @@ Public Class FrmMasterCatalogo
 
                 strSql = "UPDATE PAIS SET Id_Pais  = " & NumeroSql(txtClave.Text) & " ,Id_Organismo = " & cmbOrganismo.SelectedIndex & ""
                 strSql = strSql & ",Nombre = '" & Replace(txtNombre.Text, "'", "''") & "',NombreUs = '" & Replace(txtNombreIngles.Text, "'", "''") & "',Activo = " & chkActivo.CheckState
-                strSql = strSql & ",nocooperante = " & Math.Abs(CHK1.Checked)
-                strSql = strSql & ",restringido = " & Math.Abs(CHK2.Checked)
-                strSql = strSql & ",paraisofiscal = " & Math.Abs(CHK3.Checked)
-                strSql = strSql & ",pasonarcoticos = " & Math.Abs(CHK4.Checked)
-                strSql = strSql & ",fabricantenarcoticos = " & Math.Abs(CHK5.Checked)
+                strSql = strSql & ",nocooperante = " & Math.Abs(CInt(CHK1.Checked))
+                strSql = strSql & ",restringido = " & Math.Abs(CInt(CHK2.Checked))
+                strSql = strSql & ",paraisofiscal = " & Math.Abs(CInt(CHK3.Checked))
+                strSql = strSql & ",pasonarcoticos = " & Math.Abs(CInt(CHK4.Checked))
+                strSql = strSql & ",fabricantenarcoticos = " & Math.Abs(CInt(CHK5.Checked))
                 strSql = strSql & " where ID_PAIS = " & NumeroSql(txtClave.Text)
                 clsFun.sbInserta(strSql)
-                ret = mifun.RT_Auditoria(varUsuario, 39, 1, txtNombre.Text)
+                mifun.RT_Auditoria(varUsuario, 39, 1, txtNombre.Text)
                 MessageBox.Show("Operacion Satisfactoria ", "ZENLERIO", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
                 clsFun = New clsComplejo
@@ -145,7 +145,7 @@ Public Class FrmMasterCatalogo
 
                 strSql = "UPDATE pais SET ACTIVO = 0 where id_pais = " & NumeroSql(txtClave.Text)
                 clsFun.sbInserta(strSql)
-                ret = mifun.RT_Auditoria(varUsuario, 39, 1, "CAMBIO DE ESTATUS DEL PAIS " & txtClave.Text)
+                mifun.RT_Auditoria(varUsuario, 39, 1, "CAMBIO DE ESTATUS DEL PAIS " & txtClave.Text)
                 MessageBox.Show("Operacion Satisfactoria ", "ZENLERIO", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Select
 
@@ -334,7 +334,7 @@ Public Class FrmMasterCatalogo
 
                 ' Math.Abs turns VB's True (-1) into 1, so the audit text shows the same 0/1 that
                 ' was sent for each flag.
-                ret = mifun.RT_Auditoria(varUsuario, 37, 1, "Valores Nuevos: idpais: " & txtClave.Text & ", pais = " & txtNombre.Text & ",organismointernacional = " & cmbOrganismo.Text & ",Activo: " & chkActivo.CheckState & ",paisUs = " & txtNombreIngles.Text & ", nocooperante: " & Math.Abs(CHK1.Checked) & ",restringido = " & Math.Abs(CHK2.Checked) & ",paraisofiscal = " & Math.Abs(CHK3.Checked) & ",pasonarcoticos = " & Math.Abs(CHK4.Checked) & ",fabricantenarcoticos = " & Math.Abs(CHK5.Checked))
+                mifun.RT_Auditoria(varUsuario, 37, 1, "Valores Nuevos: idpais: " & txtClave.Text & ", pais = " & txtNombre.Text & ",organismointernacional = " & cmbOrganismo.Text & ",Activo: " & chkActivo.CheckState & ",paisUs = " & txtNombreIngles.Text & ", nocooperante: " & Math.Abs(CInt(CHK1.Checked)) & ",restringido = " & Math.Abs(CInt(CHK2.Checked)) & ",paraisofiscal = " & Math.Abs(CInt(CHK3.Checked)) & ",pasonarcoticos = " & Math.Abs(CInt(CHK4.Checked)) & ",fabricantenarcoticos = " & Math.Abs(CInt(CHK5.Checked)))
                 MessageBox.Show("Operacion Satisfactoria ", "ZENLERIO", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
             Case "ACTUALIZAR"
@@ -350,7 +350,7 @@ Public Class FrmMasterCatalogo
                 clsFun.sbInserta(strSql)
 
 
-                ret = mifun.RT_Auditoria(varUsuario, 39, 1, lsValAnt + " | Valores Nuevos: idpais: " & txtClave.Text & ", pais = " & txtNombre.Text & ",organismointernacional = " & cmbOrganismo.Text & ",Activo: " & chkActivo.CheckState & ",paisUs = " & txtNombreIngles.Text & ", nocooperante: " & Math.Abs(CHK1.Checked) & ",restringido = " & Math.Abs(CHK2.Checked) & ",paraisofiscal = " & Math.Abs(CHK3.Checked) & ",pasonarcoticos = " & Math.Abs(CHK4.Checked) & ",fabricantenarcoticos = " & Math.Abs(CHK5.Checked))
+                mifun.RT_Auditoria(varUsuario, 39, 1, lsValAnt + " | Valores Nuevos: idpais: " & txtClave.Text & ", pais = " & txtNombre.Text & ",organismointernacional = " & cmbOrganismo.Text & ",Activo: " & chkActivo.CheckState & ",paisUs = " & txtNombreIngles.Text & ", nocooperante: " & Math.Abs(CInt(CHK1.Checked)) & ",restringido = " & Math.Abs(CInt(CHK2.Checked)) & ",paraisofiscal = " & Math.Abs(CInt(CHK3.Checked)) & ",pasonarcoticos = " & Math.Abs(CInt(CHK4.Checked)) & ",fabricantenarcoticos = " & Math.Abs(CInt(CHK5.Checked)))
                 MessageBox.Show("Operacion Satisfactoria ", "ZENLERIO", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
                 clsFun = New clsComplejo

@@ -2,7 +2,7 @@ Partial Class Permiso
     Inherits System.Windows.Forms.Form
 
     Private liperfil As Integer = 0
-    Private dap As New System.Data.SqlClient.SqlDataAdapter
+    Private components As System.ComponentModel.IContainer
     Private dicDesde As New Dictionary(Of String, Integer)
     Private dicHacia As New Dictionary(Of String, Integer)
 

@@ -153,7 +153,7 @@ Public Class PersonasBol
                                         "ZENLERIO", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
 
             If Resultado = DialogResult.Yes Then
-                Dim exApp As New aExcel.aExcel
+                Dim exApp As New aExcel
                 exApp.ExportDataset(clGrid.ds)
             Else
                 Exit Sub

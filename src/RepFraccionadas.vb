@@ -48,7 +48,7 @@ Public Class RepFraccionadas
     End Sub
     Public Sub sbExportar()
         Dim lsSQL As String
-        Dim clExcel As New clsExcel
+        Dim clExcel As New aExcel
         lsSQL = fsDefineSQL("spGridFraccionadas")
     End Sub
 

@@ -125,7 +125,7 @@ Public Class RepRelevantes
 
     End Sub
     Public Sub sbExportar()
-        Dim clexcel As New clsExcel
+        Dim clexcel As New aExcel
         Dim sp As String
         sp = fsDefineSQL("spGridFraccionadas")
     End Sub

@@ -48,7 +48,7 @@ Public Class ReporteCNBV
     End Sub
 
     Private Sub BTParametros_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTParametros.Click
-        Dim frm As New frmParam
+        Dim frm As New FrmParamSITI
         ' ShowDialog blocks this form until the parameter dialog closes.
         frm.ShowDialog()
     End Sub

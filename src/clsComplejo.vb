@@ -445,7 +445,7 @@ Public Class clsComplejo
         End Try
     End Sub
 
-    Public Function fbSoloNumeroEntero(ByVal Caja As TextBox, ByVal Tipo) As Boolean
+    Public Function fbSoloNumeroEntero(ByVal Caja As TextBox, ByVal Tipo As Object) As Boolean
 
         Dim lenght, i As Integer
         Dim cadena As Char()
@@ -475,7 +475,7 @@ Public Class clsComplejo
         Next
     End Function
 
-    Public Function fbValidaTexto(ByVal Texto As TextBox, ByVal Var, ByVal Tipo As String) As Boolean
+    Public Function fbValidaTexto(ByVal Texto As TextBox, ByVal Var As Object, ByVal Tipo As String) As Boolean
 
         If Len(Texto.Text) = 0 Then
             Return False
@@ -503,7 +503,7 @@ Public Class clsComplejo
 
     End Function
 
-    Public Function fbValidaCombo(ByVal Combo As ComboBox, ByVal Var) As Boolean
+    Public Function fbValidaCombo(ByVal Combo As ComboBox, ByVal Var As Object) As Boolean
         If Combo.SelectedIndex = -1 Then
             Return False
         Else

@@ -22,16 +22,13 @@ Partial Public Class frmConfiguracion
 
         'Despliega Configuracion
         Try
-            ' GetAllSettings returns Nothing when the section has no keys. Indexing it then raises
-            ' error 91, which is caught below. Rows are read by position, so the keys must come
-            ' back in the order TipoServidorMD, Servidor, BaseDatos, Usuario, Password. Column 1
-            ' holds the value.
-            arrsettings = GetAllSettings("ZENLERIO", "Conexion")
-            objConexion.MDServidor = arrsettings(0, 1)
-            objConexion.Servidor = arrsettings(1, 1)
-            objConexion.BaseDatos = arrsettings(2, 1)
-            objConexion.Usuario = arrsettings(3, 1)
-            objConexion.Password = DesEncripta(arrsettings(4, 1))
+            ' Each value is read by its key, since the order in which GetAllSettings returns the
+            ' keys depends on the platform. With no saved configuration the values read back empty.
+            objConexion.MDServidor = GetSetting("ZenleRioAgro", "Conexion", "TipoServidorMD")
+            objConexion.Servidor = GetSetting("ZenleRioAgro", "Conexion", "Servidor")
+            objConexion.BaseDatos = GetSetting("ZenleRioAgro", "Conexion", "BaseDatos")
+            objConexion.Usuario = GetSetting("ZenleRioAgro", "Conexion", "Usuario")
+            objConexion.Password = DesEncripta(GetSetting("ZenleRioAgro", "Conexion", "Password"))
         Catch
             Select Case Err.Number()
                 ' Error 91 means there is no saved configuration, so the form opens with empty

@@ -103,7 +103,7 @@ Public Class frmHistoricoAlarmasDIV
     ''' program associated with .csv.
     ''' </summary>
     Private Sub Exportar()
-        Dim appExcel As Excel.Application
+        Dim appExcel As Microsoft.Office.Interop.Excel.Application
         Dim hoja As Object
         Dim libro As Object
         Dim valor_recibido As Object

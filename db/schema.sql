@@ -1,0 +1,625 @@
+-- CLIENTE database: tables and views. Written for MariaDB in sql_mode=MSSQL (the engine behind stubs/SqlServer),
+-- server started with --lower-case-table-names=1. Load into an empty database: mariadb CLIENTE < schema.sql
+-- SQL Server types: bit = TINYINT(1) (read back as Boolean), varchar(max) = LONGTEXT, varbinary(max) = LONGBLOB,
+-- identity = AUTO_INCREMENT. Legacy spellings of a table or column are views or generated columns of one table.
+SET SESSION sql_mode = 'MSSQL';
+SET NAMES utf8mb4;
+ALTER DATABASE CHARACTER SET utf8mb4 COLLATE utf8mb4_general_ci;
+
+-- Security: users, profiles, permissions, audit
+CREATE TABLE cat_perfil (
+  IDPERFIL INT AUTO_INCREMENT PRIMARY KEY,
+  PERFIL VARCHAR(100) NOT NULL
+);
+CREATE TABLE USUARIO (
+  idUSUARIO INT AUTO_INCREMENT PRIMARY KEY,
+  Nombre VARCHAR(100),
+  ApellidoPaterno VARCHAR(100),
+  ApellidoMaterno VARCHAR(100),
+  Usuario VARCHAR(50) NOT NULL UNIQUE,
+  Password VARCHAR(100) NOT NULL DEFAULT '',
+  IdPerfil INT,
+  ACTIVO TINYINT(1) NOT NULL DEFAULT 1,
+  FecUltModPassword DATETIME,
+  FecCaduPassword DATETIME,
+  FecUltConexion DATETIME
+);
+-- One check box of the Permiso screen: IdPermiso is its Tag, Control its Name, Etiqueta its Text,
+-- Modulo the module Permiso.2.vb saves it under, Boton the button of the SIARA module it enables.
+CREATE TABLE CAT_PERMISO (
+  IdPermiso INT PRIMARY KEY,
+  Modulo INT NOT NULL,
+  Control VARCHAR(50) NOT NULL,
+  Etiqueta VARCHAR(100) NOT NULL,
+  Boton VARCHAR(50)
+);
+CREATE TABLE PERFILPERMISO (
+  IdPerfil INT NOT NULL,
+  Modulo INT NOT NULL,
+  IdPermiso INT NOT NULL,
+  Activo TINYINT(1) NOT NULL DEFAULT 0,
+  PRIMARY KEY (IdPerfil, Modulo, IdPermiso)
+);
+CREATE TABLE CAT_KYCESTATUS (
+  IDKYCESTATUS INT AUTO_INCREMENT PRIMARY KEY,
+  KYCESTATUS VARCHAR(100) NOT NULL,
+  ACTIVO TINYINT(1) NOT NULL DEFAULT 1
+);
+CREATE TABLE PERFIL_KYC_EDITAR_REGISTRO (IdPerfil INT PRIMARY KEY, PuedeEditar TINYINT(1) NOT NULL DEFAULT 0);
+CREATE TABLE PERFIL_KYCEstatus_Permitidos (IdPerfil INT NOT NULL, IdKYCEstatus INT NOT NULL, KEY (IdPerfil));
+CREATE TABLE tblPermiso_KYCEstatus_Perfil (IdPerfil INT NOT NULL, IdKYCEstatus INT NOT NULL, KEY (IdPerfil));
+CREATE TABLE ConfigPassw (
+  DiasCambiaContrasena INT NOT NULL,
+  DiasPrevioExpira INT NOT NULL,
+  DiasBloqueaUsuario INT NOT NULL
+);
+CREATE TABLE ACCESOCONTROL (
+  IdUsuario INT NOT NULL,
+  IdSistema INT NOT NULL,
+  Activo TINYINT(1) NOT NULL DEFAULT 0,
+  FechaEntrada DATETIME,
+  FechaSalida DATETIME,
+  PRIMARY KEY (IdUsuario, IdSistema)
+);
+CREATE TABLE AUDITORIA (
+  IdAuditoria INT AUTO_INCREMENT PRIMARY KEY,
+  IdUsuario INT,
+  IdSuceso INT,
+  IdTipoSuceso INT,
+  FechAudi DATETIME,
+  CTxtAud VARCHAR(8000),
+  PCname VARCHAR(100),
+  AudPrgId VARCHAR(100),
+  AudUsrId VARCHAR(100),
+  AudMaquina VARCHAR(100),
+  AudFecHra DATETIME,
+  KEY (FechAudi), KEY (IdUsuario)
+);
+CREATE TABLE CAT_TIPOCONSULTA (IdTipoConsulta INT PRIMARY KEY, TipoConsulta VARCHAR(50) NOT NULL);
+CREATE TABLE ScreenLogger (
+  Id INT AUTO_INCREMENT PRIMARY KEY,
+  Usuario VARCHAR(100),
+  FechaAcceso DATETIME,
+  Formulario VARCHAR(100),
+  Accion VARCHAR(100),
+  Pantalla VARCHAR(100),
+  Datos VARCHAR(4000)
+);
+
+-- Settings
+CREATE TABLE ParamRep (
+  idinstitucionFinanciera VARCHAR(10),
+  idorganismointernacional VARCHAR(10),
+  rutarelevantes VARCHAR(255),
+  rutainusuales VARCHAR(255),
+  rutapreocupantes VARCHAR(255),
+  id_institucionfin VARCHAR(10) AS (idinstitucionFinanciera) VIRTUAL,
+  id_organismo VARCHAR(10) AS (idorganismointernacional) VIRTUAL
+);
+-- FrmParamSITI edits the same row that the SITI file generator reads from ParamRep.
+CREATE VIEW PARAMETROSSITI AS
+  SELECT idorganismointernacional AS ClaveOrganismo, idinstitucionFinanciera AS Claveins,
+         rutarelevantes, rutainusuales, rutapreocupantes
+  FROM ParamRep;
+CREATE TABLE ParametrosGenerales (
+  idParametro INT PRIMARY KEY,
+  ValorNumerico DECIMAL(18,4),
+  Descripcion VARCHAR(200),
+  idEstatus INT NOT NULL DEFAULT 1
+);
+CREATE TABLE condorparametros (idcondorparametros INT PRIMARY KEY, valor VARCHAR(500));
+CREATE TABLE PROCESOHITLOG (STRFUNCION VARCHAR(100), STRLOG LONGTEXT, FECHA DATETIME);
+
+-- Catalogs
+CREATE TABLE CAT_PAIS (
+  IDPAIS INT AUTO_INCREMENT PRIMARY KEY,
+  ISO VARCHAR(3),
+  PAIS VARCHAR(100),
+  PaisUs VARCHAR(100),
+  ACTIVO TINYINT(1) NOT NULL DEFAULT 1,
+  nocooperante TINYINT(1) NOT NULL DEFAULT 0,
+  restringido TINYINT(1) NOT NULL DEFAULT 0,
+  paraisofiscal TINYINT(1) NOT NULL DEFAULT 0,
+  pasonarcoticos TINYINT(1) NOT NULL DEFAULT 0,
+  fabricantenarcoticos TINYINT(1) NOT NULL DEFAULT 0,
+  LegislacionPLD TINYINT(1) NOT NULL DEFAULT 0,
+  Coorporativo TINYINT(1) NOT NULL DEFAULT 0,
+  Riesgo INT,
+  id_pais INT AS (IDPAIS) VIRTUAL,
+  Cat_p_ISO VARCHAR(3) AS (ISO) VIRTUAL
+);
+CREATE VIEW PAIS AS
+  SELECT IDPAIS AS Id_Pais, 0 AS Id_Organismo, 15 AS Id_Catalogo, PAIS AS Nombre, PaisUs AS NombreUs, ACTIVO AS Activo,
+         nocooperante, restringido, paraisofiscal, pasonarcoticos, fabricantenarcoticos
+  FROM CAT_PAIS;
+CREATE TABLE Cat_Estado (
+  IdEstado INT AUTO_INCREMENT PRIMARY KEY,
+  Estado VARCHAR(100) NOT NULL,
+  IdPais INT,
+  CalRiesgo DECIMAL(10,2),
+  Fronterizo TINYINT(1) NOT NULL DEFAULT 0,
+  Activo TINYINT(1) NOT NULL DEFAULT 1
+);
+CREATE VIEW estado AS
+  SELECT IdEstado AS id_estado, Estado AS NombreEstado, IdPais AS id_pais, 8 AS Id_Catalogo, Activo FROM Cat_Estado;
+CREATE TABLE CAT_PLAZA (
+  IDPLAZA INT AUTO_INCREMENT PRIMARY KEY,
+  PLAZA VARCHAR(100) NOT NULL,
+  ALIASID VARCHAR(20),
+  IdEstado INT,
+  ACTIVO TINYINT(1) NOT NULL DEFAULT 1
+);
+CREATE VIEW plaza AS SELECT IDPLAZA AS id_plaza, PLAZA AS nombreplaza FROM CAT_PLAZA;
+CREATE TABLE CAT_SUCURSAL (
+  IDSUCURSAL INT AUTO_INCREMENT PRIMARY KEY,
+  IDESTADO INT,
+  IDCATALOGO INT,
+  IDPLAZA VARCHAR(20),
+  NOMBRESUCURSAL VARCHAR(100),
+  ALIAS VARCHAR(20),
+  ACTIVO TINYINT(1) NOT NULL DEFAULT 1,
+  CODIGOPOSTAL VARCHAR(10),
+  SUCURSAL VARCHAR(100) AS (NOMBRESUCURSAL) VIRTUAL
+);
+CREATE VIEW sucursal AS SELECT IDSUCURSAL AS id_sucursal, IDPLAZA AS id_plaza, NOMBRESUCURSAL AS nombresucursal FROM CAT_SUCURSAL;
+CREATE TABLE CAT_MONEDA (
+  IDMONEDA INT AUTO_INCREMENT PRIMARY KEY,
+  Moneda VARCHAR(50),
+  ALIASID VARCHAR(10),
+  ACTIVO TINYINT(1) NOT NULL DEFAULT 1,
+  NOMBRE VARCHAR(10) AS (ALIASID) VIRTUAL,
+  TIF VARCHAR(10) AS (ALIASID) VIRTUAL
+);
+CREATE VIEW moneda AS SELECT IDMONEDA AS idmoneda, ALIASID AS nombre FROM CAT_MONEDA;
+CREATE TABLE Cat_TipoDeCambio (
+  IdMoneda INT NOT NULL,
+  FechaCambio DATETIME NOT NULL,
+  DivisaBX DECIMAL(18,6),
+  PRIMARY KEY (IdMoneda, FechaCambio)
+);
+CREATE TABLE cat_producto (
+  idproducto INT PRIMARY KEY,
+  producto VARCHAR(100) NOT NULL,
+  alias VARCHAR(50),
+  activo TINYINT(1) NOT NULL DEFAULT 1,
+  nombreproducto VARCHAR(100) AS (producto) VIRTUAL
+);
+CREATE VIEW PRODUCTO AS
+  SELECT idproducto AS id_producto, idproducto, producto AS nombreproducto, activo AS ACTIVO FROM cat_producto;
+CREATE TABLE cat_subproducto (
+  IdSubProducto INT AUTO_INCREMENT PRIMARY KEY,
+  SubProducto VARCHAR(100),
+  idProducto INT,
+  alias VARCHAR(20),
+  activo TINYINT(1) NOT NULL DEFAULT 1
+);
+CREATE TABLE cat_patron (IDPATRON INT PRIMARY KEY, PATRON VARCHAR(100) NOT NULL, ACTIVO TINYINT(1) NOT NULL DEFAULT 1);
+CREATE VIEW patron AS SELECT IDPATRON AS idpatron, PATRON AS Patron FROM cat_patron;
+CREATE TABLE CAT_PATRONPRODUCTO (
+  idPP INT AUTO_INCREMENT PRIMARY KEY,
+  NombrePP VARCHAR(100),
+  Activo TINYINT(1) NOT NULL DEFAULT 1,
+  idPatron INT,
+  idProducto INT
+);
+CREATE TABLE productopatron (
+  id_parmedicion INT AUTO_INCREMENT PRIMARY KEY,
+  idproducto INT NOT NULL,
+  id_patron INT NOT NULL
+);
+CREATE TABLE CAT_TIPO_ALARMA (IDTIPOALARMA INT PRIMARY KEY, ALARMA VARCHAR(50) NOT NULL);
+CREATE VIEW cat_Tipoalarma AS SELECT IDTIPOALARMA AS idTipoAlarma, ALARMA AS TipoAlarma FROM CAT_TIPO_ALARMA;
+CREATE TABLE CAT_ESTATUSALARMA (IDESTATUSALARMA INT PRIMARY KEY, ESTATUSALARMA VARCHAR(50) NOT NULL);
+CREATE VIEW Cat_EstatusTransaccion AS
+  SELECT IDESTATUSALARMA AS idEstatusTransaccion, ESTATUSALARMA AS EstatusTransaccion FROM CAT_ESTATUSALARMA;
+CREATE TABLE cat_tipooperacion (idtipooperacion INT PRIMARY KEY, tipooperacion VARCHAR(100));
+CREATE TABLE CAT_INSTRUMENTOMONETARIO (IdInstrumentoMonetario INT PRIMARY KEY, Nombre VARCHAR(100), Activo TINYINT(1) NOT NULL DEFAULT 1);
+CREATE TABLE cat_MontosEfectivo (idMontosEfectivo INT PRIMARY KEY, descripcion VARCHAR(100), activo TINYINT(1) NOT NULL DEFAULT 1);
+CREATE TABLE CAT_ACTIVIDADECONOMICA (IdActividadEconomica VARCHAR(10) PRIMARY KEY, ActividadEconomica VARCHAR(200));
+CREATE TABLE CAT_ACTIVIDADVULNERABLE (IDACTIVIDAD INT AUTO_INCREMENT PRIMARY KEY, ACTIVIDAD VARCHAR(200), ESTATUS TINYINT(1) NOT NULL DEFAULT 1);
+CREATE TABLE Cat_Canal (IdCanal INT AUTO_INCREMENT PRIMARY KEY, Canal VARCHAR(100), AliasId VARCHAR(20), Activo TINYINT(1) NOT NULL DEFAULT 1);
+CREATE TABLE cat_CASFIM_ext (Clave VARCHAR(10) PRIMARY KEY, RazonSocial VARCHAR(200), Siglas VARCHAR(50), Activo TINYINT(1) NOT NULL DEFAULT 1);
+CREATE TABLE CAT_CONCEPTO (IDCONCEPTO INT AUTO_INCREMENT PRIMARY KEY, DESCRIPCION VARCHAR(200));
+CREATE TABLE CAT_DESTINORECURSO (IDDESTINORECURSO INT AUTO_INCREMENT PRIMARY KEY, DESTINORECURSO VARCHAR(200), ACTIVO TINYINT(1) NOT NULL DEFAULT 1);
+CREATE TABLE CAT_FUENTEINGRESO (IdFuentesIngreso INT AUTO_INCREMENT PRIMARY KEY, FuenteIngreso VARCHAR(200), Activo TINYINT(1) NOT NULL DEFAULT 1);
+CREATE TABLE CAT_IDENTIFICACION (IdIdentificacion INT AUTO_INCREMENT PRIMARY KEY, Identificacion VARCHAR(100), Activo TINYINT(1) NOT NULL DEFAULT 1);
+CREATE VIEW identificacion AS SELECT IdIdentificacion AS id_identificacion, Identificacion AS identificacion FROM CAT_IDENTIFICACION;
+CREATE TABLE CAT_INSTRUMENTO (IDINSTRUMENTO INT AUTO_INCREMENT PRIMARY KEY, INSTRUMENTO VARCHAR(100), Activo TINYINT(1) NOT NULL DEFAULT 1);
+CREATE TABLE CAT_PARENTESCO (IDPARENTESCO INT AUTO_INCREMENT PRIMARY KEY, DESCRIPCION VARCHAR(100), ACTIVO TINYINT(1) NOT NULL DEFAULT 1);
+CREATE TABLE CAT_PROCEDENCIARECURSO (IDPROCEDENCIARECURSO INT AUTO_INCREMENT PRIMARY KEY, PROCEDENCIARECURSO VARCHAR(200), ACTIVO TINYINT(1) NOT NULL DEFAULT 1);
+CREATE TABLE CAT_PROPOSITOCUENTA (IDPROPOSITOCUENTA INT AUTO_INCREMENT PRIMARY KEY, PROPOSITOCUENTA VARCHAR(200), ACTIVO TINYINT(1) NOT NULL DEFAULT 1);
+CREATE TABLE CAT_RAZONCUENTAMXN (IDRAZONCUENTAMXN INT AUTO_INCREMENT PRIMARY KEY, RAZONCUENTAMXN VARCHAR(200), ACTIVO TINYINT(1) NOT NULL DEFAULT 1);
+CREATE TABLE CAT_RAZONCUENTAUSD (IDRAZONCUENTAUSD INT AUTO_INCREMENT PRIMARY KEY, RAZONCUENTAUSD VARCHAR(200), ACTIVO TINYINT(1) NOT NULL DEFAULT 1);
+CREATE TABLE CAT_RELACION (IDRELACION INT AUTO_INCREMENT PRIMARY KEY, RELACION VARCHAR(100), ACTIVO TINYINT(1) NOT NULL DEFAULT 1);
+CREATE TABLE CAT_SECTORECONOMICO (IDSECTORECONOMICO INT PRIMARY KEY, SECTORECONOMICO VARCHAR(200), ACTIVO TINYINT(1) NOT NULL DEFAULT 1);
+CREATE TABLE CAT_TIPOCUENTA (IDTIPOCUENTA INT AUTO_INCREMENT PRIMARY KEY, TIPOCUENTA VARCHAR(100), ACTIVO TINYINT(1) NOT NULL DEFAULT 1);
+CREATE TABLE CAT_TIPOCUENTAUSD (IDTIPOCUENTAUSD INT AUTO_INCREMENT PRIMARY KEY, TIPOCUENTAUSD VARCHAR(100), ACTIVO TINYINT(1) NOT NULL DEFAULT 1);
+CREATE TABLE CAT_TIPODOMICILIO (IDTIPODOMICILIO INT AUTO_INCREMENT PRIMARY KEY, DESCRIPCION VARCHAR(100));
+CREATE TABLE CAT_TIPOESTRUCTURACORP (IDTIPOESTCORP INT AUTO_INCREMENT PRIMARY KEY, DESCRIPCION VARCHAR(100));
+CREATE TABLE CAT_TIPOFIGURALEGAL (IDTIPOFIGURALEGAL INT AUTO_INCREMENT PRIMARY KEY, TIPOFIGURALEGAL VARCHAR(100), TRANSLATION VARCHAR(100));
+CREATE TABLE CAT_TIPOPERSONA (
+  IDTIPOPERSONA INT AUTO_INCREMENT PRIMARY KEY,
+  TIPOPERSONA VARCHAR(100),
+  ALIAS VARCHAR(20),
+  CALRIESGO INT,
+  MORAL TINYINT(1) NOT NULL DEFAULT 0
+);
+CREATE TABLE CAT_TIPOTRANSFERENCIA (IDTIPOTRANSFERENCIA INT AUTO_INCREMENT PRIMARY KEY, DESCRIPCION VARCHAR(100));
+CREATE TABLE EMailReporteAnonimo (Id INT AUTO_INCREMENT PRIMARY KEY, EMail_RA VARCHAR(200), Estatus TINYINT(1) NOT NULL DEFAULT 1);
+CREATE TABLE status (Id_status INT PRIMARY KEY, descStatus VARCHAR(50));
+CREATE TABLE verifriesgo (Riesgo VARCHAR(10) PRIMARY KEY, mesesverificacion INT);
+CREATE TABLE IEF_TIPOVIGENCIA (clave CHAR(2) PRIMARY KEY, nombre VARCHAR(50));
+CREATE TABLE IEF_CATENTFIN (clave VARCHAR(10) PRIMARY KEY, nombre VARCHAR(200));
+CREATE TABLE IEF_CATORGANISMOS (Clave VARCHAR(10) PRIMARY KEY, Nombre VARCHAR(200));
+CREATE TABLE RAZON (id INT AUTO_INCREMENT PRIMARY KEY, Razon VARCHAR(500) NOT NULL, ACTIVO TINYINT(1) NOT NULL DEFAULT 1);
+CREATE TABLE AGENTE (
+  id INT AUTO_INCREMENT PRIMARY KEY,
+  descripcion VARCHAR(200),
+  agencia VARCHAR(100),
+  oficina VARCHAR(100),
+  lineadenegocio VARCHAR(100),
+  IdFuncionario INT,
+  aplicativo INT
+);
+CREATE TABLE DIRAGENCIA (iddiragencia INT AUTO_INCREMENT PRIMARY KEY, nombre VARCHAR(200), lineadenegocio VARCHAR(100), IdAplicativoGNP INT);
+CREATE TABLE OFICINA (Idoficina INT AUTO_INCREMENT PRIMARY KEY, nombre VARCHAR(200), lineadenegocio VARCHAR(100), IdAplicativoVELDAZO INT);
+
+-- Clients and accounts. CLIENTENOM is the name (persona fisica) or razon social (moral); TipoPersona 1 fisica, 2 moral,
+-- 7 fideicomiso as FrmChekList/Popup/FrmRepInterExt.7 read it (FrmRepInterExt.5 reads the opposite, see notes).
+CREATE TABLE CLIENTE (
+  idcliente INT AUTO_INCREMENT PRIMARY KEY,
+  NIC VARCHAR(20),
+  CLIENTENOM VARCHAR(150),
+  APATERNO VARCHAR(100),
+  AMATERNO VARCHAR(100),
+  TipoPersona INT,
+  RFC VARCHAR(13),
+  CURP VARCHAR(18),
+  fnacimiento DATETIME,
+  domicilio VARCHAR(200),
+  colonia VARCHAR(100),
+  id_plaza INT,
+  telefono VARCHAR(20),
+  id_actividad VARCHAR(10),
+  idpaisnacionalidad INT,
+  nacionalidad VARCHAR(50),
+  BRANCH_ID INT,
+  NOMBREORAZONS VARCHAR(150) AS (CLIENTENOM) VIRTUAL,
+  Nombre VARCHAR(150) AS (CLIENTENOM) VIRTUAL,
+  RAZONSOCIAL VARCHAR(150) AS (CLIENTENOM) VIRTUAL,
+  ApellidoPaterno VARCHAR(100) AS (APATERNO) VIRTUAL,
+  ApellidoMaterno VARCHAR(100) AS (AMATERNO) VIRTUAL,
+  IDTIPOPERSONA INT AS (TipoPersona) VIRTUAL
+);
+CREATE TABLE CUENTA (
+  IdCuenta INT AUTO_INCREMENT PRIMARY KEY,
+  idcliente INT,
+  no_cuenta VARCHAR(30),
+  nic VARCHAR(20),
+  IdProducto INT,
+  numCuenta VARCHAR(30) AS (no_cuenta) VIRTUAL,
+  NumeroCuenta VARCHAR(30) AS (no_cuenta) VIRTUAL,
+  NOCUENTA VARCHAR(30) AS (no_cuenta) VIRTUAL,
+  KEY (idcliente)
+);
+CREATE TABLE CuentaAsociadaGrupo (id INT AUTO_INCREMENT PRIMARY KEY, idGrupo VARCHAR(50), activo TINYINT(1) NOT NULL DEFAULT 1);
+CREATE TABLE CuentaAsociada (idgrupo VARCHAR(50) NOT NULL, noCuenta VARCHAR(30) NOT NULL, idcliente INT, PRIMARY KEY (idgrupo, noCuenta));
+-- Inserted without a column list (FrmCuentasRelacionadas.vb:197): keep this column order.
+CREATE TABLE CuentasRel (
+  id INT AUTO_INCREMENT PRIMARY KEY,
+  idCuenta INT,
+  Clave VARCHAR(30),
+  Nombre VARCHAR(100),
+  APaterno VARCHAR(100),
+  AMaterno VARCHAR(100),
+  IDTransaccion INT,
+  IDProducto INT
+);
+CREATE TABLE DetLista (id_cliente INT NOT NULL, lista VARCHAR(50) NOT NULL, strmenu LONGTEXT, PRIMARY KEY (id_cliente, lista));
+
+-- KYC
+CREATE TABLE DoctosCheckList (
+  ID_DoctoCheckList INT PRIMARY KEY,
+  Nombre VARCHAR(200),
+  TipoPersona INT NOT NULL DEFAULT 0,
+  obligatorio TINYINT(1) NOT NULL DEFAULT 0
+);
+CREATE TABLE KYC_CHECKLIST (
+  idcliente INT NOT NULL,
+  Id_DoctoCheckList INT NOT NULL,
+  FECHA_VIGENCIA DATETIME,
+  CUMPLE INT,
+  FECHA_PRORROGA DATETIME,
+  vigente TINYINT(1),
+  exento TINYINT(1),
+  original TINYINT(1),
+  copia TINYINT(1),
+  AUDUSRID VARCHAR(100),
+  AUDMAQUINA VARCHAR(100),
+  AUDFECHRA DATETIME,
+  PRIMARY KEY (idcliente, Id_DoctoCheckList)
+);
+CREATE TABLE KYC_APODERADO (
+  IdApoderado INT AUTO_INCREMENT PRIMARY KEY,
+  idcliente INT NOT NULL,
+  nombre VARCHAR(100),
+  apaterno VARCHAR(100),
+  amaterno VARCHAR(100),
+  poderesespeciales TINYINT(1) NOT NULL DEFAULT 0,
+  poderesgenerales TINYINT(1) NOT NULL DEFAULT 0,
+  FechaFormaMig DATETIME,
+  FormaMigratoria VARCHAR(50),
+  FechaId DATETIME,
+  Id_Identificacion INT,
+  KEY (idcliente)
+);
+CREATE TABLE kyc_datosgenerales (idcliente INT PRIMARY KEY, cp VARCHAR(5), id_estado INT, id_estatusKYC INT);
+CREATE TABLE kyc_estructuraCorporativa (idcliente INT NOT NULL, KEY (idcliente));
+CREATE TABLE KYC_MODELORIESGO (idcliente INT PRIMARY KEY, RIESGO VARCHAR(20));
+CREATE TABLE kyc_usoproducto (idcliente INT PRIMARY KEY, producto4 TINYINT(1) NOT NULL DEFAULT 0, producto12 TINYINT(1) NOT NULL DEFAULT 0);
+CREATE TABLE Kyc_PreguntaOpciones (Id_PreguntaOpcion INT PRIMARY KEY, orden INT, alias VARCHAR(50));
+CREATE TABLE Kyc_Respuestaopciones (Id_PreguntaOpcion INT NOT NULL, id_cliente INT NOT NULL, PRIMARY KEY (Id_PreguntaOpcion, id_cliente));
+
+-- Restricted lists
+CREATE TABLE ListaRestringida (
+  id_listarestringida INT AUTO_INCREMENT PRIMARY KEY,
+  nombre VARCHAR(300),
+  estatus INT NOT NULL DEFAULT 1,
+  id_organismo INT
+);
+CREATE VIEW listasRestringidas AS SELECT * FROM ListaRestringida;
+CREATE TABLE listacliente (
+  ID_ListaRestringida INT NOT NULL,
+  id_figura INT NOT NULL,
+  Comentario VARCHAR(500),
+  id_Status INT,
+  status VARCHAR(50),
+  fechaCambio VARCHAR(8),
+  dFechaRegistro DATETIME,
+  PRIMARY KEY (ID_ListaRestringida, id_figura)
+);
+
+-- Transactions: one table per product (name = cat_producto.producto without spaces), same shape.
+CREATE TABLE BANCATRADICIONAL (
+  IdTransaccion INT AUTO_INCREMENT PRIMARY KEY,
+  IdCuenta INT,
+  IdSubProducto INT,
+  IdTipoOperacion INT,
+  IdInstrumentoMonetario INT,
+  IdMoneda INT,
+  IdSucursal INT,
+  Monto DECIMAL(18,2),
+  MontoMB DECIMAL(18,2),
+  Fecha DATETIME,
+  Hora VARCHAR(8),
+  NumeroReferencia VARCHAR(50),
+  KEY (IdCuenta), KEY (Fecha)
+);
+CREATE TABLE BANCAINTERNACIONAL LIKE BANCATRADICIONAL;
+CREATE TABLE CREDITO LIKE BANCATRADICIONAL;
+CREATE TABLE DIVISAS LIKE BANCATRADICIONAL;
+CREATE TABLE MERCADODECAPITALES LIKE BANCATRADICIONAL;
+CREATE TABLE SOCIEDADESDEINVERSION LIKE BANCATRADICIONAL;
+CREATE TABLE TESORERIA LIKE BANCATRADICIONAL;
+CREATE TABLE DERIVADOS LIKE BANCATRADICIONAL;
+
+-- Alarms
+CREATE TABLE TransaccionReporte (
+  IdTransaccion INT NOT NULL,
+  IdProducto INT NOT NULL,
+  IdSubProducto INT,
+  IdPatron INT NOT NULL,
+  IdTipoAlarma INT NOT NULL,
+  IdEstatusAlarma INT,
+  Fecha DATETIME,
+  Nota LONGTEXT,
+  Razon LONGTEXT,
+  FechaDeteccion DATETIME,
+  b24H TINYINT(1) NOT NULL DEFAULT 0,
+  idFuncCierre INT,
+  dtfcerrado DATETIME,
+  idestatustransaccion INT AS (IdEstatusAlarma) VIRTUAL,
+  IDalarma INT AS (IdTipoAlarma) VIRTUAL,
+  PRIMARY KEY (IdTransaccion, IdProducto, IdPatron, IdTipoAlarma)
+);
+CREATE TABLE FraccionadasDET (ID_MaxTransaccion INT NOT NULL, id_transaccionPROD INT NOT NULL, PRIMARY KEY (ID_MaxTransaccion, id_transaccionPROD));
+CREATE TABLE OperacionesSinTran (
+  idSinTransaccion INT AUTO_INCREMENT PRIMARY KEY,
+  IDPRODUCTO INT,
+  IDPATRON INT,
+  IDALARMA INT,
+  IdTransaccion INT,
+  NOMBRE VARCHAR(100),
+  ApePaterno VARCHAR(100),
+  ApeMaterno VARCHAR(100),
+  RFC VARCHAR(13),
+  CURP VARCHAR(18),
+  FECHANACIMIENTO DATETIME,
+  DOMICILIO VARCHAR(200),
+  COLONIA VARCHAR(200),
+  CIUDAD INT,
+  TELEFONO VARCHAR(20),
+  ActividadEcon VARCHAR(10),
+  NOTA LONGTEXT,
+  RAZON LONGTEXT,
+  IDESTATUSTRANSACCION INT,
+  FECHADETECCION DATETIME,
+  bReporteAnonimo TINYINT(1) NOT NULL DEFAULT 0,
+  FECHAOPERACION DATETIME,
+  PAISNACIONALIDAD CHAR(2)
+);
+-- Inserted without a column list (PersonasRelacionadasDet.vb:74): keep this column order.
+CREATE TABLE PersonasRelacionadas (
+  IdElemento INT AUTO_INCREMENT PRIMARY KEY,
+  IdTransaccion INT,
+  IdProducto INT,
+  IdPatron INT,
+  IdTipoAlarma INT,
+  NoCuenta VARCHAR(30),
+  ClaveCNBVInstitucion VARCHAR(10),
+  Nombre VARCHAR(100),
+  APaterno VARCHAR(100),
+  AMaterno VARCHAR(100)
+);
+CREATE TABLE tbl_Evidencias (
+  IdArchivo INT AUTO_INCREMENT PRIMARY KEY,
+  IdProducto INT,
+  IdPatron INT,
+  IdTransaccion INT,
+  NombreArchivo VARCHAR(255),
+  Bytes LONGBLOB
+);
+CREATE TABLE ReporteAnonimo (
+  IdReporte INT AUTO_INCREMENT PRIMARY KEY,
+  Reporte LONGTEXT,
+  DatosPersona LONGTEXT,
+  Fecha DATETIME,
+  ComentariosOC LONGTEXT,
+  IdEstatus INT NOT NULL DEFAULT 1,
+  FechaUltMod DATETIME
+);
+CREATE TABLE ReporteInusualesPaso (
+  idtransaccion INT,
+  producto VARCHAR(100),
+  nocuenta VARCHAR(30),
+  cliente VARCHAR(300),
+  monto DECIMAL(18,2),
+  fecha DATETIME,
+  patron VARCHAR(100),
+  nota LONGTEXT,
+  razon LONGTEXT
+);
+CREATE TABLE reporterelevantes (
+  idtransaccion INT PRIMARY KEY,
+  idproducto INT,
+  fecha DATETIME,
+  monto DECIMAL(18,2),
+  idmoneda INT,
+  nota LONGTEXT,
+  no_cuenta VARCHAR(30),
+  id_estatus INT
+);
+CREATE TABLE graficamonto (Fecha DATETIME, Monto DECIMAL(18,2));
+
+-- Risk groups
+CREATE TABLE GRUPOSRIESGO (IdGrupoRiesgo INT AUTO_INCREMENT PRIMARY KEY, Descripcion VARCHAR(100), EsDefault TINYINT(1) NOT NULL DEFAULT 0);
+CREATE TABLE GRUPOPARAMETRO (IDGRUPORIESGO INT NOT NULL, IDPARAMETRO INT NOT NULL, VALOR DECIMAL(18,4), KEY (IDGRUPORIESGO, IDPARAMETRO));
+
+-- Regulatory reports (IEF = intercambio de informacion con entidades extranjeras; FTI = transferencias internacionales)
+CREATE TABLE IEF_AVISOS (
+  IDAVISO INT PRIMARY KEY,
+  ID_ORG_REGULADOR VARCHAR(10),
+  CLAVE_INSTITUCION VARCHAR(10),
+  FECHA_FIRMA DATETIME,
+  TIPO_VIGENCIA INT,
+  INICIO_VIGENCIA DATETIME,
+  FIN_VIGENCIA DATETIME,
+  OBJETO_CONVENIO VARCHAR(500),
+  CLAVE_PAIS CHAR(2),
+  UNIFICADO INT,
+  DOMICILIO_UNIFICADO VARCHAR(200),
+  CIUDAD_POBLACIONU VARCHAR(100),
+  COLONIAU VARCHAR(100),
+  CODIGO_POSTALU VARCHAR(10),
+  ESTADO_PROVINCIAS VARCHAR(100),
+  CODIGO_POSTALS VARCHAR(10),
+  CIUDAD_POBLACIONS VARCHAR(100),
+  COLONIAS VARCHAR(100),
+  CALLES VARCHAR(200),
+  NUM_EXTS VARCHAR(20),
+  NUM_INTS VARCHAR(20),
+  NOM_ENT_FIN_EXT VARCHAR(200),
+  ESTATUS CHAR(1)
+);
+CREATE TABLE IEF_INFORMES LIKE IEF_AVISOS;
+ALTER TABLE IEF_INFORMES CHANGE IDAVISO IDINFORME INT NOT NULL;
+CREATE TABLE IEF_PERSONASAUT (
+  IDAVISO INT NOT NULL,
+  NOMBRE VARCHAR(100),
+  AP_PAT VARCHAR(100),
+  AP_MAT VARCHAR(100),
+  RFC VARCHAR(13),
+  CURP VARCHAR(18),
+  CARGO VARCHAR(200),
+  TIPO CHAR(1),
+  KEY (IDAVISO)
+);
+CREATE TABLE IEF_CARGOSAUT (IDINFORME INT NOT NULL, CARGO VARCHAR(200), TIPO CHAR(1), KEY (IDINFORME));
+CREATE TABLE IEF_REPORTE_ENT_EXT (
+  ANIO INT NOT NULL,
+  CONSECUTIVO INT NOT NULL,
+  ID_ORG_REGULADOR VARCHAR(10),
+  ID_ENTIDAD_EMISORA VARCHAR(10),
+  FOLIO VARCHAR(20) UNIQUE,
+  FECHA_RECEP_SOLIC DATETIME,
+  ENTIDAD_EXTRAN_SOLIC VARCHAR(200),
+  ID_PAIS_ENT_EXTRAN CHAR(2),
+  CARGO_FUNC_ENT_EXT VARCHAR(200),
+  CARGO_FUNC_RECEP VARCHAR(200),
+  NOMBRE_ARCHIVO VARCHAR(200),
+  STATUS VARCHAR(20),
+  IDTIPOPERSONA INT,
+  IDCLIENTE INT,
+  PRIMARY KEY (ANIO, CONSECUTIVO)
+);
+CREATE TABLE IEF_REPORTE_OPERACIONES (
+  ANIO INT NOT NULL,
+  CONSECUTIVO INT NOT NULL,
+  ID_TIPO_OPERACION INT,
+  ID_INSTR_MONETARIO INT,
+  NUM_CTA_CONTRATO VARCHAR(30),
+  MONTO_OPERACIONES DECIMAL(18,2),
+  ID_MONEDA_DIVISA VARCHAR(10),
+  FECHA_HORA_OPERACIONES VARCHAR(14),
+  NUMEROREFERENCIA VARCHAR(50),
+  KEY (ANIO, CONSECUTIVO)
+);
+CREATE TABLE IEF_DATOS_PERSONA (
+  ANIO INT NOT NULL,
+  CONSECUTIVO INT NOT NULL,
+  NOMBRE VARCHAR(100),
+  APE_PATERNO VARCHAR(100),
+  APE_MATERNO VARCHAR(100),
+  FECHA_NAC VARCHAR(20),
+  CURP VARCHAR(18),
+  RFC_PF VARCHAR(13),
+  RAZON_SOC_PM VARCHAR(200),
+  RFC_PM VARCHAR(12),
+  FECHA_CONSTITUCION DATETIME,
+  RAZON_SOC_FI VARCHAR(200),
+  NUM_REFERENCIA_FI VARCHAR(50),
+  RFC_FI VARCHAR(13),
+  PRIMARY KEY (ANIO, CONSECUTIVO)
+);
+CREATE TABLE FTI (
+  IdFTI INT AUTO_INCREMENT PRIMARY KEY,
+  mes_reportado VARCHAR(7), clave_organo_regulador VARCHAR(10), clave_entidad VARCHAR(10),
+  folio_consecutivo VARCHAR(30), folio_previo VARCHAR(30), fecha VARCHAR(8), referencia VARCHAR(100),
+  nombre_corresponsal_envio VARCHAR(200), nombre_entidad_destino_envio VARCHAR(200), bic_aba_envio VARCHAR(50),
+  datos_destinatario_envio VARCHAR(500), operacion_origen_envio VARCHAR(50), operacion_destino_envio VARCHAR(50),
+  instrumento_monetario_origen_envio VARCHAR(10), moneda_origen_envio VARCHAR(10), monto_instrumento_origen_envio VARCHAR(30),
+  mensaje_envio VARCHAR(500), nombre_corresponsal_recepcion VARCHAR(200), nombre_entidad_origen_recepcion VARCHAR(200),
+  bic_aba_recepcion VARCHAR(50), datos_ordenante_recepcion VARCHAR(500), operacion_origen_recepcion VARCHAR(50),
+  operacion_destino_recepcion VARCHAR(50), instrumento_monetario_destino_recepcion VARCHAR(10),
+  moneda_destino_recepcion VARCHAR(10), monto_instrumento_destino_recepcion VARCHAR(30), mensaje_recepcion VARCHAR(500),
+  nombre_corresponsal_vostro VARCHAR(200), nombre_entidad_origen_vostro VARCHAR(200), bic_aba_vostro VARCHAR(50),
+  datos_ordenante_vostro VARCHAR(500), operacion_origen_vostro VARCHAR(50), nombre_entidad_destino_vostro VARCHAR(200),
+  datos_destinatario_vostro VARCHAR(500), operacion_destino_vostro VARCHAR(50), mensaje_vostro VARCHAR(500),
+  nombre_pf VARCHAR(100), apellido_paterno_pf VARCHAR(100), apellido_materno_pf VARCHAR(100), fecha_nacimiento_pf VARCHAR(8),
+  curp_pf VARCHAR(18), rfc_pf VARCHAR(13), pais_nacimiento_pf VARCHAR(2), pais_nacionalidad_pf VARCHAR(2),
+  actividad_economica_pf VARCHAR(10), razon_social_pm VARCHAR(200), fecha_constitucion_pm VARCHAR(8), rfc_pm VARCHAR(12),
+  pais_nacionalidad_pm VARCHAR(2), giro_mercantil_pm VARCHAR(10), apoderado_legal_pm VARCHAR(200),
+  domicilio_nacional_unificado VARCHAR(300), ciudad_poblacion_nacional_unificado VARCHAR(100),
+  codigo_postal_nacional_unificado VARCHAR(10), entidad_federativa_nacional_separado VARCHAR(100),
+  codigo_postal_nacional_separado VARCHAR(10), ciudad_poblacion_nacional_separado VARCHAR(100),
+  delegacion_municipio_nacional_separado VARCHAR(100), colonia_nacional_separado VARCHAR(100),
+  calle_nacional_separado VARCHAR(200), numero_exterior_nacional_separado VARCHAR(20),
+  numero_interior_nacional_separado VARCHAR(20), pais_extranjero VARCHAR(2), domicilio_extranjero_unificado VARCHAR(300),
+  ciudad_poblacion_extranjero_unificado VARCHAR(100), codigo_postal_extranjero_unificado VARCHAR(10),
+  estado_provincia_extranjero_separado VARCHAR(100), codigo_postal_extranjero_separado VARCHAR(10),
+  ciudad_poblacion_extranjero_separado VARCHAR(100), colonia_extranjero_separado VARCHAR(100),
+  calle_extranjero_separado VARCHAR(200), numero_exterior_extranjero_separado VARCHAR(20),
+  numero_interior_extranjero_separado VARCHAR(20), numero_telefono VARCHAR(20), clave_pais_telefono VARCHAR(5),
+  extension_telefono VARCHAR(10), correo_electronico VARCHAR(100), fiel VARCHAR(50),
+  ANIO VARCHAR(4), MES VARCHAR(2), FOLIOGENERAL INT
+);

@@ -1,0 +1,13 @@
+''' <summary>
+''' Audit codes of the report screens: the event and the operation type that the other report
+''' screens pass as numbers (125, 28) when they audit their entry.
+''' </summary>
+Public Class EntSistemas
+    Public Enum EnumSistemas As Long
+        REPORTES_RELEVANTES_y_UNUSUALES = 125
+    End Enum
+End Class
+
+Public Enum CATEnOpPerAud As Long
+    ENT_REPORTES = 28
+End Enum

@@ -1,0 +1,23 @@
+Namespace My
+    ''' <summary>
+    ''' Start of the program: the splash, the login, then the main form.
+    ''' </summary>
+    Partial Friend Class MyApplication
+        Protected Overrides Sub OnCreateSplashScreen()
+            Me.SplashScreen = New logo
+        End Sub
+
+        Protected Overrides Function OnStartup(ByVal e As Microsoft.VisualBasic.ApplicationServices.StartupEventArgs) As Boolean
+            ' The splash is shown for its minimum time and taken away before the login.
+            System.Threading.Thread.Sleep(Me.MinimumSplashScreenDisplayTime)
+            Me.HideSplashScreen()
+            Dim acceso As New Login
+            e.Cancel = acceso.ShowDialog() <> DialogResult.OK
+            Return MyBase.OnStartup(e)
+        End Function
+
+        Protected Overrides Sub OnCreateMainForm()
+            Me.MainForm = New FrmPrincipal
+        End Sub
+    End Class
+End Namespace
