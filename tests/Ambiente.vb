@@ -1,0 +1,113 @@
+Imports System.Collections.Concurrent
+Imports System.Data.SqlClient
+Imports System.Threading
+
+''' <summary>
+''' What the tests share: the program's connection settings pointed at the SQL Server replacement,
+''' one UI thread for every screen, message boxes answered and recorded, direct SQL for checks.
+''' </summary>
+Public Module Ambiente
+    Public ReadOnly Servidor As String = "127.0.0.1," & If(Environment.GetEnvironmentVariable("SQLSERVER_PORT"), "1433")
+    Public Const BaseDatos As String = "CLIENTE"
+    Public Const Usuario As String = "sa"
+    Public Const Password As String = "clave"
+
+    ''' <summary>Texts of the message boxes shown since the last Limpia, in order.</summary>
+    Public ReadOnly Mensajes As New List(Of String)
+    ''' <summary>The answer given to the next message boxes.</summary>
+    Public Respuesta As DialogResult = DialogResult.OK
+
+    Private ReadOnly cola As New BlockingCollection(Of Action)
+    Private hilo As Thread
+
+    ''' <summary>Runs the action on the UI thread, with the session of the seeded administrator.</summary>
+    Public Sub EnUI(ByVal accion As Action)
+        Dim fallo As Exception = Nothing
+        Dim hecho As New ManualResetEventSlim
+        Inicia()
+        cola.Add(Sub()
+                     Try
+                         accion()
+                     Catch ex As Exception
+                         fallo = ex
+                     Finally
+                         hecho.Set()
+                     End Try
+                 End Sub)
+        hecho.Wait()
+        If fallo IsNot Nothing Then Throw New Exception(fallo.Message, fallo)
+    End Sub
+
+    Public Sub Limpia()
+        SyncLock Mensajes
+            Mensajes.Clear()
+        End SyncLock
+        Respuesta = DialogResult.OK
+    End Sub
+
+    Private Sub Inicia()
+        SyncLock cola
+            If hilo IsNot Nothing Then Return
+            SaveSetting("ZenleRioAgro", "Conexion", "TipoServidorMD", "SQL Server")
+            SaveSetting("ZenleRioAgro", "Conexion", "Servidor", Servidor)
+            SaveSetting("ZenleRioAgro", "Conexion", "BaseDatos", BaseDatos)
+            SaveSetting("ZenleRioAgro", "Conexion", "Usuario", Usuario)
+            SaveSetting("ZenleRioAgro", "Conexion", "Password", CLIENTE.Encripta(Password))
+            hilo = New Thread(AddressOf Bucle)
+            hilo.SetApartmentState(ApartmentState.STA)
+            hilo.IsBackground = True
+            hilo.Start()
+        End SyncLock
+    End Sub
+
+    Private Sub Bucle()
+        Dim reloj As New System.Windows.Forms.Timer With {.Interval = 100}
+        AddHandler reloj.Tick, AddressOf CierraMensajes
+        reloj.Start()
+        cola.Add(AddressOf Entra)
+        For Each accion In cola.GetConsumingEnumerable()
+            accion()
+            Application.DoEvents()
+        Next
+    End Sub
+
+    ''' <summary>Logs in as the seeded administrator through the program's own Login.</summary>
+    Private Sub Entra()
+        Dim acceso As New CLIENTE.Login
+        acceso.Show()
+        acceso.txtUsuario.Text = "admin"
+        acceso.btnAceptar.PerformClick()
+        acceso.Close()
+    End Sub
+
+    Private Sub CierraMensajes(ByVal sender As Object, ByVal e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If f.GetType.Name = "MessageBoxForm" Then
+                Dim texto = f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)
+                SyncLock Mensajes
+                    Mensajes.Add(CStr(texto))
+                End SyncLock
+                f.DialogResult = Respuesta
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Rows of a query run directly against the test database.</summary>
+    Public Function Consulta(ByVal sql As String, ByVal ParamArray valores() As Object) As DataTable
+        Using cn As New SqlConnection("data source=" & Servidor & ";initial catalog=" & BaseDatos & ";user id=" & Usuario & ";password=" & Password)
+            Dim cmd As New SqlCommand(sql, cn)
+            For i As Integer = 0 To valores.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, valores(i))
+            Next
+            Dim dt As New DataTable
+            cn.Open()
+            dt.Load(cmd.ExecuteReader())
+            Return dt
+        End Using
+    End Function
+
+    ''' <summary>Raises a ToolBar's ButtonClick for one of its buttons, as a click does.</summary>
+    Public Sub Pulsa(ByVal barra As ToolBar, ByVal boton As ToolBarButton)
+        GetType(ToolBar).GetMethod("OnButtonClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(barra, {New ToolBarButtonClickEventArgs(boton)})
+    End Sub
+End Module
