@@ -52,6 +52,8 @@ Partial Class ActTipoCambio
         Me.BtnLimpiar = New System.Windows.Forms.Button()
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
         Me.GridMaster = New C1.Win.C1TrueDBGrid.C1TrueDBGrid()
+        Me.grdTiposCambio = New AxMSFlexGridLib.AxMSFlexGrid()
+        Me.dtpFecha = New AxMSComCtl2.AxDTPicker()
         Me.pnlBotones.SuspendLayout()
         Me.GroupBox1.SuspendLayout()
         CType(Me.GridMaster, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -293,6 +295,16 @@ Partial Class ActTipoCambio
         Me.GridMaster.Text = "C1TrueDBGrid1"
         Me.GridMaster.PropBag = resources.GetString("GridMaster.PropBag")
         '
+        'grdTiposCambio
+        '
+        Me.grdTiposCambio.Name = "grdTiposCambio"
+        Me.grdTiposCambio.Visible = False
+        '
+        'dtpFecha
+        '
+        Me.dtpFecha.Name = "dtpFecha"
+        Me.dtpFecha.Visible = False
+        '
         'ActTipoCambio
         '
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
@@ -306,6 +318,8 @@ Partial Class ActTipoCambio
         Me.Controls.Add(Me.Btnbaja)
         Me.Controls.Add(Me.BtnLimpiar)
         Me.Controls.Add(Me.pnlBotones)
+        Me.Controls.Add(Me.grdTiposCambio)
+        Me.Controls.Add(Me.dtpFecha)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.MaximizeBox = False
         Me.MinimizeBox = False

@@ -74,6 +74,10 @@ Partial Class CatPais
         Me.btnCancelar = New System.Windows.Forms.Button
         Me.btnAliasPais = New System.Windows.Forms.Button
         Me.GroupBox2 = New System.Windows.Forms.GroupBox
+        Me.grdPaises = New AxMSFlexGridLib.AxMSFlexGrid
+        Me.grsClasPais = New AxMSFlexGridLib.AxMSFlexGrid
+        Me.GroupBox1.SuspendLayout()
+        Me.GroupBox2.SuspendLayout()
         Me.pnlBotones.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -176,6 +180,7 @@ Partial Class CatPais
         'GroupBox1
         '
         Me.GroupBox1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.GroupBox1.Controls.Add(Me.grdPaises)
         Me.GroupBox1.Location = New System.Drawing.Point(16, 304)
         Me.GroupBox1.Name = "GroupBox1"
         Me.GroupBox1.Size = New System.Drawing.Size(536, 200)
@@ -302,11 +307,26 @@ Partial Class CatPais
         'GroupBox2
         '
         Me.GroupBox2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.GroupBox2.Controls.Add(Me.grsClasPais)
         Me.GroupBox2.Location = New System.Drawing.Point(112, 208)
         Me.GroupBox2.Name = "GroupBox2"
         Me.GroupBox2.Size = New System.Drawing.Size(280, 96)
         Me.GroupBox2.TabIndex = 84
         Me.GroupBox2.TabStop = False
+        '
+        'grdPaises
+        '
+        Me.grdPaises.Location = New System.Drawing.Point(8, 16)
+        Me.grdPaises.Name = "grdPaises"
+        Me.grdPaises.Size = New System.Drawing.Size(520, 176)
+        Me.grdPaises.TabIndex = 0
+        '
+        'grsClasPais
+        '
+        Me.grsClasPais.Location = New System.Drawing.Point(8, 16)
+        Me.grsClasPais.Name = "grsClasPais"
+        Me.grsClasPais.Size = New System.Drawing.Size(264, 72)
+        Me.grsClasPais.TabIndex = 0
         '
         'CatPais
         '
@@ -334,6 +354,8 @@ Partial Class CatPais
         Me.Name = "CatPais"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "CatPais"
+        Me.GroupBox1.ResumeLayout(False)
+        Me.GroupBox2.ResumeLayout(False)
         Me.pnlBotones.ResumeLayout(False)
         Me.ResumeLayout(False)
         Me.PerformLayout()

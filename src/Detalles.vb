@@ -4,7 +4,8 @@ Public Class Detalles
     Dim clCmp, clCmp1, clCmpCombo, clCmpGrid As New clsComplejo
     Dim clsVAr As New clsVaribles
     Public fecha24 As String
-    Public IdTipoAlarma As String
+    ' Unusual (2) unless the caller says otherwise (the review screens of unusual alarms set none).
+    Public IdTipoAlarma As String = "2"
     Private i As Integer
     Private statusT As String
     Dim CadSQL As String

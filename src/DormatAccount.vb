@@ -224,8 +224,16 @@ Public Class DormatAccount
         End Try
 
     End Function
-    Private Sub DataGrid1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs)
-
+    Private Sub DataGrid1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGrid1.DoubleClick
+        Try
+            _IdProducto = DataGrid1.Columns("Id_Producto").Text
+            _NoCuenta = DataGrid1.Columns("Cuenta").Text
+            _IdTransaccion = DataGrid1.Columns("IdTransaccion").Text
+            Dim detalle As New DetalleDormantAccount
+            detalle.ShowDialog()
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "ZENLERIO - DormatAccount - DataGrid1_DoubleClick", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
     End Sub
     Private Sub OcultaColums()
         Try

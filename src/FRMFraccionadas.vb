@@ -307,6 +307,15 @@ Public Class FRMFraccionadas
         End Try
 
     End Sub
+    ' A double-click on a cell opens the detail of that fractioned alarm.
+    Private Sub dgvFraccionada_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvFraccionada.CellDoubleClick
+        If e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Exit Sub
+        strProdFraccionada = cboProducto.Text.Replace(" ", "")
+        lngIDFraccionada = CLng(dgvFraccionada.Item("IDTRANSACCION", e.RowIndex).Value)
+        Dim frm As New FrmFraccionadaDET
+        frm.ShowDialog()
+    End Sub
+
     Private Function llenarDetalle() As Boolean
         Dim clsCmp As New clsComplejo
         Dim ds As DataSet
@@ -387,7 +396,7 @@ Public Class FRMFraccionadas
             clsVaribles.Id_Transaccion = dgvFraccionada.Item("IDTRANSACCION", Row).Value.ToString()
             clsVaribles.Id_Producto = cboProducto.SelectedValue
             clsVaribles.Id_SubProducto = dgvFraccionada.Item("IDSUBPRODUCTO", Row).Value.ToString()
-            clsVaribles.Id_Patron = 3
+            clsVaribles.Id_Patron = 104
             clsVaribles.Id_EstatusTransaccion = dgvFraccionada.Item("idestatusalarma", Row).Value.ToString()
 
             Dim cls As New Detalles

@@ -5,7 +5,7 @@ Partial Public Class FrmAvisos
 
 #Region "LOAD"
 
-    Private Sub FrmAvisos_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FrmAvisos_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dim chkc As New DataGridViewCheckBoxColumn
 
@@ -24,7 +24,7 @@ Partial Public Class FrmAvisos
         DgvAvisos.Columns.Insert(23, chkc)
 
         chkc.HeaderText = "ENVIADO"
-        chkc.Name = "enviado"
+        chkc.Name = "ENVIADO"
         DgvAvisos.Refresh()
 
         ' Only ORGANISMO, INSTITUCION, FECHA FIRMA, OBJETO DEL CONVENIO and ENTIDAD FINANCIERA

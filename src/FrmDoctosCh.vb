@@ -263,6 +263,7 @@ Public Class FrmDoctosCh
                     intCambiaTipoDoc = 0
                 End If
                 lsstrSQL += intCambiaTipoDoc & ","
+                lsstrSQL += " CONVERT(DATETIME,'" & myConsulta.ObtenFecha(DTPfecha_vigencia.Value, "yyyymmdd") & "',112),"
 
                 intCambiaTipoDoc = 0
                 If LSTDoctos.GetItemChecked(LSTDoctos.SelectedIndex) Then

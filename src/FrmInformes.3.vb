@@ -24,7 +24,7 @@ Partial Public Class FrmInformes
         DgvInformes.Columns.Insert(23, chk)
 
         chk.HeaderText = "ENVIADO"
-        chk.Name = "enviado"
+        chk.Name = "ENVIADO"
         DgvInformes.Refresh()
 
         ' These indexes follow the column order of the SELECT in CargaGridA. Only ORGANISMO,

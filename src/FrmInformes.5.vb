@@ -49,11 +49,11 @@ Partial Public Class FrmInformes
                 End If
                 TxtObjeto.Text = IIf(IsDBNull(Datos.Tables(0).Rows(0).Item("OBJETO_CONVENIO")) = True, "", Datos.Tables(0).Rows(0).Item("OBJETO_CONVENIO"))
                 TxtNombreEFE.Text = IIf(IsDBNull(Datos.Tables(0).Rows(0).Item("NOM_ENT_FIN_EXT")) = True, "", Datos.Tables(0).Rows(0).Item("NOM_ENT_FIN_EXT"))
-                ' 1 selects the unified address and 2 the separate one. A null becomes -1, so
+                ' 1 selects the unified address and 0 the separate one. A null becomes -1, so
                 ' neither is checked and both address groups are hidden.
                 If IIf(IsDBNull(Datos.Tables(0).Rows(0).Item("UNIFICADO")) = True, -1, Datos.Tables(0).Rows(0).Item("UNIFICADO")) = 1 Then
                     RDBUnificado.Checked = True
-                ElseIf IIf(IsDBNull(Datos.Tables(0).Rows(0).Item("UNIFICADO")) = True, -1, Datos.Tables(0).Rows(0).Item("UNIFICADO")) = 2 Then
+                ElseIf IIf(IsDBNull(Datos.Tables(0).Rows(0).Item("UNIFICADO")) = True, -1, Datos.Tables(0).Rows(0).Item("UNIFICADO")) = 0 Then
                     RDBSeparado.Checked = True
                 Else
                     RDBUnificado.Checked = False

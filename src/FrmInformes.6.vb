@@ -45,11 +45,11 @@ Partial Public Class FrmInformes
                 End If
                 TxtObjeto.Text = IIf(IsDBNull(DsDatosGen.Tables(0).Rows(0).Item("OBJETO_CONVENIO")), "", DsDatosGen.Tables(0).Rows(0).Item("OBJETO_CONVENIO"))
                 TxtNombreEFE.Text = IIf(IsDBNull(DsDatosGen.Tables(0).Rows(0).Item("NOM_ENT_FIN_EXT")), "", DsDatosGen.Tables(0).Rows(0).Item("NOM_ENT_FIN_EXT"))
-                ' UNIFICADO 1 selects the unified address and 2 the separated one. A null becomes
+                ' UNIFICADO 1 selects the unified address and 0 the separated one. A null becomes
                 ' -1, so neither radio is checked and both address groups are hidden.
                 If IIf(IsDBNull(DsDatosGen.Tables(0).Rows(0).Item("UNIFICADO")), -1, DsDatosGen.Tables(0).Rows(0).Item("UNIFICADO")) = 1 Then
                     RDBUnificado.Checked = True
-                ElseIf IIf(IsDBNull(DsDatosGen.Tables(0).Rows(0).Item("UNIFICADO")), -1, DsDatosGen.Tables(0).Rows(0).Item("UNIFICADO")) = 2 Then
+                ElseIf IIf(IsDBNull(DsDatosGen.Tables(0).Rows(0).Item("UNIFICADO")), -1, DsDatosGen.Tables(0).Rows(0).Item("UNIFICADO")) = 0 Then
                     RDBSeparado.Checked = True
                 Else
                     RDBUnificado.Checked = False

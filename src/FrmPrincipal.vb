@@ -5,6 +5,12 @@
 Public Class FrmPrincipal
 
     Private Sub FrmPrincipal_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' The options the profile has on (Permiso keeps one PERFILPERMISO row per check box, IdPermiso = its Tag).
+        Dim permisos As New DataTable
+        Dim consulta As New SqlClient.SqlDataAdapter("SELECT IdPermiso FROM PERFILPERMISO WHERE Activo = 1 AND IdPerfil = @perfil", strConnection)
+        consulta.SelectCommand.Parameters.AddWithValue("@perfil", clsVaribles.liPerfilB)
+        consulta.Fill(permisos)
+        mnuPrincipal.Tag = permisos
         Dim grupo As ToolStripMenuItem = Menu("Reportes")
         Opcion(grupo, "Inusuales Crédito", 1, Function() New InusualesCredito)
         Opcion(grupo, "Inusuales Depósitos y Retiros", 1, Function() New ReporteOperComer)
@@ -31,12 +37,19 @@ Public Class FrmPrincipal
         Opcion(grupo, "Acumulado Mensual", 121, Function() New frmAcumuladoCliente)
         Opcion(grupo, "CNBV", 9, Function() New ReporteCNBV)
         Opcion(grupo, "SITI", 9, Function() New ReporteSITI)
+        Opcion(grupo, "Transferencia Internacional de Fondos", 114, Function() New frmTInternacional)
         Opcion(grupo, "Dólares en Efectivo", 115, Function() New frmDolaresEfectivo)
+        Opcion(grupo, "Cheques de Caja", 118, Function() New frmChequeCaja)
         Opcion(grupo, "Reportes Anónimos", 122, Function() New FrmRepAnonimo)
         Opcion(grupo, "Avisos", 157, Function() New FrmAvisos)
+        Opcion(grupo, "Informes", 157, Function() New FrmInformes)
+        Opcion(grupo, "Intercambio de información", 159, Function() New FrmRepInterExt)
         Opcion(grupo, "Transferencia de Información", 0, Function() New frmTransferenciaInfo)
         Opcion(grupo, "Acuerdos de Transferencia de Información", 0, Function() New frmAcuerdoTransfeInfo)
         Opcion(grupo, "Reporte 6", 0, Function() New frmRep6)
+        Opcion(grupo, "Reporte Estadístico", 0, Function() New FrmRepEstadistico)
+        Opcion(grupo, "Esquemas Detectados", 0, Function() New EsquemasDetectados)
+        Opcion(grupo, "Gráfica Monto", 0, Function() New Monto)
 
         grupo = Menu("Actualizadores")
         Opcion(grupo, "Tipo de Cambio", 25, Function() New ActTipoCambio)
@@ -46,7 +59,17 @@ Public Class FrmPrincipal
 
         grupo = Menu("Catálogos")
         Opcion(grupo, "Catalogos", 33, Function() New frmCatalogos)
-        Opcion(grupo, "Mantenimiento", 80, Function() New frmCatalogosBinarios)
+        Opcion(grupo, "Mantenimiento", 80, Function() New frmCatalogosBinarios With {.Text = "Catálogos"})
+        Opcion(grupo, "Oficiales", 34, Function() New frmCatalogosBinarios With {.Text = "Oficiales"})
+        Opcion(grupo, "Tipo Operación", 36, Function() New frmCatalogosBinarios With {.Text = "Tipo Operación"})
+        Opcion(grupo, "Instrumento Monetario", 37, Function() New frmCatalogosBinarios With {.Text = "Instrumento Monetario"})
+        Opcion(grupo, "Organismos Internacionales", 38, Function() New frmCatalogosBinarios With {.Text = "Organismo Internacional"})
+        Opcion(grupo, "Actividad Económica", 41, Function() New frmCatalogosBinarios With {.Text = "Actividad Económica"})
+        Opcion(grupo, "Institución Financiera", 42, Function() New frmCatalogosBinarios With {.Text = "Institución Financiera"})
+        Opcion(grupo, "Productos", 45, Function() New frmCatalogosBinarios With {.Text = "Productos"})
+        Opcion(grupo, "SubProductos", 46, Function() New frmCatalogosBinarios With {.Text = "SubProductos"})
+        Opcion(grupo, "Moneda", 47, Function() New frmCatalogosBinarios With {.Text = "Moneda"})
+        Opcion(grupo, "Institucionales", 48, Function() New frmCatalogosBinarios With {.Text = "Institucionales"})
         Opcion(grupo, "Configuración", 44, Function() New frmConfiguracion)
         Opcion(grupo, "País", 35, Function() New FrmMasterCatalogo)
         Opcion(grupo, "Clasificación de Países", 0, Function() New CatPais)
@@ -124,11 +147,12 @@ Public Class FrmPrincipal
 
     ''' <summary>
     ''' One menu option; its Tag keeps the number of the option in the Permiso screen (0 when
-    ''' the screen has none).
+    ''' the screen has none). An option the profile lacks is unavailable.
     ''' </summary>
     Private Sub Opcion(ByVal grupo As ToolStripMenuItem, ByVal texto As String, ByVal permiso As Integer, ByVal forma As Func(Of Form))
         Dim item As New ToolStripMenuItem(texto)
         item.Tag = permiso
+        item.Enabled = permiso = 0 OrElse CType(mnuPrincipal.Tag, DataTable).Select("IdPermiso = " & permiso).Length > 0
         AddHandler item.Click, Sub() forma().Show()
         grupo.DropDownItems.Add(item)
     End Sub

@@ -71,7 +71,7 @@ Partial Public Class FrmRepInterExt
 
         ' ********* Se obtine la ruta raiz de la ruta del archivo ***********
 
-        NumCaracPath = SaveFD.FileName.Trim.Length - InStr(StrReverse(SaveFD.FileName.Trim), "\", CompareMethod.Text)
+        NumCaracPath = SaveFD.FileName.Trim.Length - InStr(StrReverse(SaveFD.FileName.Trim), IO.Path.DirectorySeparatorChar, CompareMethod.Text)
         ' Only the folder of the chosen path is kept. For example, "C:\Rep\x.fii" has the reversed
         ' "\" at position 5, so the length is 12 - 5 = 7 and the result is "C:\Rep\". AddData
         ' writes under the generated name in Cadena, so any name typed in the dialog is dropped.
@@ -101,9 +101,9 @@ Partial Public Class FrmRepInterExt
         If CboTipoPersona.Text = "PERSONA FISICA" Then
             ' These cells are read from the current row of DGVOperaciones, which must exist when
             ' PERSONA FISICA is chosen.
-            NombrePF = IIf(IsDBNull(DGVOperaciones.Rows(DGVOperaciones.CurrentRow.Index).Cells("NOMBRE").Value), "", DGVOperaciones.Rows(DGVOperaciones.CurrentRow.Index).Cells("NOMBRE").Value) ' NombrePF
-            ApePaternoPF = IIf(IsDBNull(DGVOperaciones.Rows(DGVOperaciones.CurrentRow.Index).Cells("APELLIDOPATERNO").Value), "", DGVOperaciones.Rows(DGVOperaciones.CurrentRow.Index).Cells("APELLIDOPATERNO").Value) ' ApePaternoPF
-            ApeMaternoPF = IIf(IsDBNull(DGVOperaciones.Rows(DGVOperaciones.CurrentRow.Index).Cells("APELLIDOMATERNO").Value), "", DGVOperaciones.Rows(DGVOperaciones.CurrentRow.Index).Cells("APELLIDOMATERNO").Value) ' ApeMaternoPF
+            NombrePF = IIf(IsDBNull(DGVOperaciones.Rows(DGVOperaciones.CurrentRow.Index).Cells("NOMBREORAZONS").Value), "", DGVOperaciones.Rows(DGVOperaciones.CurrentRow.Index).Cells("NOMBREORAZONS").Value) ' NombrePF
+            ApePaternoPF = IIf(IsDBNull(DGVOperaciones.Rows(DGVOperaciones.CurrentRow.Index).Cells("APATERNO").Value), "", DGVOperaciones.Rows(DGVOperaciones.CurrentRow.Index).Cells("APATERNO").Value) ' ApePaternoPF
+            ApeMaternoPF = IIf(IsDBNull(DGVOperaciones.Rows(DGVOperaciones.CurrentRow.Index).Cells("AMATERNO").Value), "", DGVOperaciones.Rows(DGVOperaciones.CurrentRow.Index).Cells("AMATERNO").Value) ' ApeMaternoPF
             CurpPF = IIf(IsDBNull(DGVOperaciones.Rows(DGVOperaciones.CurrentRow.Index).Cells("CURP").Value), "", DGVOperaciones.Rows(DGVOperaciones.CurrentRow.Index).Cells("CURP").Value) ' CurpPF
             RFCPF = IIf(IsDBNull(DGVOperaciones.Rows(DGVOperaciones.CurrentRow.Index).Cells("RFC").Value), "", DGVOperaciones.Rows(DGVOperaciones.CurrentRow.Index).Cells("RFC").Value) ' RFCPF
         End If
@@ -325,9 +325,9 @@ Partial Public Class FrmRepInterExt
             ' A null date becomes the string "01/01/1900", which is converted to Date under the
             ' current culture.
             Dim FecHora As Date = IIf(IsDBNull(DGVOperaciones.Rows.Item(X).Cells("FECHA").Value), "01/01/1900", DGVOperaciones.Rows.Item(X).Cells("FECHA").Value)
-            ' hh is the 12-hour clock, so 5 March 2024 at 15:30:45 gives 20240305033045. The
+            ' HH is the 24-hour clock, so 5 March 2024 at 15:30:45 gives 20240305153045. The
             ' 14-digit number fits in a Double and is written back out with all its digits.
-            FechaHoraOper = CDbl(FecHora.ToString("yyyyMMddhhmmss"))
+            FechaHoraOper = CDbl(FecHora.ToString("yyyyMMddHHmmss"))
 
             wr.WriteStartElement(ET_DatosOperOrigSolic)
             wr.WriteString(DatosOperOrigSolic)

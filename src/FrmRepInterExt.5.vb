@@ -37,9 +37,9 @@ Partial Public Class FrmRepInterExt
 
             Cliente.sbModifica2(Sql)
             If CboTipoPersona.Text = "PERSONA FISICA" Then
-                NombrePF = IIf(IsDBNull(DGVOperaciones.Rows(DGVOperaciones.CurrentRow.Index).Cells.Item("NOMBRE").Value), "", DGVOperaciones.Rows(DGVOperaciones.CurrentRow.Index).Cells.Item("NOMBRE").Value)
-                ApePaternoPF = IIf(IsDBNull(DGVOperaciones.Rows(DGVOperaciones.CurrentRow.Index).Cells.Item("APELLIDOPATERNO").Value), "", DGVOperaciones.Rows(DGVOperaciones.CurrentRow.Index).Cells.Item("APELLIDOPATERNO").Value)
-                ApeMaternoPF = IIf(IsDBNull(DGVOperaciones.Rows(DGVOperaciones.CurrentRow.Index).Cells.Item("APELLIDOMATERNO").Value), "", DGVOperaciones.Rows(DGVOperaciones.CurrentRow.Index).Cells.Item("APELLIDOMATERNO").Value)
+                NombrePF = IIf(IsDBNull(DGVOperaciones.Rows(DGVOperaciones.CurrentRow.Index).Cells.Item("NOMBREORAZONS").Value), "", DGVOperaciones.Rows(DGVOperaciones.CurrentRow.Index).Cells.Item("NOMBREORAZONS").Value)
+                ApePaternoPF = IIf(IsDBNull(DGVOperaciones.Rows(DGVOperaciones.CurrentRow.Index).Cells.Item("APATERNO").Value), "", DGVOperaciones.Rows(DGVOperaciones.CurrentRow.Index).Cells.Item("APATERNO").Value)
+                ApeMaternoPF = IIf(IsDBNull(DGVOperaciones.Rows(DGVOperaciones.CurrentRow.Index).Cells.Item("AMATERNO").Value), "", DGVOperaciones.Rows(DGVOperaciones.CurrentRow.Index).Cells.Item("AMATERNO").Value)
                 CurpPF = IIf(IsDBNull(DGVOperaciones.Rows(DGVOperaciones.CurrentRow.Index).Cells.Item("CURP").Value), "", DGVOperaciones.Rows(DGVOperaciones.CurrentRow.Index).Cells.Item("CURP").Value)
                 RFCPF = IIf(IsDBNull(DGVOperaciones.Rows(DGVOperaciones.CurrentRow.Index).Cells.Item("RFC").Value), "", DGVOperaciones.Rows(DGVOperaciones.CurrentRow.Index).Cells.Item("RFC").Value)
                 Sql = "UPDATE IEF_DATOS_PERSONA SET NOMBRE='" & Replace(NombrePF, "'", "''") &
@@ -77,7 +77,7 @@ Partial Public Class FrmRepInterExt
                 CveMonDivisa = RegresaDato("CAT_MONEDA", "IDMONEDA", "ALIASID", CveMoneda)
                 Dim FechaOper As Date = IIf(IsDBNull(DGVOperaciones.Rows(Id).Cells.Item("FECHA").Value), "01/01/1900", DGVOperaciones.Rows(Id).Cells.Item("FECHA").Value)
                 NumeroReferencia = IIf(IsDBNull(DGVOperaciones.Rows(Id).Cells.Item("NUMEROREFERENCIA").Value), "", DGVOperaciones.Rows(Id).Cells.Item("NUMEROREFERENCIA").Value)
-                FechaHoraOper = CDbl(FechaOper.ToString("yyyyMMddhhmmss"))
+                FechaHoraOper = CDbl(FechaOper.ToString("yyyyMMddHHmmss"))
                 Sql = "INSERT INTO IEF_REPORTE_OPERACIONES (ANIO,CONSECUTIVO,ID_TIPO_OPERACION,ID_INSTR_MONETARIO,NUM_CTA_CONTRATO,MONTO_OPERACIONES,ID_MONEDA_DIVISA,FECHA_HORA_OPERACIONES,NUMEROREFERENCIA) VALUES (" & Anio & "," & Consecutivo & "," & CveTipOperxEntidad & "," & CveInstruMoneOper & ",'" & Replace(CtaContrOper, "'", "''") & "','" & Replace(MontoOper, "'", "''") & "','" & CveMonDivisa & "','" & FechaHoraOper & "','" & Replace(NumeroReferencia, "'", "''") & "')"
                 Cliente.sbModifica2(Sql)
             Next
@@ -117,11 +117,11 @@ Partial Public Class FrmRepInterExt
         Try
             strComando = "SELECT IDCLIENTE,NIC, NOMBREORAZONS FROM CLIENTE "
             If CboTipoPersona.Text = "PERSONA FISICA" Then
-                strComando = strComando & "WHERE IDTIPOPERSONA = 2"
+                strComando = strComando & "WHERE IDTIPOPERSONA = 1"
                 AgregaColumnasOperaciones("PERSONA FISICA")
             End If
             If CboTipoPersona.Text = "PERSONA MORAL" Then
-                strComando = strComando & "WHERE IDTIPOPERSONA = 1"
+                strComando = strComando & "WHERE IDTIPOPERSONA = 2"
                 AgregaColumnasOperaciones("PERSONA MORAL")
             End If
             If CboTipoPersona.Text = "FIDEICOMISO" Then

@@ -51,6 +51,72 @@ Partial Public Class FrmRepInterExt
 
 
 
+    Private Sub AgregaRenglonPF(ByVal PNombre As String, ByVal Appat As String, ByVal Apmat As String, ByVal tcurp As String,
+                                ByVal PRFC As String, ByVal TipoOperacion As String, ByVal InstrMetar As String, ByVal NumCta As String,
+                                ByVal Monto As Double, ByVal Moneda As String, ByVal Fecha As String)
+        Dim renglon_nuevo As New DataGridViewRow
+        Try
+            renglon_nuevo.CreateCells(DGVDatosReporte, PNombre, Appat, Apmat, tcurp, PRFC, TipoOperacion, InstrMetar, NumCta, Monto, Moneda, Fecha)
+            DGVDatosReporte.Rows.Insert(DGVDatosReporte.Rows.Count, renglon_nuevo)
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+    End Sub
+
+    Private Sub AgregaRenglonPM(ByVal PRazonSoc As String, ByVal FechaActa As String, ByVal PRFC As String, ByVal TipoOperacion As String,
+                                ByVal InstrMetar As String, ByVal NumCta As String, ByVal Monto As Double, ByVal Moneda As String,
+                                ByVal Fecha As String, ByVal NumReferencia As String)
+        Dim renglon_nuevo As New DataGridViewRow
+        Try
+            renglon_nuevo.CreateCells(DGVDatosReporte, PRazonSoc, FechaActa, PRFC, TipoOperacion, InstrMetar, NumCta, Monto, Moneda, Fecha, NumReferencia)
+            DGVDatosReporte.Rows.Insert(DGVDatosReporte.Rows.Count, renglon_nuevo)
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Sets DGVDatosReporte's columns for the person type, in the cell order of AgregaRenglonPF, AgregaRenglonPM
+    ''' and AgregaRenglonFI; FECHA and MONEDA are the names the code hides.
+    ''' </summary>
+    Private Sub AgregaColumnasOperaciones(ByVal TipoPersona As String)
+        Dim columnas() As String
+        Select Case TipoPersona
+            Case "PERSONA FISICA"
+                columnas = {"NOMBRE", "APELLIDO PATERNO", "APELLIDO MATERNO", "CURP", "RFC", "TIPO OPERACION", "INSTRUMENTO MONETARIO", "CUENTA", "MONTO", "MONEDA", "FECHA"}
+            Case "PERSONA MORAL"
+                columnas = {"RAZON SOCIAL", "FECHA CONSTITUCION", "RFC", "TIPO OPERACION", "INSTRUMENTO MONETARIO", "CUENTA", "MONTO", "MONEDA", "FECHA", "NUMERO REFERENCIA"}
+            Case Else
+                columnas = {"RAZON SOCIAL", "NUMERO FIDEICOMISO", "RFC", "TIPO OPERACION", "INSTRUMENTO MONETARIO", "CUENTA", "MONTO", "MONEDA", "FECHA", "NUMERO REFERENCIA"}
+        End Select
+        DGVDatosReporte.Rows.Clear()
+        DGVDatosReporte.Columns.Clear()
+        For Each nombre In columnas
+            DGVDatosReporte.Columns.Add(nombre, nombre)
+        Next
+        DGVDatosReporte.Columns("FECHA").Visible = False
+        DGVDatosReporte.Columns("MONEDA").Visible = False
+    End Sub
+
+    ''' <summary>
+    ''' A double click on an operation adds it to the operations to report (DGVDatosReporte), in the layout
+    ''' of the person type.
+    ''' </summary>
+    Private Sub DGVOperaciones_CellDoubleClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DGVOperaciones.CellDoubleClick
+        If e.RowIndex < 0 Then Exit Sub
+        Dim r As DataGridViewRow = DGVOperaciones.Rows(e.RowIndex)
+        Dim v = Function(columna As String) If(IsDBNull(r.Cells(columna).Value), "", CStr(r.Cells(columna).Value))
+        Dim Monto As Double = Val(v("MONTO"))
+        If DGVDatosReporte.Columns.Count = 0 Then AgregaColumnasOperaciones(CboTipoPersona.Text)
+        If CboTipoPersona.Text = "PERSONA FISICA" Then
+            AgregaRenglonPF(v("NOMBREORAZONS"), v("APATERNO"), v("AMATERNO"), v("CURP"), v("RFC"), v("IDTIPOOPERACION"), v("IDINSTRUMENTOMONETARIO"), v("CUENTA"), Monto, v("IDMONEDA"), v("FECHA"))
+        ElseIf CboTipoPersona.Text = "PERSONA MORAL" Then
+            AgregaRenglonPM(v("NOMBREORAZONS1"), v("FECHAACTA"), v("RFC"), v("IDTIPOOPERACION"), v("IDINSTRUMENTOMONETARIO"), v("CUENTA"), Monto, v("IDMONEDA"), v("FECHA"), v("NUMEROREFERENCIA"))
+        ElseIf CboTipoPersona.Text = "FIDEICOMISO" Then
+            AgregaRenglonFI(v("NOMBREORAZONS1"), v("NUMEROREFERENCIA"), v("RFC"), v("IDTIPOOPERACION"), v("IDINSTRUMENTOMONETARIO"), v("CUENTA"), CStr(Monto), v("IDMONEDA"), v("FECHA"), v("NUMEROREFERENCIA"))
+        End If
+    End Sub
+
     Private Sub DGVOperaciones_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGVOperaciones.CellContentClick
 
     End Sub

@@ -349,7 +349,7 @@ Partial Class FrmRepInterExt
         '
         Me.CboTipoPersona.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.CboTipoPersona.FormattingEnabled = True
-        Me.CboTipoPersona.Items.AddRange(New Object() {"PERSONA MORAL", "FIDEICOMISO"})
+        Me.CboTipoPersona.Items.AddRange(New Object() {"PERSONA FISICA", "PERSONA MORAL", "FIDEICOMISO"})
         Me.CboTipoPersona.Location = New System.Drawing.Point(112, 165)
         Me.CboTipoPersona.Name = "CboTipoPersona"
         Me.CboTipoPersona.Size = New System.Drawing.Size(169, 21)

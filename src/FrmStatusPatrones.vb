@@ -27,6 +27,7 @@ Public Class FrmStatusPatrones
             tcTabla = "ReporteInusualHistoricoTODOS "
             clCmp = New clsComplejo
             clCmp.fdtDataSetTabla(tcTabla)
+            C1TrueDBGrid1.SetDataBinding(clCmp.ds, "Tabla")
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "ZENLERIO", MessageBoxButtons.OK, MessageBoxIcon.Error)

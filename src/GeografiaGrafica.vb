@@ -30,7 +30,7 @@ Public Class GeografiaGrafica
 
     Private Sub cargaGrafica()
         Try
-            Dim cta As String
+            Dim cta As String = clsComplejo._NoCuenta
 
             If clsComplejo.TipoReporte = 1 Then
             Else

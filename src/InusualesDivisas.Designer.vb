@@ -57,6 +57,7 @@ Partial Class InusualesDivisas
         Me.BtnExpor = New System.Windows.Forms.Button()
         Me.BtnRefres = New System.Windows.Forms.Button()
         Me.BtnSal = New System.Windows.Forms.Button()
+        Me.BtnGrupal = New System.Windows.Forms.Button()
         Me.GroupBox1.SuspendLayout()
         Me.GroupBox2.SuspendLayout()
         Me.GroupBox3.SuspendLayout()
@@ -475,6 +476,20 @@ Partial Class InusualesDivisas
         Me.BtnRefres.Text = "&Refrescar"
         Me.BtnRefres.UseVisualStyleBackColor = False
         '
+        'BtnGrupal
+        '
+        Me.BtnGrupal.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.BtnGrupal.BackColor = System.Drawing.Color.Navy
+        Me.BtnGrupal.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.BtnGrupal.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.BtnGrupal.ForeColor = System.Drawing.Color.AliceBlue
+        Me.BtnGrupal.Location = New System.Drawing.Point(970, 129)
+        Me.BtnGrupal.Name = "BtnGrupal"
+        Me.BtnGrupal.Size = New System.Drawing.Size(108, 33)
+        Me.BtnGrupal.TabIndex = 152
+        Me.BtnGrupal.Text = "&Gestión Grupal"
+        Me.BtnGrupal.UseVisualStyleBackColor = False
+        '
         'BtnSal
         '
         Me.BtnSal.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
@@ -496,6 +511,7 @@ Partial Class InusualesDivisas
         Me.ClientSize = New System.Drawing.Size(1084, 650)
         Me.Controls.Add(Me.Label5)
         Me.Controls.Add(Me.BtnSal)
+        Me.Controls.Add(Me.BtnGrupal)
         Me.Controls.Add(Me.lblHora)
         Me.Controls.Add(Me.lblBanco)
         Me.Controls.Add(Me.lblFuncionario)
@@ -561,4 +577,5 @@ Partial Class InusualesDivisas
     Friend WithEvents Label5 As System.Windows.Forms.Label
     Friend WithEvents lblIntegracion As System.Windows.Forms.Label
     Friend WithEvents BtnSal As System.Windows.Forms.Button
+    Friend WithEvents BtnGrupal As System.Windows.Forms.Button
 End Class

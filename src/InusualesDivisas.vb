@@ -542,6 +542,25 @@ Public Class InusualesDivisas
         refrescar()
     End Sub
 
+    ' Gestión grupal: every alarm of the last query goes to CierreGrupal.
+    Private Sub BtnGrupal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnGrupal.Click
+        If clCmp.ds.Tables.Count = 0 OrElse clCmp.ds.Tables(0).Rows.Count = 0 Then Exit Sub
+        Dim frm As New CierreGrupal
+        clsVaribles.Id_Producto = ""
+        clsVaribles.Id_Patron = ""
+        For i As Integer = 0 To clCmp.ds.Tables(0).Rows.Count - 1
+            Dim r As DataRow = clCmp.ds.Tables(0).Rows(i)
+            frm.arreglo(i, 0) = CStr(r("NUMERO Transaccion"))
+            frm.arreglo(i, 1) = CStr(r("IdProducto"))
+            frm.arreglo(i, 2) = CStr(r("IdPatron"))
+            frm.ListaTransacciones &= frm.arreglo(i, 0) & ";"
+            clsVaribles.Id_Producto &= frm.arreglo(i, 1) & ", "
+            clsVaribles.Id_Patron &= frm.arreglo(i, 2) & ", "
+        Next
+        frm.ShowDialog()
+        sbBuscar()
+    End Sub
+
     Private Sub BtnSal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSal.Click
         Me.Close()
     End Sub

@@ -21,7 +21,7 @@ Public Class Login
         Dim objBD As New clsComplejo
         objBD.sbConectaBD()
         If objBD.cn.State <> ConnectionState.Open Then Exit Sub
-        Dim cmd As New SqlCommand("SELECT idUSUARIO, IdPerfil, ACTIVO FROM USUARIO WHERE Usuario = @usuario", objBD.cn)
+        Dim cmd As New SqlCommand("SELECT idUSUARIO, IdPerfil, ACTIVO, (SELECT COUNT(*) FROM PERFILPERMISO p WHERE p.IdPerfil = u.IdPerfil AND p.IdPermiso = 161 AND p.Activo = 1) AS Reviewer, (SELECT COUNT(*) FROM PERFILPERMISO p WHERE p.IdPerfil = u.IdPerfil AND p.IdPermiso = 162 AND p.Activo = 1) AS Compliance FROM USUARIO u WHERE Usuario = @usuario", objBD.cn)
         cmd.Parameters.AddWithValue("@usuario", txtUsuario.Text.Trim)
         Dim dt As New DataTable
         Try
@@ -38,6 +38,8 @@ Public Class Login
             NombreUsuario = txtUsuario.Text.Trim
             clsVaribles.varUsuario = dt.Rows(0)("idUSUARIO")
             clsVaribles.liPerfilB = dt.Rows(0)("IdPerfil")
+            breview = CBool(dt.Rows(0)("Reviewer"))
+            bcompli = CBool(dt.Rows(0)("Compliance"))
             gblIdUsuario = clsVaribles.varUsuario
             gblUsuario = NombreUsuario
             gblMaquina = My.Computer.Name

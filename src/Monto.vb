@@ -16,7 +16,7 @@ Public Class Monto
     ''' fails.
     ''' </summary>
     Sub conectar_BD()
-        Dim conex As String = "data source=dbserver.example;initial catalog=CATALOGO_EJEMPLO;user id = Administrador;password= <PASSWORD>"
+        Dim conex As String = strConnection
         cnn1 = New SqlConnection(conex)
         ' The select command must exist before Open, because Llenar_Dataset fills through
         ' dap1.SelectCommand.

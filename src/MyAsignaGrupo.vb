@@ -74,8 +74,7 @@ Public Class MyAsignaGrupo
         Dim strTXt As String = ""
         Dim drPadre As DataRow
         Try
-            Dim VGrupoRiesgo As Object = cboGruCue.Items.IndexOf(GridMaster.Columns("IDGRUPORIESGO").Value)
-            cboGruCue.SelectedItem = VGrupoRiesgo
+            cboGruCue.SelectedValue = GridMaster.Columns("IDGRUPORIESGO").Value
 
             ' Tag keeps the client ID for the save; Text is only the display name.
             cboCliente.Tag = GridMaster.Columns("IDCLIENTE").Value

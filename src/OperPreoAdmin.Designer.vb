@@ -477,7 +477,6 @@
         Me.BtnCambios.TabIndex = 81
         Me.BtnCambios.Text = "Ctas Relacionadas..."
         Me.BtnCambios.UseVisualStyleBackColor = True
-        Me.BtnCambios.Visible = False
         '
         'BtnLimpiar
         '

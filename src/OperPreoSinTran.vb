@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Form to record, list and export suspicious operations with no linked transaction. The hidden
-''' label holds the ID of the row loaded from the grid, or is empty after Limpiar. It is sent as the
-''' procedure's first argument.
+''' label holds the ID of the row loaded from the grid, or is empty after loading or Limpiar. It is
+''' sent as the procedure's first argument.
 ''' </summary>
 Public Class OperPreoSinTran
 
@@ -52,6 +52,7 @@ Public Class OperPreoSinTran
             clsCom.sbLlenaCombo(strSQL, cboProducto)
             cboProducto.SelectedIndex = -1
             Call ActualizaGrid()
+            lblIdPreocupSinTran.Text = ""
 
             ' The detection date stays disabled after loading, even though DesBloqueaCtrls enables
             ' pickers.

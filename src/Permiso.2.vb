@@ -263,9 +263,9 @@ Partial Public Class Permiso
     Private Sub BtnAlta_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAlta.Click
         If lbDemo = True Then Exit Sub
         guardaModificacion()
-        ' From the first click on, later clicks take the modification path, which uses the
-        ' liperfil already set.
-        Perfil.NuevoPerfil = False
+        ' Once the new profile has its id, later clicks take the modification path, which uses
+        ' the liperfil already set.
+        Perfil.NuevoPerfil = liperfil = 0
     End Sub
 
     Private Sub BntSalie_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BntSalie.Click

@@ -93,6 +93,8 @@ Partial Class RepFraccionadas
         Me.Label2 = New System.Windows.Forms.Label
         Me.dtgFraccionadas = New System.Windows.Forms.DataGrid
         Me.PersistentRepository1 = New DevExpress.XtraEditors.Repository.PersistentRepository
+        Me.dtpInicio = New AxMSComCtl2.AxDTPicker
+        Me.dtpFin = New AxMSComCtl2.AxDTPicker
         Me.DateTimePicker1 = New System.Windows.Forms.DateTimePicker
         Me.DateTimePicker2 = New System.Windows.Forms.DateTimePicker
         Me.Label21 = New System.Windows.Forms.Label

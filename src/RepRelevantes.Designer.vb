@@ -90,6 +90,8 @@ Partial Class RepRelevantes
         Me.Label3 = New System.Windows.Forms.Label()
         Me.Label2 = New System.Windows.Forms.Label()
         Me.PersistentRepository1 = New DevExpress.XtraEditors.Repository.PersistentRepository()
+        Me.dtpInicio = New AxMSComCtl2.AxDTPicker()
+        Me.dtpFin = New AxMSComCtl2.AxDTPicker()
         Me.DTMInicio = New System.Windows.Forms.DateTimePicker()
         Me.DTMFinal = New System.Windows.Forms.DateTimePicker()
         Me.Label21 = New System.Windows.Forms.Label()

@@ -28,6 +28,7 @@ Public Class RepRelevantes
     Private Sub tlbCliente_ButtonClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles tlbCliente.ButtonClick
         Select Case e.Button.Text
             Case "Buscar"
+                sbBuscar()
                 Label21.Visible = True
             Case "Exportar"
                 MessageBox.Show("Realiza una consulta ", "ZENLERIO", MessageBoxButtons.OK, MessageBoxIcon.Information)

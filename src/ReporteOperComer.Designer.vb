@@ -210,6 +210,7 @@ Partial Class ReporteOperComer
         Me.GroupBox2.Controls.Add(Me.lblFuncionario)
         Me.GroupBox2.Controls.Add(Me.lblHora)
         Me.GroupBox2.Controls.Add(Me.Label5)
+        Me.GroupBox2.Controls.Add(Me.lblDivisa)
         Me.GroupBox2.Location = New System.Drawing.Point(8, 566)
         Me.GroupBox2.Name = "GroupBox2"
         Me.GroupBox2.Size = New System.Drawing.Size(956, 50)
@@ -363,13 +364,12 @@ Partial Class ReporteOperComer
         Me.lblDivisa.BackColor = System.Drawing.Color.Gold
         Me.lblDivisa.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.lblDivisa.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.lblDivisa.Location = New System.Drawing.Point(194, 518)
+        Me.lblDivisa.Location = New System.Drawing.Point(764, 16)
         Me.lblDivisa.Name = "lblDivisa"
         Me.lblDivisa.Size = New System.Drawing.Size(88, 20)
         Me.lblDivisa.TabIndex = 17
         Me.lblDivisa.Text = "Divisa"
         Me.lblDivisa.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
-        Me.lblDivisa.Visible = False
         '
         'lblTipoCambio
         '
@@ -516,7 +516,6 @@ Partial Class ReporteOperComer
         Me.Controls.Add(Me.lblPais)
         Me.Controls.Add(Me.lblOrdBen)
         Me.Controls.Add(Me.lblTipoCambio)
-        Me.Controls.Add(Me.lblDivisa)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.Fixed3D
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.Name = "ReporteOperComer"

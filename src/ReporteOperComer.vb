@@ -278,7 +278,7 @@ Public Class ReporteOperComer
                  MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
-    Private Sub lblMonto_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblMonto.Click
+    Private Sub lblMonto_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblMonto.Click, lblGeografia.Click, lblTranXdia.Click, lblDivisa.Click
         Try
             If clCmp.ds.Tables.Count = 0 Then
                 MessageBox.Show("Realiza una consulta ", "ZENLERIO", _
@@ -305,7 +305,17 @@ Public Class ReporteOperComer
                     clsComplejo._FechaIni = dtpFechaInicio.Value.ToShortDateString
                     clsComplejo._FechaFin = dtpFechaFin.Value.ToShortDateString
 
-                    Dim Monto As New MontoGrafica
+                    ' Each pattern label opens its own chart of the account.
+                    Dim Monto As Form
+                    If sender Is lblGeografia Then
+                        Monto = New GeografiaGrafica
+                    ElseIf sender Is lblTranXdia Then
+                        Monto = New Patron_Transacciones
+                    ElseIf sender Is lblDivisa Then
+                        Monto = New FrmDivisaGrafica
+                    Else
+                        Monto = New MontoGrafica
+                    End If
                     Monto.ShowDialog()
                 End If
             End If

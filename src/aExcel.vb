@@ -239,7 +239,7 @@ Public Class aExcel
             'Eliminamos el nombre del ejecutable de la ruta 
             vTexto = Path.GetDirectoryName(varPath)
 
-            logo = vTexto + "\logo1.jpg"
+            logo = Path.Combine(vTexto, "logo1.jpg")
 
             Dim ms = New MemoryStream()
             Dim bmp = Image.FromFile(logo)

@@ -287,13 +287,13 @@ Public Class frmCatalogosBinarios
     ''' Every other catalog hides that field.
     ''' </summary>
     Private Sub EtiquetaExtra(ByVal NombreCatalogo As String, ByVal indice As Integer)
-        If NombreCatalogo = "Catálogos" Or NombreCatalogo = "Productos" Then
+        If NombreCatalogo = "Catalogos" Or NombreCatalogo = "Productos" Then
             Me.pnlCatalgo.Size = New Size(474, 150)
             If bolAlias = False Then
                 Me.Size = New Drawing.Size(482, 390)
             End If
             Me.CuartoCampo = Me.dtGrid.Rows(indice).Item(4)
-            If Me.NombreCatalogo = "Catálogos" Then
+            If Me.NombreCatalogo = "Catalogos" Then
                 Me.lblCuaCam.Text = "Tabla :"
                 Me.txtExtra.Text = Me.CuartoCampo
             ElseIf Me.NombreCatalogo = "Productos" Then
@@ -321,7 +321,7 @@ Public Class frmCatalogosBinarios
                 Me.InsertActivo()
                 ' The fourth stored-procedure field carries the extra column. "Productos" requires
                 ' it to be numeric, and other catalogs send "N/A".
-                If Me.NombreCatalogo = "Catàlogos" Or Me.NombreCatalogo = "Productos" Then
+                If Me.NombreCatalogo = "Catalogos" Or Me.NombreCatalogo = "Productos" Then
                     If Me.NombreCatalogo = "Productos" Then
                         Dim EsNumerico As Boolean = IsNumeric(txtExtra.Text)
                         If EsNumerico = False Then

@@ -7,6 +7,7 @@ Partial Public Class frmDetalleFTI
     ''' </summary>
     Public idFTI As String
     Private fecha As Date
+    Public ValidaMes As Boolean
 
     Friend WithEvents cmdGen As System.Windows.Forms.Button
     Friend WithEvents GroupBox12 As System.Windows.Forms.GroupBox

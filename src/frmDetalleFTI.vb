@@ -12,6 +12,11 @@ Partial Public Class frmDetalleFTI
     ''' column N of the first row returned, so column 0 is never shown. If any step fails, filling
     ''' stops there: boxes already set keep their new text and the rest keep what they had.
     ''' </summary>
+    Private Sub frmDetalleFTI_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
+        llenarDatos()
+        If Not ValidaMes Then BlockControls()
+    End Sub
+
     Private Function llenarDatos() As Boolean
 
         Try

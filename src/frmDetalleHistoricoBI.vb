@@ -121,13 +121,13 @@ Public Class frmDetalleHistoricoBI
         End Try
     End Sub
     ''' <summary>
-    ''' Builds a call like "ReporteInusualHistoricoBI  'start', 'end', 123, NULL, NULL, NULL". On an
+    ''' Builds a call like "ReporteInusualHistoricoBI  NULL, 123, NULL, NULL, 'start', 'end'". On an
     ''' exception a message is shown and Nothing is returned.
     ''' </summary>
     Private Function fsDefineSQL(ByVal SP As String) As String
         Try
             Dim sql As String = ""
-            ' Each fragment carries its own trailing comma except Filtro, the last argument. Unset
+            ' Each fragment carries its own trailing comma except Filtro and FechaFin. Unset
             ' arguments stay NULL.
             Dim FechaIni As String = " NULL,"
             Dim FechaFin As String = " NULL,"
@@ -153,7 +153,7 @@ Public Class frmDetalleHistoricoBI
             FechaIni = " '" & FechaIni & "', "
 
             FechaFin = clsSQL.ObtenFecha(clsVaribles.Finicio, "yyyymmdd")
-            FechaFin = "'" & FechaFin & "', "
+            FechaFin = "'" & FechaFin & "'"
             ' The client id is appended without quotes.
             idCteCta = clsVaribles.VarIdCliente & ", "
 
@@ -161,12 +161,12 @@ Public Class frmDetalleHistoricoBI
 
             sql = ""
             sql += SP
+            sql += dsFiltroCtas
+            sql += idCteCta
+            sql += dsFiltroClientes
+            sql += Filtro & ","
             sql += FechaIni
             sql += FechaFin
-            sql += idCteCta
-            sql += dsFiltroCtas
-            sql += dsFiltroClientes
-            sql += Filtro
 
             fsDefineSQL = sql
 

@@ -159,7 +159,7 @@ Public Class frmDetalleHistoricoBT
             Fini = Doc.ObtenFecha(FInicio, "yyyymmdd")
             Fini = " '" & Fini & "', "
             FinFin = Doc.ObtenFecha(clsVaribles.Finicio.AddDays(-1), "yyyymmdd")
-            FinFin = "'" & FinFin & "', "
+            FinFin = "'" & FinFin & "'"
             TipoInst = clsVaribles.VarIdCliente & ", "
 
             ' Tells the user the months and dates actually queried, using the same start and end
@@ -167,17 +167,16 @@ Public Class frmDetalleHistoricoBT
             lblPeriodoHist.Text = " Periodo que se muestra es de " & FinalFecha.ToString & " meses, " & "del " & FInicio.ToShortDateString & " al " & clsVaribles.Finicio.AddDays(-1).ToShortDateString & "  "
 
 
-            ' Builds the call as "ReporteInusualHistoricoBT 'start', 'end', client, NULL, NULL,
-            ' NULL". The parameter order must match the stored procedure, and the commas carried
-            ' inside each piece separate the arguments.
+            ' Builds the call as "ReporteInusualHistoricoBT NULL, client, NULL, NULL, 'start', 'end'"
+            ' (pattern, client, account, status, start, end, the order frmHistoricoAlarmasBT sends).
             Consulta = ""
             Consulta = Consulta & SP
+            Consulta = Consulta & BAnco
+            Consulta = Consulta & TipoInst
+            Consulta = Consulta & SubProducto
+            Consulta = Consulta & Patron & ","
             Consulta = Consulta & Fini
             Consulta = Consulta & FinFin
-            Consulta = Consulta & TipoInst
-            Consulta = Consulta & BAnco
-            Consulta = Consulta & SubProducto
-            Consulta = Consulta & Patron
             fsDefineSQL = Consulta
 
 

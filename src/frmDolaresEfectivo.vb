@@ -658,6 +658,8 @@ Public Class frmDolaresEfectivo
             ' Reads IdFDE of the current row from the hidden column, which stays bound although it
             ' is not shown.
             Dim rep As New FrmDetalle(GridMaster.Columns("IdFDE").Value)
+            rep.ValPeriodo = ValidaTrimestre(GridMaster.Row)
+            rep.Trimestre = GridMaster.Columns(1).CellValue(GridMaster.Row)
             rep.ShowDialog()
             FillGrid()
         Else

@@ -236,7 +236,7 @@ Public Class frmMyParametroGrupo
             clsdatos.fdtDataSetTabla(vsSql)
             ' The pattern id comes from the first row of the parameter lookup. If that lookup
             ' returns no rows, this line throws and the message below is shown.
-            lnIdPatron = clsdatos.dt.Rows(0)("IDPatron")
+            lnIdPatron = clsdatos.ds.Tables(0).Rows(0)("IDPatron")
 
             vsSql = "sp_EliminarGrupoPatron " & CMBGrupo.SelectedValue & "," & lnIdPatron & "," & cboParamRango.SelectedValue
 

@@ -99,7 +99,7 @@ Public Class FrmOficinas
             If MsgBox("¿Desea guardar los cambios?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "ZENLERIO Cliente") = MsgBoxResult.No Then Exit Sub
             ' The previous values are read before the write so the audit entry can hold both. An
             ' empty id gives Val 0.
-            lsValAnt = valAnt.FnObtenValAnterior("SpConValoresAnteriores 17," & Val(txtid.Text))
+            lsValAnt = valAnt.FnObtenValAnterior("SpConValoresAnteriores 18," & Val(txtid.Text))
 
             ' An empty previous-value string gives audit code 2; any other value gives 4.
             If Len(Trim(lsValAnt)) = 0 Then
@@ -110,7 +110,7 @@ Public Class FrmOficinas
 
             ' Single quotes are doubled so the name and business line stay inside their SQL string
             ' literals. SelectedValue is appended without quotes, so it must be numeric.
-            lSQL = "spGrabaoficinas 'A'," & cmbAplicativo.SelectedValue & " ,'" & txtNombre.Text.Replace("'", "''") & "','" & _
+            lSQL = "spGrabaoficinas 'A'," & Val(txtid.Text) & " ,'" & txtNombre.Text.Replace("'", "''") & "','" & _
                    txtLinea.Text.Replace("'", "''") & "'," & cmbAplicativo.SelectedValue & ""
             obj2 = New clsComplejo
             obj2.sbInserta(lSQL)
@@ -144,7 +144,7 @@ Public Class FrmOficinas
 
             ' The previous values are read before the delete runs so the audit entry can include
             ' them.
-            lsValAnt = valAnt.FnObtenValAnterior("SpConValoresAnteriores 17," & Val(txtid.Text))
+            lsValAnt = valAnt.FnObtenValAnterior("SpConValoresAnteriores 18," & Val(txtid.Text))
 
             lSQL = "spGrabaoficinas 'E'," & Val(txtid.Text)
 

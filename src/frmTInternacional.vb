@@ -154,6 +154,7 @@ Public Class frmTInternacional
     End Sub
 
     Private Sub gridFTI_DoubleClick(sender As Object, e As System.EventArgs) Handles gridFTI.DoubleClick
+        abrirDetalle()
     End Sub
 
     Private Function abrirDetalle() As Boolean

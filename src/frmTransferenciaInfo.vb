@@ -55,7 +55,7 @@ Public Class frmTransferenciaInfo
 
     End Sub
 
-    Private Sub btnConsultar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnConsultar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnConsultar.Click
         Dim clCom As New clsComplejo
         ' The month number is the list position plus one, so "Marzo" gives 3. With no selection,
         ' the unquoted word NULL is passed to the procedure.

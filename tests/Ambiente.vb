@@ -31,6 +31,14 @@ Public Module Ambiente
                      Catch ex As Exception
                          fallo = ex
                      Finally
+                         ' Forms left open, and dialogs the program never disposes, are disposed here, on their
+                         ' thread, not by the finalizer.
+                         For Each f In Application.OpenForms.Cast(Of Form).ToList()
+                             f.Close()
+                         Next
+                         For Each f In Vistas()
+                             f.Dispose()
+                         Next
                          hecho.Set()
                      End Try
                  End Sub)
@@ -53,6 +61,7 @@ Public Module Ambiente
             SaveSetting("ZenleRioAgro", "Conexion", "BaseDatos", BaseDatos)
             SaveSetting("ZenleRioAgro", "Conexion", "Usuario", Usuario)
             SaveSetting("ZenleRioAgro", "Conexion", "Password", CLIENTE.Encripta(Password))
+            cola.Add(AddressOf Entra)
             hilo = New Thread(AddressOf Bucle)
             hilo.SetApartmentState(ApartmentState.STA)
             hilo.IsBackground = True
@@ -64,7 +73,6 @@ Public Module Ambiente
         Dim reloj As New System.Windows.Forms.Timer With {.Interval = 100}
         AddHandler reloj.Tick, AddressOf CierraMensajes
         reloj.Start()
-        cola.Add(AddressOf Entra)
         For Each accion In cola.GetConsumingEnumerable()
             accion()
             Application.DoEvents()
@@ -80,7 +88,18 @@ Public Module Ambiente
         acceso.Close()
     End Sub
 
+    Private ReadOnly abiertas As New HashSet(Of Form)
+
+    ' The forms seen open since the last call.
+    Private Function Vistas() As List(Of Form)
+        abiertas.UnionWith(Application.OpenForms.Cast(Of Form))
+        Dim lista = abiertas.ToList()
+        abiertas.Clear()
+        Return lista
+    End Function
+
     Private Sub CierraMensajes(ByVal sender As Object, ByVal e As EventArgs)
+        abiertas.UnionWith(Application.OpenForms.Cast(Of Form))
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If f.GetType.Name = "MessageBoxForm" Then
                 Dim texto = f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)

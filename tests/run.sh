@@ -4,13 +4,15 @@
 set -euo pipefail
 cd "$(dirname "$0")/.."
 export MONO_IOMAP=all
-dotnet build tests/tests.vbproj -nologo -v q -o tests/bin/out >/tmp/cliente-build.log 2>&1 || { cat /tmp/cliente-build.log; exit 1; }
+log=$(mktemp)
+dotnet build tests/tests.vbproj -nologo -v q -o tests/bin/out >"$log" 2>&1 || { cat "$log"; exit 1; }
 bash stubs/SqlServer/start.sh --reload
 runner=$(ls -d ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48)
 set +e
-xvfb-run -a -s "-screen 0 1280x800x24" mono "$runner/xunit.console.exe" tests/bin/out/tests.dll -noshadow -parallel none | tee /tmp/cliente-xunit.log
+# Its own HOME keeps the program's registry settings of this run apart from any other.
+HOME="$(mktemp -d)" xvfb-run -a -s "-screen 0 1280x800x24" mono "$runner/xunit.console.exe" tests/bin/out/tests.dll -noshadow -parallel none | tee "$log"
 set -e
-summary=$(grep -E "Total: [0-9]+" /tmp/cliente-xunit.log | tail -1)
+summary=$(grep -E "Total: [0-9]+" "$log" | tail -1)
 total=$(sed -E 's/.*Total: ([0-9]+).*/\1/' <<<"$summary")
 failed=$(sed -E 's/.*Failed: ([0-9]+).*/\1/' <<<"$summary")
 errors=$(sed -E 's/.*Errors: ([0-9]+).*/\1/' <<<"$summary")

@@ -18,7 +18,8 @@ Namespace C1.Win.C1TrueDBGrid
         ' Set in InitializeComponent; they only describe the original layout or printing.
         Public Property PropBag As String
         Public Property GroupByCaption As String
-        Public Property AllowUpdateOnBlur As Boolean
+        ' When the grid loses the focus, an edited row is written to the bound data.
+        Public Property AllowUpdateOnBlur As Boolean = True
         Public Property EditDropDown As Boolean
         Public Property AllowArrows As Boolean = True
         Public Property CaptionHeight As Integer
@@ -107,6 +108,13 @@ Namespace C1.Win.C1TrueDBGrid
             If ds IsNot Nothing AndAlso ds.Tables.Contains(mMember) Then table = ds.Tables(mMember)
             mView = TryCast(dataSource, System.Data.DataView)
             If table IsNot Nothing Then mView = New System.Data.DataView(table)
+            ' The grid builds its columns from every column of the table: one whose ColumnMapping is
+            ' Hidden still has its grid column, which the screens hide and read by name.
+            If table IsNot Nothing Then
+                For Each c As System.Data.DataColumn In table.Columns
+                    If c.ColumnMapping = System.Data.MappingType.Hidden Then c.ColumnMapping = System.Data.MappingType.Element
+                Next
+            End If
             MyBase.DataSource = Nothing
             MyBase.DataMember = If(mView Is Nothing, mMember, "")
             MyBase.DataSource = If(mView, dataSource)
@@ -302,6 +310,11 @@ Namespace C1.Win.C1TrueDBGrid
         Protected Overrides Sub OnColumnWidthChanged(e As DataGridViewColumnEventArgs)
             MyBase.OnColumnWidthChanged(e)
             If mMouseDown Then mResized = e.Column
+        End Sub
+
+        Protected Overrides Sub OnLeave(e As EventArgs)
+            If AllowUpdateOnBlur AndAlso MyBase.DataSource IsNot Nothing AndAlso EndEdit() Then BindingContext(MyBase.DataSource, MyBase.DataMember).EndCurrentEdit()
+            MyBase.OnLeave(e)
         End Sub
 
         Protected Overrides Sub OnMouseUp(e As MouseEventArgs)

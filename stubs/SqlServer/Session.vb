@@ -172,7 +172,7 @@ Public Class Session
         If Settings.Trace Then Console.Error.WriteLine(If(st.FmtOnly, "[fmtonly] ", "") & If(st.Browse, "[browse] ", "") & st.Sql)
         If st.FmtOnly AndAlso st.Verb <> "SELECT" Then Done(doneToken, 0, curcmd, 0) : Return
         Dim oldDb = db.Database
-        Using cmd As New MySqlCommand(st.Sql, db) With {.CommandTimeout = 0}
+        Using cmd As New MySqlCommand(If(st.Verb = "INSERT", NameInsertColumns(st.Sql), st.Sql), db) With {.CommandTimeout = 0}
             If pars IsNot Nothing Then
                 For Each p In pars : cmd.Parameters.Add(p.Clone()) : Next
             End If
@@ -264,6 +264,25 @@ Public Class Session
             res.Add(c)
         Next
         Return res
+    End Function
+
+    ' INSERT INTO t VALUES (...) without a column list: T-SQL skips identity and computed columns, so they are named.
+    Private Function NameInsertColumns(sql As String) As String
+        Dim m = RegularExpressions.Regex.Match(sql, "^INSERT\s+INTO\s+([\w`]+)\s+VALUES\b", RegularExpressions.RegexOptions.IgnoreCase)
+        If Not m.Success Then Return sql
+        Dim cols As New List(Of String), skipped = False
+        Using c As New MySqlCommand("SELECT COLUMN_NAME, EXTRA FROM information_schema.COLUMNS WHERE TABLE_SCHEMA = DATABASE() AND TABLE_NAME = @n ORDER BY ORDINAL_POSITION", db)
+            c.Parameters.AddWithValue("@n", m.Groups(1).Value.Trim("`"c).ToLowerInvariant())
+            Using r = c.ExecuteReader()
+                While r.Read()
+                    Dim extra = r.GetString(1).ToLowerInvariant()
+                    If extra.Contains("auto_increment") OrElse extra.Contains("generated") Then skipped = True Else cols.Add("`" & r.GetString(0) & "`")
+                End While
+            End Using
+        End Using
+        If Not skipped Then Return sql
+        Dim at = m.Groups(1).Index + m.Groups(1).Length
+        Return sql.Substring(0, at) & " (" & String.Join(", ", cols) & ")" & sql.Substring(at)
     End Function
 
     ' Parameter names of a procedure in order, Nothing when the database has no such procedure.

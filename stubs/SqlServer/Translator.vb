@@ -99,9 +99,40 @@ Public Module Translator
             st.Sql = ProcFromTokens(t, If(isExec, a + 1, a), b, lookup)
         Else
             st.Verb = head.Text.ToUpperInvariant()
-            st.Sql = Render(t, a, b, True).Text.Trim()
+            Dim u = UnionOrderBy(t.GetRange(a, b - a))
+            st.Sql = Render(u, 0, u.Count, True).Text.Trim()
         End If
         Return st
+    End Function
+
+    ' ... UNION ... ORDER BY x.col: SQL Server sorts by the first SELECT's item x.col, the engine knows only the union's
+    ' column names, so x.col becomes that item's alias (its column name when it has none).
+    Private Function UnionOrderBy(t As List(Of Tok)) As List(Of Tok)
+        Dim depth = 0, from = -1, union = -1, order = -1
+        For i = 0 To t.Count - 1
+            If t(i).Text = "(" Then depth += 1
+            If t(i).Text = ")" Then depth -= 1
+            If depth <> 0 Then Continue For
+            If from < 0 AndAlso IsWord(t(i), "FROM") Then from = i
+            If IsWord(t(i), "UNION") Then union = i
+            If union >= 0 AndAlso IsWord(t(i), "ORDER") Then order = i
+        Next
+        If order < 0 OrElse from < 0 Then Return t
+        Dim r As New List(Of Tok)(t)
+        For i = r.Count - 3 To order + 2 Step -1
+            If r(i).Kind <> "w"c OrElse r(i + 1).Text <> "." Then Continue For
+            For j = 1 To from - 3
+                If Not (String.Equals(r(j).Text, r(i).Text, StringComparison.OrdinalIgnoreCase) AndAlso r(j + 1).Text = "." AndAlso
+                        String.Equals(r(j + 2).Text, r(i + 2).Text, StringComparison.OrdinalIgnoreCase) AndAlso
+                        (r(j - 1).Text = "," OrElse IsWord(r(j - 1), "SELECT"))) Then Continue For
+                Dim k = If(IsWord(r(j + 3), "AS"), j + 4, j + 3)
+                Dim name = If(k < from AndAlso r(k).Kind <> "p"c, r(k).Text.Trim("'"c, "`"c), r(i + 2).Text.Trim("`"c))
+                r(i) = New Tok With {.Kind = "q"c, .Text = "`" & name.Replace("`", "``") & "`", .Space = r(i).Space}
+                r.RemoveRange(i + 1, 2)
+                Exit For
+            Next
+        Next
+        Return r
     End Function
 
     ' name arg, arg, @p = arg ...: literals pass as they are, bare words become strings.
@@ -198,6 +229,9 @@ Public Module Translator
                 i += 1
             ElseIf k.Kind = "w"c AndAlso (k.Text.Equals("@@IDENTITY", StringComparison.OrdinalIgnoreCase)) Then
                 u.Text = sp & "LAST_INSERT_ID()" : u.Kind = "o"c : i += 1
+            ElseIf IsWord(k, "DIV") Then
+                ' An alias to T-SQL (RepRelevantes: moneda div), an operator to the engine.
+                u.Text = sp & "`" & k.Text & "`" : u.Kind = "o"c : i += 1
             ElseIf IsWord(k, "DELETE") AndAlso i + 1 < b AndAlso Not IsWord(t(i + 1), "FROM") Then
                 u.Text = sp & "DELETE FROM" : i += 1
             ElseIf k.Text = "+" Then
