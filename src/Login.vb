@@ -20,7 +20,13 @@ Public Class Login
 
         Dim objBD As New clsComplejo
         objBD.sbConectaBD()
-        If objBD.cn.State <> ConnectionState.Open Then Exit Sub
+        If objBD.cn.State <> ConnectionState.Open Then
+            ' The connection settings are corrected on the configuration screen, then Aceptar again.
+            Dim configuracion As New frmConfiguracion
+            configuracion.ShowDialog()
+            configuracion.Dispose()
+            Exit Sub
+        End If
         Dim cmd As New SqlCommand("SELECT idUSUARIO, IdPerfil, ACTIVO, (SELECT COUNT(*) FROM PERFILPERMISO p WHERE p.IdPerfil = u.IdPerfil AND p.IdPermiso = 161 AND p.Activo = 1) AS Reviewer, (SELECT COUNT(*) FROM PERFILPERMISO p WHERE p.IdPerfil = u.IdPerfil AND p.IdPermiso = 162 AND p.Activo = 1) AS Compliance FROM USUARIO u WHERE Usuario = @usuario", objBD.cn)
         cmd.Parameters.AddWithValue("@usuario", txtUsuario.Text.Trim)
         Dim dt As New DataTable

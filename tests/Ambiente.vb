@@ -26,11 +26,16 @@ Public Module Ambiente
         Dim hecho As New ManualResetEventSlim
         Inicia()
         cola.Add(Sub()
+                     falloDialogo = Nothing
                      Try
                          accion()
                      Catch ex As Exception
                          fallo = ex
                      Finally
+                         ' A dialog's failure came first; timers still waiting for a dialog end with the action.
+                         fallo = If(falloDialogo, fallo)
+                         relojes.ForEach(Sub(r) r.Dispose())
+                         relojes.Clear()
                          ' Forms left open, and dialogs the program never disposes, are disposed here, on their
                          ' thread, not by the finalizer.
                          For Each f In Application.OpenForms.Cast(Of Form).ToList()
@@ -44,6 +49,35 @@ Public Module Ambiente
                  End Sub)
         hecho.Wait()
         If fallo IsNot Nothing Then Throw New Exception(fallo.Message, fallo)
+    End Sub
+
+    Private falloDialogo As Exception
+    Private ReadOnly relojes As New List(Of System.Windows.Forms.Timer)
+
+    ''' <summary>Runs accion once on the first visible form of type T that cumple accepts (a dialog the code under test
+    ''' opens modally), then closes it, again on the next ticks if it was still loading. EnUI rethrows what accion throws.</summary>
+    Public Sub AlAbrir(Of T As Form)(ByVal accion As Action(Of T), Optional ByVal cumple As Func(Of T, Boolean) = Nothing)
+        Dim reloj As New System.Windows.Forms.Timer With {.Interval = 50}
+        Dim hecho As T = Nothing
+        AddHandler reloj.Tick, Sub()
+                                   Dim f = If(hecho, Application.OpenForms.OfType(Of T).FirstOrDefault(Function(x) x.Visible AndAlso (cumple Is Nothing OrElse cumple(x))))
+                                   If f Is Nothing Then Return
+                                   reloj.Stop()
+                                   If hecho Is Nothing Then
+                                       hecho = f
+                                       Try
+                                           accion(f)
+                                       Catch ex As Exception
+                                           falloDialogo = If(falloDialogo, ex)
+                                       End Try
+                                   End If
+                                   If Not f.IsDisposed AndAlso f.Visible Then
+                                       f.Close()
+                                       reloj.Start()
+                                   End If
+                               End Sub
+        relojes.Add(reloj)
+        reloj.Start()
     End Sub
 
     Public Sub Limpia()
@@ -124,6 +158,15 @@ Public Module Ambiente
             Return dt
         End Using
     End Function
+
+    ''' <summary>Calls a control's protected event raiser (OnClick, OnDoubleClick...) as the user's action does.</summary>
+    Public Sub Invoca(ByVal control As Object, ByVal metodo As String, ByVal e As EventArgs)
+        control.GetType().GetMethod(metodo, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(control, {e})
+    End Sub
+
+    Public Sub DobleClic(ByVal c As Control)
+        GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
 
     ''' <summary>Raises a ToolBar's ButtonClick for one of its buttons, as a click does.</summary>
     Public Sub Pulsa(ByVal barra As ToolBar, ByVal boton As ToolBarButton)

@@ -6,29 +6,6 @@ Imports CLIENTE
 ''' </summary>
 <Collection("UI")>
 Public Class InusualesTests
-    Private Shared fallo As Exception
-
-    ' Runs accion on the first visible form of type T (modal dialogs block the caller), then closes it.
-    Private Shared Sub AlAbrir(Of T As Form)(ByVal accion As Action(Of T))
-        AlAbrir(GetType(T), Sub(f) accion(DirectCast(f, T)))
-    End Sub
-
-    Private Shared Sub AlAbrir(ByVal tipo As Type, ByVal accion As Action(Of Form))
-        Dim reloj As New Timer With {.Interval = 50}
-        AddHandler reloj.Tick, Sub()
-                                   Dim f = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.GetType() Is tipo AndAlso x.Visible)
-                                   If f Is Nothing Then Return
-                                   reloj.Stop()
-                                   Try
-                                       accion(f)
-                                   Catch ex As Exception
-                                       fallo = ex
-                                   End Try
-                                   If Not f.IsDisposed AndAlso f.Visible Then f.Close()
-                               End Sub
-        reloj.Start()
-    End Sub
-
     ' A client with one account; returns idcliente and IdCuenta.
     Private Shared Function Cliente(ByVal nombre As String, ByVal cuenta As String) As Integer()
         Consulta("INSERT INTO CLIENTE (CLIENTENOM, APATERNO, TipoPersona) VALUES (@p0, 'INU', 1)", nombre)
@@ -55,11 +32,7 @@ Public Class InusualesTests
     End Function
 
     Private Shared Sub Despliega(ByVal combo As ComboBox)
-        GetType(ComboBox).GetMethod("OnDropDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(combo, {EventArgs.Empty})
-    End Sub
-
-    Private Shared Sub DobleClic(ByVal grid As Control)
-        GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {EventArgs.Empty})
+        Invoca(combo, "OnDropDown", EventArgs.Empty)
     End Sub
 
     ' Values of the first series of the form's chart (the ChartFX stand-in keeps them private).
@@ -71,7 +44,7 @@ Public Class InusualesTests
     ' Back colour the grid's FetchCellStyle gives a cell.
     Private Shared Function Color(ByVal grid As DataGridView, ByVal col As Integer) As Drawing.Color
         Dim e As New DataGridViewCellFormattingEventArgs(col, 0, grid.Rows(0).Cells(col).Value, GetType(String), New DataGridViewCellStyle)
-        GetType(DataGridView).GetMethod("OnCellFormatting", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {e})
+        Invoca(grid, "OnCellFormatting", e)
         Return e.CellStyle.BackColor
     End Function
 
@@ -94,7 +67,6 @@ Public Class InusualesTests
             Alarma(Operacion(p.Item2, otro(1), 300D, dia, "REF-PRO-C" & p.Item3), p.Item3, 2, 2, dia)
             EnUI(Sub()
                      Limpia()
-                     fallo = Nothing
                      Dim frm = p.Item1.Invoke()
                      frm.Show()
                      Dim x = Function(n As String) CObj(frm.Controls.Find(n, True)(0))
@@ -127,7 +99,6 @@ Public Class InusualesTests
                      DobleClic(grid)
                      frm.Close()
                  End Sub)
-            If fallo IsNot Nothing Then Throw fallo
             Dim r = Fila(a, p.Item3, 2)
             Assert.Equal({"2", "En analisis " & p.Item3, "Monto alto"}, {CStr(r(0)), CStr(r(1)), CStr(r(2))})
         Next
@@ -160,7 +131,6 @@ Public Class InusualesTests
         Dim montos As Double() = Nothing, diarias As Double() = Nothing
         EnUI(Sub()
                  Limpia()
-                 fallo = Nothing
                  Dim frm As New InusualesCredito
                  frm.Show()
                  frm.dtpFechaInicio.Value = dia.AddDays(-1)
@@ -182,12 +152,11 @@ Public Class InusualesTests
                  frm.C1TrueDBGrid1.Row = 0
                  DobleClic(frm.C1TrueDBGrid1)
                  AlAbrir(Of MontoGrafica)(Sub(g) montos = Serie(g))
-                 GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.lblMonto, {EventArgs.Empty})
+                 Invoca(frm.lblMonto, "OnClick", EventArgs.Empty)
                  AlAbrir(Of FechaGrafica)(Sub(g) diarias = Serie(g))
-                 GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.lblFecha, {EventArgs.Empty})
+                 Invoca(frm.lblFecha, "OnClick", EventArgs.Empty)
                  frm.Close()
              End Sub)
-        If fallo IsNot Nothing Then Throw fallo
         Assert.Equal({15000.0, 5000.0}, montos)
         Assert.Equal({1.0, 1.0}, diarias)
         Dim r = Fila(id, 8, 2)
@@ -205,7 +174,6 @@ Public Class InusualesTests
         Alarma(ahora, 7, 2, 2, New Date(2041, 5, 5))
         EnUI(Sub()
                  Limpia()
-                 fallo = Nothing
                  Dim frm As New frmHistoricoAlarmasBI
                  frm.Show()
                  frm.dtpFechaInicio.Value = New Date(2041, 5, 1)
@@ -226,7 +194,6 @@ Public Class InusualesTests
                  frm.Close()
                  Assert.Equal(1, previas)
              End Sub)
-        If fallo IsNot Nothing Then Throw fallo
     End Sub
 
     ' History screens: X marks a client with earlier alarms; double-click opens the detail with them, right-click qualifies.
@@ -247,7 +214,6 @@ Public Class InusualesTests
             IO.File.Delete(csv)
             EnUI(Sub()
                      Limpia()
-                     fallo = Nothing
                      Dim frm = p.Item1.Invoke()
                      frm.Show()
                      Dim x = Function(n As String) CObj(frm.Controls.Find(n, True)(0))
@@ -268,13 +234,12 @@ Public Class InusualesTests
                      End If
                      Dim visto = p.Item4 Is Nothing
                      If p.Item4 IsNot Nothing Then
-                         AlAbrir(p.Item4, Sub(d)
+                         AlAbrir(Of Form)(Sub(d)
                                               visto = True
                                               Dim g As C1.Win.C1TrueDBGrid.C1TrueDBGrid = d.Controls.Find("C1TrueDBGrid1", True)(0)
                                               Assert.Equal("REF-HIA-" & p.Item3, g.Columns("NumeroReferencia").Text)
-                                          End Sub)
+                                          End Sub, Function(d) d.GetType() Is p.Item4)
                          DobleClic(grid)
-                         If fallo IsNot Nothing Then Throw fallo
                      End If
                      Assert.True(visto)
                      AlAbrir(Of Detalles)(Sub(d)
@@ -282,10 +247,9 @@ Public Class InusualesTests
                                               d.txtRazon.Text = "Historia revisada"
                                               d.BtnGuardar.PerformClick()
                                           End Sub)
-                     GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {New MouseEventArgs(MouseButtons.Right, 1, 5, 30, 0)})
+                     Invoca(grid, "OnMouseDown", New MouseEventArgs(MouseButtons.Right, 1, 5, 30, 0))
                      frm.Close()
                  End Sub)
-            If fallo IsNot Nothing Then Throw fallo
             Assert.Equal({"2", "Historia revisada"}, {CStr(Fila(ahora, p.Item3, 2)(0)), CStr(Fila(ahora, p.Item3, 2)(2))})
         Next
     End Sub
@@ -300,7 +264,6 @@ Public Class InusualesTests
         Alarma(b, 3, 6, 2, dia)
         EnUI(Sub()
                  Limpia()
-                 fallo = Nothing
                  Dim frm As New InusualesDivisas
                  frm.Show()
                  frm.dtpFechaInicio.Value = dia
@@ -319,7 +282,6 @@ Public Class InusualesTests
                  Assert.Equal("Actualización grupal realizada", Mensajes.Last())
                  frm.Close()
              End Sub)
-        If fallo IsNot Nothing Then Throw fallo
         Assert.Equal({"3", "Cierre en grupo"}, {CStr(Fila(a, 3, 2)(0)), CStr(Fila(a, 3, 2)(1))})
         Assert.Equal({"3", "Operaciones conocidas"}, {CStr(Fila(b, 3, 6)(0)), CStr(Fila(b, 3, 6)(2))})
     End Sub
@@ -330,7 +292,6 @@ Public Class InusualesTests
         Consulta("INSERT INTO cat_CASFIM_ext (Clave, RazonSocial) VALUES ('INU1', 'BANCO INU')")
         EnUI(Sub()
                  Limpia()
-                 fallo = Nothing
                  clsVaribles.Id_Transaccion = "424242" : clsVaribles.Id_Producto = "8" : clsVaribles.Id_Patron = "2" : clsVaribles.Id_EstatusTransaccion = "1"
                  Dim d As New Detalles
                  d.Show()
@@ -358,7 +319,6 @@ Public Class InusualesTests
                  d.btnPersonasRelacionadas.PerformClick()
                  d.Close()
              End Sub)
-        If fallo IsNot Nothing Then Throw fallo
         Dim r = Consulta("SELECT IdTipoAlarma, NoCuenta, Nombre, APaterno FROM PersonasRelacionadas WHERE IdTransaccion = 424242").Rows
         Assert.Equal(1, r.Count)
         Assert.Equal({"2", "998877", "Tercero", "Relacionado"}, r(0).ItemArray.Select(Function(v) CStr(v)).ToArray())
@@ -371,7 +331,6 @@ Public Class InusualesTests
         Dim id = Operacion("CREDITO", c(1), 7777D, dia, "REF-NUE-1")
         EnUI(Sub()
                  Limpia()
-                 fallo = Nothing
                  Dim frm As New FrmNewInsuales
                  frm.Show()
                  frm.CMBProducto.SelectedValue = 8
@@ -393,12 +352,10 @@ Public Class InusualesTests
                                                 f.BTAceptar.PerformClick()
                                             End Sub)
                  DobleClic(frm.GridCentral)
-                 If fallo IsNot Nothing Then Throw fallo
                  Assert.Equal("Operación satisfactoria ", Mensajes.Last())
                  Assert.Equal(0, frm.GridCentral.RowCount)
                  frm.Close()
              End Sub)
-        If fallo IsNot Nothing Then Throw fallo
         Dim r = Consulta("SELECT IdTipoAlarma, IdEstatusAlarma, Razon FROM TransaccionReporte WHERE IdTransaccion = @p0 AND IdProducto = 8 AND IdPatron = 4", id).Rows(0)
         Assert.Equal({"2", "2", "Monto atipico"}, {CStr(r(0)), CStr(r(1)), CStr(r(2))})
     End Sub
@@ -413,7 +370,6 @@ Public Class InusualesTests
         Alarma(p2, 8, 104, 2, dia)
         EnUI(Sub()
                  Limpia()
-                 fallo = Nothing
                  Dim frm As New FRMFraccionadas
                  frm.Show()
                  frm.cboProducto.SelectedValue = 8
@@ -432,17 +388,15 @@ Public Class InusualesTests
                                                    d.BTExportar.PerformClick()
                                                    Assert.Equal("Exportación completa", Mensajes.Last())
                                                End Sub)
-                 GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.dgvFraccionada, {New DataGridViewCellEventArgs(2, 0)})
-                 If fallo IsNot Nothing Then Throw fallo
+                 Invoca(frm.dgvFraccionada, "OnCellDoubleClick", New DataGridViewCellEventArgs(2, 0))
                  AlAbrir(Of Detalles)(Sub(d)
                                           d.cmbEstatus.SelectedValue = 4
                                           d.txtRazon.Text = "Estructuracion confirmada"
                                           d.BtnGuardar.PerformClick()
                                       End Sub)
-                 GetType(DataGridView).GetMethod("OnRowHeaderMouseDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.dgvFraccionada, {New DataGridViewCellMouseEventArgs(-1, 0, 0, 0, New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0))})
+                 Invoca(frm.dgvFraccionada, "OnRowHeaderMouseDoubleClick", New DataGridViewCellMouseEventArgs(-1, 0, 0, 0, New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0)))
                  frm.Close()
              End Sub)
-        If fallo IsNot Nothing Then Throw fallo
         Assert.Contains("Actualizacion Realizada", Mensajes)
         Dim r = Fila(p2, 8, 104)
         Assert.Equal({"4", "Estructuracion confirmada"}, {CStr(r(0)), CStr(r(2))})
@@ -470,7 +424,7 @@ Public Class InusualesTests
                  frm.cboNacionalidad.SelectedValue = "ZI"
                  frm.cboProducto.SelectedValue = 8
                  frm.cmbEstado.SelectedValue = 33
-                 GetType(ComboBox).GetMethod("OnDropDownClosed", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.cmbEstado, {EventArgs.Empty})
+                 Invoca(frm.cmbEstado, "OnDropDownClosed", EventArgs.Empty)
                  frm.cmbPlaza.SelectedIndex = 0
                  frm.cmbEstatusOper.SelectedValue = 5
                  frm.BtnAlta.PerformClick()

@@ -6,41 +6,7 @@ Imports CLIENTE
 ''' </summary>
 <Collection("UI")>
 Public Class PreocupantesTests
-    Private Shared fallo As Exception
     Private Shared ReadOnly Dia As New Date(2033, 5, 17)
-
-    ' Runs accion on the first visible form of type T (modal dialogs block the caller), then closes it
-    ' (again on the next ticks if it was still loading).
-    Private Shared Sub AlAbrir(Of T As Form)(ByVal accion As Action(Of T))
-        Dim reloj As New Timer With {.Interval = 50}
-        Dim hecho As T = Nothing
-        AddHandler reloj.Tick, Sub()
-                                   Dim f = If(hecho, Application.OpenForms.OfType(Of T).FirstOrDefault(Function(x) x.Visible))
-                                   If f Is Nothing Then Return
-                                   If hecho Is Nothing Then
-                                       hecho = f
-                                       Try
-                                           accion(f)
-                                       Catch ex As Exception
-                                           fallo = ex
-                                       End Try
-                                   End If
-                                   If Not f.IsDisposed AndAlso f.Visible Then f.Close()
-                                   If f.IsDisposed OrElse Not f.Visible Then reloj.Stop()
-                               End Sub
-        reloj.Start()
-    End Sub
-
-    Private Shared Sub Revisa()
-        Dim ex = fallo
-        fallo = Nothing
-        If ex IsNot Nothing Then Throw New Exception(ex.Message, ex)
-    End Sub
-
-    Private Shared Sub Invoca(ByVal control As Object, ByVal metodo As String, ByVal e As EventArgs)
-        Dim m = control.GetType().GetMethod(metodo, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {e.GetType()}, Nothing)
-        m.Invoke(control, {e})
-    End Sub
 
     Private Shared Function Id(ByVal sql As String, ByVal ParamArray valores() As Object) As Integer
         Return CInt(Consulta(sql, valores).Rows(0)(0))
@@ -119,7 +85,6 @@ Public Class PreocupantesTests
                  Invoca(frm.DataGrid1, "OnDoubleClick", EventArgs.Empty)
                  frm.Close()
              End Sub)
-        Revisa()
         Assert.Equal({"3"}, vistos.ToArray())
         Assert.Equal(a(1).ToString(), clsVaribles.Id_Transaccion)
     End Sub
@@ -156,7 +121,6 @@ Public Class PreocupantesTests
                  frm.btnDetalle.PerformClick()
                  frm.Close()
              End Sub)
-        Revisa()
         Dim r = Consulta("SELECT RFC, IdPlaza, IdPatron FROM FuncionarioReportado WHERE IdTransaccion = @p0 AND IdProducto = 8 AND IdAlarma = 3", a(1)).Rows(0)
         Assert.Equal({"RIAA850307XY1", p(1).ToString(), "1"}, {CStr(r(0)), CStr(r(1)), CStr(r(2))})
     End Sub
@@ -190,7 +154,6 @@ Public Class PreocupantesTests
                  frm.BtnAlta.PerformClick()
                  frm.Close()
              End Sub)
-        Revisa()
         Assert.Equal({"Operacion Satisfactoria", "Operacion Satisfactoria"}, Mensajes.ToArray())
         Dim r = Consulta("SELECT IdEstatusAlarma, Razon, IdPatron, IdSubProducto FROM TransaccionReporte WHERE IdTransaccion = @p0 AND IdProducto = 8 AND IdTipoAlarma = 3", a(1))
         Assert.Equal(1, r.Rows.Count)
@@ -230,7 +193,6 @@ Public Class PreocupantesTests
                  adm.BtnCambios.PerformClick()
                  adm.Close()
              End Sub)
-        Revisa()
         Assert.Equal({"Primero debes seleccionar una transacción", "Complete la información para registrar", "Operacion Satisfactoria", "Operacion Satisfactoria"}, Mensajes.ToArray())
         Dim r = Consulta("SELECT Clave, Nombre, APaterno, AMaterno, IDTransaccion, IDProducto FROM CuentasRel WHERE idCuenta = @p0", a(2))
         Assert.Equal(1, r.Rows.Count)
@@ -333,7 +295,6 @@ Public Class PreocupantesTests
                  frm.Close()
                  Threading.Thread.CurrentThread.CurrentCulture = cultura
              End Sub)
-        Revisa()
         Assert.Equal("Detalle Divisas", visto)
         Assert.Equal(a(1) + 900000, clsVaribles.idtransaccion)
     End Sub

@@ -43,20 +43,14 @@ Public Class RegulatoriosTests
 
     ''' <summary>Saves the SITI parameters through FrmParamSITI (folders under ruta) as ReporteCNBV's Parámetros does.</summary>
     Private Shared Sub Parametros(ByVal cnbv As ReporteCNBV, ByVal ruta As String)
-        Dim t As New Timer With {.Interval = 50}
-        AddHandler t.Tick, Sub()
-                               Dim p = Application.OpenForms.OfType(Of FrmParamSITI).FirstOrDefault()
-                               If p Is Nothing Then Return
-                               t.Stop()
-                               p.TXTOrganismo.Text = "1002"
-                               p.TXTIns.Text = "40060"
-                               p.TXTRutaRelevantes.Text = Path.Combine(ruta, "rel")
-                               p.TXTRutaInu.Text = Path.Combine(ruta, "inu")
-                               p.TXTRutaPre.Text = Path.Combine(ruta, "pre")
-                               p.BTGrabar.PerformClick()
-                               p.Close()
-                           End Sub
-        t.Start()
+        AlAbrir(Of FrmParamSITI)(Sub(p)
+                                     p.TXTOrganismo.Text = "1002"
+                                     p.TXTIns.Text = "40060"
+                                     p.TXTRutaRelevantes.Text = Path.Combine(ruta, "rel")
+                                     p.TXTRutaInu.Text = Path.Combine(ruta, "inu")
+                                     p.TXTRutaPre.Text = Path.Combine(ruta, "pre")
+                                     p.BTGrabar.PerformClick()
+                                 End Sub)
         cnbv.BTParametros.PerformClick()
     End Sub
 
@@ -129,19 +123,6 @@ Public Class RegulatoriosTests
         Assert.StartsWith("3;", pre.Single())
         Assert.Contains(";CTA91003;", pre.Single())
         Assert.Equal(2, CInt(Consulta("SELECT COUNT(*) FROM TransaccionReporte WHERE IdTransaccion IN (91002, 91003) AND IdEstatusAlarma = 5").Rows(0)(0)))
-    End Sub
-
-    ''' <summary>Runs accion on the next form of type T that opens (a modal dialog), then closes it.</summary>
-    Private Shared Sub AlAbrir(Of T As Form)(ByVal accion As Action(Of T))
-        Dim reloj As New Timer With {.Interval = 50}
-        AddHandler reloj.Tick, Sub()
-                                   Dim f = Application.OpenForms.OfType(Of T).FirstOrDefault()
-                                   If f Is Nothing Then Return
-                                   reloj.Stop()
-                                   accion(f)
-                                   f.Close()
-                               End Sub
-        reloj.Start()
     End Sub
 
     ''' <summary>Chooses the record of id in a query grid (current and selected row).</summary>
@@ -354,10 +335,6 @@ Public Class RegulatoriosTests
         Assert.Equal({"INFORME DE PRUEBA", "OFICIAL DE CUMPLIMIENTO", "GERENTE", "TEXAS", "ELM"}, {"objeto_convenio", "nombre_cargo_funcionario_autorizado_institucion_credito", "nombre_cargo_funcionario_autorizado_entidad_financiera_extranjera", "estado_provincia", "calle"}.Select(Function(n) x.Descendants(ns + n).First.Value).ToArray())
     End Sub
 
-    Private Shared Sub DobleClic(ByVal c As Control)
-        GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
-    End Sub
-
     <Fact>
     Public Sub Lineas_de_transferencia_se_consultan_por_mes_y_se_editan_en_su_dialogo()
         Consulta("INSERT INTO TransferenciaInternacional (Fecha, Campo1, Campo2, Campo3) VALUES ('2029-03-05', 'A1', 'B1', 'C1'), ('2029-03-20', 'A2', 'B2', 'C2'), ('2029-04-01', 'A3', 'B3', 'C3')")
@@ -375,20 +352,15 @@ Public Class RegulatoriosTests
                      Assert.Equal(2, g.RowCount)
                      g.Row = 1
                      Dim visto As String = Nothing
-                     Dim t As New Timer With {.Interval = 50}
-                     AddHandler t.Tick, Sub()
-                                            Dim d = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.GetType Is p.Value)
-                                            If d Is Nothing Then Return
-                                            t.Stop()
-                                            Dim c = Function(nombre As String) CType(d.Controls.Find(nombre, True)(0), TextBox)
-                                            visto = c("txtC1").Text
-                                            c("txtC2").Text = ""
-                                            CType(d.Controls.Find("btnGuardar", True)(0), Button).PerformClick()
-                                            Assert.True(d.Visible)
-                                            c("txtC2").Text = "EDITADO" & n
-                                            CType(d.Controls.Find("btnGuardar", True)(0), Button).PerformClick()
-                                        End Sub
-                     t.Start()
+                     AlAbrir(Of Form)(Sub(d)
+                                          Dim c = Function(nombre As String) CType(d.Controls.Find(nombre, True)(0), TextBox)
+                                          visto = c("txtC1").Text
+                                          c("txtC2").Text = ""
+                                          CType(d.Controls.Find("btnGuardar", True)(0), Button).PerformClick()
+                                          Assert.True(d.Visible)
+                                          c("txtC2").Text = "EDITADO" & n
+                                          CType(d.Controls.Find("btnGuardar", True)(0), Button).PerformClick()
+                                      End Sub, Function(x) x.GetType Is p.Value)
                      DobleClic(g)
                      f.Close()
                      Assert.Equal("A2", visto)

@@ -6,26 +6,6 @@ Imports CLIENTE
 ''' </summary>
 <Collection("UI")>
 Public Class ReportesTests
-    Private Shared visto As Object
-
-    ' Reads the first visible form of type T once it opens (modal dialogs block the caller), then closes it.
-    Private Shared Sub AlAbrir(Of T As Form)(ByVal lee As Func(Of T, Object))
-        visto = Nothing
-        Dim reloj As New Timer With {.Interval = 50}
-        AddHandler reloj.Tick, Sub()
-                                   Dim f = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(x) x.Visible)
-                                   If f Is Nothing Then Return
-                                   reloj.Stop()
-                                   Try
-                                       visto = lee(f)
-                                   Catch ex As Exception
-                                       visto = ex
-                                   End Try
-                                   f.Close()
-                               End Sub
-        reloj.Start()
-    End Sub
-
     Private Shared Sub Evento(ByVal c As Control, ByVal metodo As String)
         c.GetType().GetMethod(metodo, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
     End Sub
@@ -128,7 +108,8 @@ Public Class ReportesTests
                  Assert.DoesNotContain("MGT-DO-2", cuentas)
                  Assert.DoesNotContain("MGT-DO-3", cuentas)
                  f.DataGrid1.Row = cuentas.IndexOf("MGT-DO-1")
-                 AlAbrir(Of DetalleDormantAccount)(Function(d) CType(d.DataGrid1.DataSource, DataSet).Tables("Tabla").Rows.Cast(Of DataRow).Select(Function(r) r("Cuenta") & "/" & CDec(r("Monto")).ToString("0")).Single())
+                 Dim visto As String = Nothing
+                 AlAbrir(Of DetalleDormantAccount)(Sub(d) visto = CType(d.DataGrid1.DataSource, DataSet).Tables("Tabla").Rows.Cast(Of DataRow).Select(Function(r) r("Cuenta") & "/" & CDec(r("Monto")).ToString("0")).Single())
                  Evento(f.DataGrid1, "OnDoubleClick")
                  Assert.Equal("MGT-DO-1/100", visto)
                  f.opt_NeverOp.Checked = True
@@ -170,7 +151,8 @@ Public Class ReportesTests
                  Assert.Contains("MGT-OB-1", cuentas)
                  Assert.DoesNotContain("MGT-OB-2", cuentas)
                  f.dtgOperatividadBaja.CurrentRowIndex = cuentas.IndexOf("MGT-OB-1")
-                 AlAbrir(Of OperBaja)(Function(g) Puntos(g.Chart1))
+                 Dim visto As String = Nothing
+                 AlAbrir(Of OperBaja)(Sub(g) visto = Puntos(g.Chart1))
                  Evento(f.dtgOperatividadBaja, "OnDoubleClick")
                  Assert.Equal("05/01/2022=1;10/01/2022=1;15/01/2022=1;03/02/2022=1", visto)
                  Respuesta = DialogResult.Yes
@@ -296,12 +278,11 @@ Public Class ReportesTests
                  f.BtnConsul.PerformClick()
                  f.C1TrueDBGrid1.Row = 0
                  Dim graficas As New Dictionary(Of String, Object)
-                 For Each par In {Tuple.Create(Of Label, Action)(f.lblGeografia, Sub() AlAbrir(Of GeografiaGrafica)(Function(g) Puntos(g.Chart1))),
-                                  Tuple.Create(Of Label, Action)(f.lblTranXdia, Sub() AlAbrir(Of Patron_Transacciones)(Function(g) Puntos(g.Chart1))),
-                                  Tuple.Create(Of Label, Action)(f.lblDivisa, Sub() AlAbrir(Of FrmDivisaGrafica)(Function(g) Puntos(g.Controls.OfType(Of SoftwareFX.ChartFX.Chart).Single())))}
+                 For Each par In {Tuple.Create(Of Label, Action)(f.lblGeografia, Sub() AlAbrir(Of GeografiaGrafica)(Sub(g) graficas("lblGeografia") = Puntos(g.Chart1))),
+                                  Tuple.Create(Of Label, Action)(f.lblTranXdia, Sub() AlAbrir(Of Patron_Transacciones)(Sub(g) graficas("lblTranXdia") = Puntos(g.Chart1))),
+                                  Tuple.Create(Of Label, Action)(f.lblDivisa, Sub() AlAbrir(Of FrmDivisaGrafica)(Sub(g) graficas("lblDivisa") = Puntos(g.Controls.OfType(Of SoftwareFX.ChartFX.Chart).Single())))}
                      par.Item2.Invoke()
                      Evento(par.Item1, "OnClick")
-                     graficas(par.Item1.Name) = visto
                  Next
                  Assert.Empty(Mensajes)
                  Assert.Equal("MGT PLAZA=3", graficas("lblGeografia"))

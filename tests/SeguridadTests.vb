@@ -7,26 +7,9 @@ Imports CLIENTE
 <Collection("UI")>
 Public Class SeguridadTests
 
-    Private Shared Sub Invoca(ByVal c As Control, ByVal metodo As String, ByVal e As EventArgs)
-        Dim m = c.GetType().GetMethod(metodo, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {e.GetType()}, Nothing)
-        m.Invoke(c, {e})
-    End Sub
-
     Private Shared Function Valor(ByVal sql As String, ByVal ParamArray p() As Object) As Object
         Return Consulta(sql, p).Rows(0)(0)
     End Function
-
-    ' Runs accion on the first visible form of type T (a dialog opened modally by the code under test).
-    Private Shared Sub AlAbrir(Of T As Form)(ByVal accion As Action(Of T))
-        Dim reloj As New Timer With {.Interval = 100}
-        AddHandler reloj.Tick, Sub()
-                                   Dim f = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(x) x.Visible)
-                                   If f Is Nothing Then Return
-                                   reloj.Stop()
-                                   accion(f)
-                               End Sub
-        reloj.Start()
-    End Sub
 
     ' Logs in through Login as usuario; True when it was accepted.
     Private Shared Function Entra(ByVal usuario As String) As Boolean
@@ -105,7 +88,6 @@ Public Class SeguridadTests
                                          f.chkPerfil.Checked = False
                                          f.chkReviewer.Checked = True
                                          f.BtnAlta.PerformClick()
-                                         f.Close()
                                      End Sub)
                  p.BtnNuevo.PerformClick()
                  Assert.Equal("El Nombre del Perfil no puede ser un valor nulo, Favor de validar", Mensajes(0))
@@ -121,7 +103,6 @@ Public Class SeguridadTests
                  Dim marcas As Boolean() = Nothing
                  AlAbrir(Of Permiso)(Sub(f)
                                          marcas = {f.chkUsuario.Checked, f.chkPerfil.Checked, f.chkReviewer.Checked, f.chkTipoCambio.Checked}
-                                         f.Close()
                                      End Sub)
                  p.BtnAlta.PerformClick()
                  Assert.Equal({True, False, True, False}, marcas)
