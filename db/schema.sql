@@ -623,3 +623,380 @@ CREATE TABLE FTI (
   extension_telefono VARCHAR(10), correo_electronico VARCHAR(100), fiel VARCHAR(50),
   ANIO VARCHAR(4), MES VARCHAR(2), FOLIOGENERAL INT
 );
+
+-- CAT
+-- The unit catalogues kept by frmCatalogos and frmCatalogosBinarios: the table each lives in and its columns.
+-- A catalogue added through the screens gets the conventional column names.
+CREATE TABLE CATALOGOS (
+  IdCatalogo INT PRIMARY KEY,
+  Catalogo VARCHAR(100) NOT NULL,
+  Tabla VARCHAR(64) NOT NULL DEFAULT '',
+  CampoId VARCHAR(64) NOT NULL DEFAULT 'Id',
+  CampoNombre VARCHAR(64) NOT NULL DEFAULT 'Nombre',
+  CampoActivo VARCHAR(64) NOT NULL DEFAULT 'Activo',
+  CampoExtra VARCHAR(64),
+  Activo TINYINT(1) NOT NULL DEFAULT 1
+);
+CREATE TABLE CATALOGOALIAS (
+  IdCatalogo INT NOT NULL, IdRegistro INT NOT NULL, IdAlias INT NOT NULL, Alias VARCHAR(100),
+  PRIMARY KEY (IdCatalogo, IdRegistro, IdAlias)
+);
+CREATE TABLE CAT_OFICIAL (IdOficial INT PRIMARY KEY, Oficial VARCHAR(100), Activo TINYINT(1) NOT NULL DEFAULT 1);
+CREATE TABLE CAT_INSTITUCIONAL (IdInstitucional INT PRIMARY KEY, Institucional VARCHAR(100), Activo TINYINT(1) NOT NULL DEFAULT 1);
+CREATE TABLE CAT_NACIONALIDAD (IdNacionalidad INT PRIMARY KEY, Nacionalidad VARCHAR(100), Activo TINYINT(1) NOT NULL DEFAULT 1);
+CREATE TABLE CAT_MUNICIPIO (IdMunicipio INT PRIMARY KEY, Municipio VARCHAR(100), IdEstado INT, Activo TINYINT(1) NOT NULL DEFAULT 1);
+CREATE TABLE CAT_GENERO (IdSexo INT PRIMARY KEY, Sexo VARCHAR(20), Activo TINYINT(1) NOT NULL DEFAULT 1);
+-- The applications an agent, office or agency address belongs to (FrmAgentes, FrmOficinas, FrmDirAgencia).
+CREATE TABLE CAT_APLICATIVO (IdAplicativo INT PRIMARY KEY, Aplicativo VARCHAR(100), Activo TINYINT(1) NOT NULL DEFAULT 1);
+-- Organisms and country classifications as db/staging/kyc.sql defines them (classifications also get Activo here).
+CREATE TABLE IF NOT EXISTS CAT_ORGANISMOINTERNACIONAL (
+  IdOrganismo INT AUTO_INCREMENT PRIMARY KEY,
+  Organismo VARCHAR(200) NOT NULL,
+  Activo TINYINT(1) NOT NULL DEFAULT 1
+);
+CREATE TABLE IF NOT EXISTS CAT_CLASIFICACIONPAIS (IdClasificacion INT AUTO_INCREMENT PRIMARY KEY, Clasificacion VARCHAR(100) NOT NULL,
+  Activo TINYINT(1) NOT NULL DEFAULT 1);
+ALTER TABLE cat_tipooperacion ADD COLUMN Activo TINYINT(1) NOT NULL DEFAULT 1;
+ALTER TABLE CAT_ACTIVIDADECONOMICA ADD COLUMN Activo TINYINT(1) NOT NULL DEFAULT 1;
+ALTER TABLE IEF_CATENTFIN ADD COLUMN Activo TINYINT(1) NOT NULL DEFAULT 1;
+ALTER TABLE cat_producto ADD COLUMN NoCamposLayout INT;
+ALTER TABLE CAT_PAIS ADD COLUMN IdOrganismo INT;
+-- Officers (same definition as db/staging/pre.sql, which reads them).
+CREATE TABLE IF NOT EXISTS FUNCIONARIO (
+  IdFuncionario INT AUTO_INCREMENT PRIMARY KEY,
+  NoEmpleado VARCHAR(20),
+  Nombre VARCHAR(100),
+  ApellidoPaterno VARCHAR(100),
+  ApellidoMaterno VARCHAR(100),
+  FechaNacimiento DATETIME,
+  IdSexo INT,
+  IdPaisNacimiento INT,
+  IdEstadoNacimiento INT,
+  IdPais INT,
+  IdEstado INT,
+  IdMunicipio INT,
+  IdPlaza INT,
+  IdNacionalidad INT,
+  IdSucursal INT,
+  RFC VARCHAR(13),
+  CURP VARCHAR(18),
+  Calle VARCHAR(200),
+  NumeroExt VARCHAR(20),
+  NumeroInt VARCHAR(20),
+  Colonia VARCHAR(100),
+  CP VARCHAR(5),
+  Telefono VARCHAR(20),
+  Email VARCHAR(100),
+  Area VARCHAR(100),
+  Departamento VARCHAR(100),
+  Puesto VARCHAR(100),
+  FechaAlta DATETIME,
+  FechaBaja DATETIME,
+  Estatus INT
+);
+
+-- INU
+-- MariaDB, sql_mode=MSSQL. INU additions.
+
+-- Every product table with its product id (2 and 3 share MERCADODECAPITALES).
+CREATE OR REPLACE VIEW inu_operacion AS
+  SELECT 1 AS IdProducto, t.* FROM BANCATRADICIONAL t UNION ALL
+  SELECT 2, t.* FROM MERCADODECAPITALES t UNION ALL
+  SELECT 3, t.* FROM MERCADODECAPITALES t UNION ALL
+  SELECT 4, t.* FROM SOCIEDADESDEINVERSION t UNION ALL
+  SELECT 5, t.* FROM TESORERIA t UNION ALL
+  SELECT 6, t.* FROM DERIVADOS t UNION ALL
+  SELECT 7, t.* FROM BANCAINTERNACIONAL t UNION ALL
+  SELECT 8, t.* FROM CREDITO t UNION ALL
+  SELECT 11, t.* FROM DIVISAS t;
+-- One operation with its account, client and catalogue texts.
+CREATE OR REPLACE VIEW inu_oper AS
+  SELECT o.IdProducto, o.IdTransaccion, o.IdSubProducto, o.IdTipoOperacion, o.IdInstrumentoMonetario, o.IdMoneda,
+         o.IdSucursal, o.Monto, o.MontoMB, o.Fecha, o.Hora, o.NumeroReferencia, ct.IdCuenta, ct.no_cuenta, cl.idcliente,
+         TRIM(CONCAT_WS(' ', cl.CLIENTENOM, cl.APATERNO, cl.AMATERNO)) AS NombreCliente, cl.RFC, cl.TipoPersona,
+         sp.SubProducto, tp.tipooperacion, im.Nombre AS Instrumento, mn.ALIASID AS Moneda, sc.NOMBRESUCURSAL AS Sucursal
+  FROM inu_operacion o
+  LEFT JOIN CUENTA ct ON ct.IdCuenta = o.IdCuenta
+  LEFT JOIN CLIENTE cl ON cl.idcliente = ct.idcliente
+  LEFT JOIN cat_subproducto sp ON sp.IdSubProducto = o.IdSubProducto
+  LEFT JOIN cat_tipooperacion tp ON tp.idtipooperacion = o.IdTipoOperacion
+  LEFT JOIN CAT_INSTRUMENTOMONETARIO im ON im.IdInstrumentoMonetario = o.IdInstrumentoMonetario
+  LEFT JOIN CAT_MONEDA mn ON mn.IDMONEDA = o.IdMoneda
+  LEFT JOIN CAT_SUCURSAL sc ON sc.IDSUCURSAL = o.IdSucursal;
+-- One alarm with its operation.
+CREATE OR REPLACE VIEW inu_alarma AS
+  SELECT tr.IdTransaccion, tr.IdProducto, tr.IdSubProducto AS IdSubproducto, tr.IdPatron, tr.IdTipoAlarma,
+         tr.IdEstatusAlarma, ta.ALARMA AS TipoAlarma, p.PATRON, e.ESTATUSALARMA, tr.Fecha AS FechaAlarma,
+         tr.FechaDeteccion, tr.Nota, tr.Razon, tr.b24H, cp.producto,
+         CASE WHEN tr.IdPatron = 4 THEN 'USUARIO' ELSE 'SISTEMA' END AS ReportadoPor,
+         o.IdCuenta, o.no_cuenta, o.idcliente, o.NombreCliente, o.RFC, o.TipoPersona, o.Monto, o.MontoMB, o.Fecha, o.Hora,
+         o.NumeroReferencia, o.SubProducto, o.tipooperacion, o.Instrumento, o.Moneda, o.Sucursal
+  FROM TransaccionReporte tr
+  LEFT JOIN inu_oper o ON o.IdProducto = tr.IdProducto AND o.IdTransaccion = tr.IdTransaccion
+  LEFT JOIN CAT_TIPO_ALARMA ta ON ta.IDTIPOALARMA = tr.IdTipoAlarma
+  LEFT JOIN cat_patron p ON p.IDPATRON = tr.IdPatron
+  LEFT JOIN CAT_ESTATUSALARMA e ON e.IDESTATUSALARMA = tr.IdEstatusAlarma
+  LEFT JOIN cat_producto cp ON cp.idproducto = tr.IdProducto;
+
+-- KYC
+CREATE TABLE IF NOT EXISTS PAISCLASIFICACION (
+  IdPais INT NOT NULL,
+  IdOrganismo INT NOT NULL,
+  IdClasificacion INT NOT NULL,
+  PRIMARY KEY (IdPais, IdOrganismo, IdClasificacion)
+);
+ALTER TABLE ListaRestringida ADD COLUMN alias VARCHAR(300), ADD COLUMN direccion VARCHAR(500),
+  ADD COLUMN observaciones TEXT, ADD COLUMN id_pais INT, ADD COLUMN FechaAlta DATETIME;
+ALTER TABLE ListaRestringida ADD FULLTEXT INDEX ftLRNombre (nombre), ADD FULLTEXT INDEX ftLRObservaciones (observaciones);
+-- One row per client matched against a list entry by the list process; the percentages are the process's.
+ALTER TABLE listacliente ADD COLUMN PorcentajeNombre DECIMAL(5,2), ADD COLUMN PorcentajeObs DECIMAL(5,2),
+  ADD COLUMN TipoFigura VARCHAR(50);
+CREATE TABLE ListaRestringidaSPID (
+  ID INT AUTO_INCREMENT PRIMARY KEY,
+  CLAVE VARCHAR(50),
+  NOMBRE VARCHAR(300) NOT NULL,
+  RAZON VARCHAR(1000),
+  BLOQUEADO TINYINT(1) NOT NULL DEFAULT 0,
+  FECHAMODIFICACION DATETIME
+);
+-- Screening HITs of payment messages (OT): two reviewers and the compliance officer qualify each one.
+CREATE TABLE procesoHIT (
+  Id INT AUTO_INCREMENT PRIMARY KEY,
+  IdOT VARCHAR(50) NOT NULL,
+  CadenaOT LONGTEXT,
+  Estado VARCHAR(20) NOT NULL DEFAULT 'PENDIENTE',
+  Fecha DATETIME NOT NULL,
+  Detalles LONGTEXT,
+  IdUsuario1 INT, calif1 TINYINT(1), FechaCalif1 DATETIME,
+  IdUsuario2 INT, calif2 TINYINT(1), FechaCalif2 DATETIME,
+  IdUsuarioOC INT, califOC TINYINT(1), FechaCalifOC DATETIME,
+  RespuestaIntegrador VARCHAR(1000), FechaRespuesta DATETIME,
+  KEY (Fecha)
+);
+-- Transactional profile declared by the client in its KYC (monthly amount and number of operations).
+CREATE TABLE KYC_PERFILTRANSACCIONAL (
+  idcliente INT PRIMARY KEY,
+  MontoDeclarado DECIMAL(18,2) NOT NULL DEFAULT 0,
+  NumOperacionesDeclarado INT NOT NULL DEFAULT 0
+);
+-- Restricted-list rows with their organism and country, for the searches below.
+CREATE OR REPLACE VIEW vLRBusqueda AS
+  SELECT l.id_listarestringida, l.nombre AS Nombre, o.Organismo, p.PAIS AS Pais, l.alias AS Alias,
+         l.direccion AS Direccion, l.observaciones AS Observaciones,
+         CASE WHEN l.estatus <> 0 THEN 'Activo' ELSE 'Inactivo' END AS Estatus,
+         l.estatus AS idEstatus, l.id_organismo, l.id_pais
+  FROM ListaRestringida l
+  LEFT JOIN CAT_ORGANISMOINTERNACIONAL o ON o.IdOrganismo = l.id_organismo
+  LEFT JOIN CAT_PAIS p ON p.IDPAIS = l.id_pais;
+
+-- MGT
+-- MariaDB, sql_mode=MSSQL. MGT and GRA additions (operational reports and charts).
+-- Reads the views inu_operacion / inu_oper / inu_alarma (staging/inu.sql) and KYC_PERFILTRANSACCIONAL (staging/kyc.sql).
+
+-- Cash-amount ranges of the transactions report (FrTransaccionesXGpo filter "Montos").
+ALTER TABLE cat_MontosEfectivo ADD COLUMN MontoMinimo DECIMAL(18,2), ADD COLUMN MontoMaximo DECIMAL(18,2);
+
+-- PRE
+-- The officer in charge of an account: a worrying operation is found through the account's officer.
+ALTER TABLE CUENTA ADD COLUMN IF NOT EXISTS IdFuncionario INT;
+-- The employee reported in a worrying-operation alarm (OperPreoAdminDetalle).
+CREATE TABLE FuncionarioReportado (
+  IdTransaccion INT NOT NULL,
+  IdProducto INT NOT NULL,
+  IdAlarma INT NOT NULL,
+  IdPatron INT NOT NULL,
+  Nombre VARCHAR(100),
+  ApePaterno VARCHAR(100),
+  ApeMaterno VARCHAR(100),
+  RFC VARCHAR(13),
+  CURP VARCHAR(18),
+  FechaNacimiento DATETIME,
+  Domicilio VARCHAR(200),
+  Colonia VARCHAR(200),
+  IdPlaza INT,
+  Telefono VARCHAR(20),
+  ActividadEcon VARCHAR(10),
+  PRIMARY KEY (IdTransaccion, IdProducto, IdAlarma, IdPatron)
+);
+
+-- REG
+-- MariaDB, sql_mode=MSSQL. REG additions.
+
+-- Stored report lines (prototype screens: transferencia de informacion, acuerdos, reporte 6 and their edit dialogs).
+CREATE TABLE TransferenciaInternacional (
+  IdTransferencia INT AUTO_INCREMENT PRIMARY KEY, Fecha DATETIME NULL,
+  Campo1 VARCHAR(200), Campo2 VARCHAR(200), Campo3 VARCHAR(200)
+);
+-- Cheques de caja (FCC): the columns in the order sp_ConsultaFCC returns them; all text as the UIF file takes it.
+CREATE TABLE FCC (
+  IdFCC INT AUTO_INCREMENT PRIMARY KEY, trimestre_reportado VARCHAR(7),
+  clave_organo_regulador VARCHAR(200) NOT NULL DEFAULT '', clave_entidad VARCHAR(200) NOT NULL DEFAULT '',
+  folio_consecutivo VARCHAR(200) NOT NULL DEFAULT '', folio_previo VARCHAR(200) NOT NULL DEFAULT '',
+  fecha VARCHAR(200) NOT NULL DEFAULT '', clave_sucursal VARCHAR(200) NOT NULL DEFAULT '',
+  numero_cheque VARCHAR(200) NOT NULL DEFAULT '', moneda_cheque VARCHAR(200) NOT NULL DEFAULT '',
+  monto_cheque VARCHAR(200) NOT NULL DEFAULT '', nombre_beneficiario VARCHAR(200) NOT NULL DEFAULT '',
+  medio_liquidacion_expedicion VARCHAR(200) NOT NULL DEFAULT '',
+  numero_cuenta_cargo_expedicion VARCHAR(200) NOT NULL DEFAULT '',
+  moneda_liquidacion_expedicion VARCHAR(200) NOT NULL DEFAULT '',
+  monto_liquidacion_expedicion VARCHAR(200) NOT NULL DEFAULT '',
+  institucion_emisora VARCHAR(200) NOT NULL DEFAULT '', medio_liquidacion_cobro VARCHAR(200) NOT NULL DEFAULT '',
+  numero_cuenta_abono_cobro VARCHAR(200) NOT NULL DEFAULT '',
+  moneda_liquidacion_cobro VARCHAR(200) NOT NULL DEFAULT '',
+  monto_liquidacion_cobro VARCHAR(200) NOT NULL DEFAULT '', nombre_usuario_pf VARCHAR(200) NOT NULL DEFAULT '',
+  apellido_paterno_usuario_pf VARCHAR(200) NOT NULL DEFAULT '',
+  apellido_materno_usuario_pf VARCHAR(200) NOT NULL DEFAULT '',
+  fecha_nacimiento_usuario_pf VARCHAR(200) NOT NULL DEFAULT '', curp_usuario_pf VARCHAR(200) NOT NULL DEFAULT '',
+  rfc_usuario_pf VARCHAR(200) NOT NULL DEFAULT '', pais_nacionalidad_usuario_pf VARCHAR(200) NOT NULL DEFAULT '',
+  correo_electronico_usuario_pf VARCHAR(200) NOT NULL DEFAULT '',
+  denominacion_razon_usuario_pm VARCHAR(200) NOT NULL DEFAULT '',
+  fecha_constitucion_usuario_pm VARCHAR(200) NOT NULL DEFAULT '', rfc_usuario_pm VARCHAR(200) NOT NULL DEFAULT '',
+  pais_nacionalidad_usuario_pm VARCHAR(200) NOT NULL DEFAULT '',
+  correo_electronico_usuario_pm VARCHAR(200) NOT NULL DEFAULT '',
+  nombre_cliente_pf VARCHAR(200) NOT NULL DEFAULT '', apellido_paterno_cliente_pf VARCHAR(200) NOT NULL DEFAULT '',
+  apellido_materno_cliente_pf VARCHAR(200) NOT NULL DEFAULT '',
+  fecha_nacimiento_cliente_pf VARCHAR(200) NOT NULL DEFAULT '', curp_cliente_pf VARCHAR(200) NOT NULL DEFAULT '',
+  rfc_cliente_pf VARCHAR(200) NOT NULL DEFAULT '', pais_nacimiento_cliente_pf VARCHAR(200) NOT NULL DEFAULT '',
+  pais_nacionalidad_cliente_pf VARCHAR(200) NOT NULL DEFAULT '',
+  actividad_economica_cliente_pf VARCHAR(200) NOT NULL DEFAULT '',
+  correo_electronico_cliente_pf VARCHAR(200) NOT NULL DEFAULT '',
+  denominacion_razon_cliente_pm VARCHAR(200) NOT NULL DEFAULT '',
+  fecha_constitucion_cliente_pm VARCHAR(200) NOT NULL DEFAULT '', rfc_cliente_pm VARCHAR(200) NOT NULL DEFAULT '',
+  pais_nacionalidad_cliente_pm VARCHAR(200) NOT NULL DEFAULT '',
+  giro_mercantil_cliente_pm VARCHAR(200) NOT NULL DEFAULT '',
+  correo_electronico_cliente_pm VARCHAR(200) NOT NULL DEFAULT '',
+  apoderado_legal_cliente_pm VARCHAR(200) NOT NULL DEFAULT '',
+  domicilio_nacional_unificado VARCHAR(200) NOT NULL DEFAULT '',
+  ciudad_poblacion_nacional_unificado VARCHAR(200) NOT NULL DEFAULT '',
+  colonia_nacional_unificado VARCHAR(200) NOT NULL DEFAULT '',
+  codigo_postal_nacional_unificado VARCHAR(200) NOT NULL DEFAULT '',
+  pais_extranjero VARCHAR(200) NOT NULL DEFAULT '', domicilio_extranjero_unificado VARCHAR(200) NOT NULL DEFAULT '',
+  ciudad_poblacion_extranjero_unificado VARCHAR(200) NOT NULL DEFAULT '',
+  colonia_extranjero_unificado VARCHAR(200) NOT NULL DEFAULT '',
+  codigo_postal_extranjero_unificado VARCHAR(200) NOT NULL DEFAULT '',
+  clave_pais_telefono VARCHAR(200) NOT NULL DEFAULT '', numero_telefono VARCHAR(200) NOT NULL DEFAULT '',
+  extension_telefono VARCHAR(200) NOT NULL DEFAULT '',
+  IdTransaccion INT, trimestre INT, anio INT
+);
+-- Dolares en efectivo (FDE): FrmDetalle reads every column by name.
+CREATE TABLE FDE (
+  IdFDE INT AUTO_INCREMENT PRIMARY KEY, trimestre_reportado VARCHAR(7),
+  clave_organo_regulador VARCHAR(120) NOT NULL DEFAULT '', clave_entidad VARCHAR(120) NOT NULL DEFAULT '',
+  folio_consecutivo VARCHAR(120) NOT NULL DEFAULT '', folio_previo VARCHAR(120) NOT NULL DEFAULT '',
+  fecha_hora VARCHAR(120) NOT NULL DEFAULT '', tipo_operacion VARCHAR(120) NOT NULL DEFAULT '',
+  cuenta_contrato VARCHAR(120) NOT NULL DEFAULT '', monto_operacion VARCHAR(120) NOT NULL DEFAULT '',
+  moneda VARCHAR(120) NOT NULL DEFAULT '', instrumento_monetario VARCHAR(120) NOT NULL DEFAULT '',
+  cuenta_contrato_liquidacion VARCHAR(120) NOT NULL DEFAULT '',
+  monto_operacion_liquidacion VARCHAR(120) NOT NULL DEFAULT '', moneda_liquidacion VARCHAR(120) NOT NULL DEFAULT '',
+  instrumento_monetario_liquidacion VARCHAR(120) NOT NULL DEFAULT '',
+  clave_sucursal VARCHAR(120) NOT NULL DEFAULT '', nombre_comisionista VARCHAR(120) NOT NULL DEFAULT '',
+  domicilio_comisionista VARCHAR(120) NOT NULL DEFAULT '', nombre_usuario VARCHAR(120) NOT NULL DEFAULT '',
+  apellido_paterno_usuario VARCHAR(120) NOT NULL DEFAULT '',
+  apellido_materno_usuario VARCHAR(120) NOT NULL DEFAULT '',
+  fecha_nacimiento_usuario VARCHAR(120) NOT NULL DEFAULT '', curp_usuario VARCHAR(120) NOT NULL DEFAULT '',
+  rfc_usuario VARCHAR(120) NOT NULL DEFAULT '', pais_nacimiento_usuario VARCHAR(120) NOT NULL DEFAULT '',
+  pais_nacionalidad_usuario VARCHAR(120) NOT NULL DEFAULT '',
+  domicilio_usuario_nacional_unificado VARCHAR(120) NOT NULL DEFAULT '',
+  ciudad_poblacion_usuario_nacional_unificado VARCHAR(120) NOT NULL DEFAULT '',
+  colonia_usuario_nacional_unificado VARCHAR(120) NOT NULL DEFAULT '',
+  entidad_federativa_usuario_nacional_separado VARCHAR(120) NOT NULL DEFAULT '',
+  codigo_postal_usuario_nacional_separado VARCHAR(120) NOT NULL DEFAULT '',
+  ciudad_poblacion_usuario_nacional_separado VARCHAR(120) NOT NULL DEFAULT '',
+  delegacion_municipio_usuario_nacional_separado VARCHAR(120) NOT NULL DEFAULT '',
+  colonia_usuario_nacional_separado VARCHAR(120) NOT NULL DEFAULT '',
+  calle_usuario_nacional_separado VARCHAR(120) NOT NULL DEFAULT '',
+  numero_exterior_usuario_extranjero_separado VARCHAR(120) NOT NULL DEFAULT '',
+  numero_interior_usuario_extranjero_separado VARCHAR(120) NOT NULL DEFAULT '',
+  pais_usuario_extranjero VARCHAR(120) NOT NULL DEFAULT '',
+  domicilio_usuario_extranjero_unificado VARCHAR(120) NOT NULL DEFAULT '',
+  ciudad_poblacion_usuario_extranjero_unificado VARCHAR(120) NOT NULL DEFAULT '',
+  colonia_usuario_extranjero_unificado VARCHAR(120) NOT NULL DEFAULT '',
+  estado_provincia_usuario_extranjero_separado VARCHAR(120) NOT NULL DEFAULT '',
+  codigo_postal_usuario_extranjero_separado VARCHAR(120) NOT NULL DEFAULT '',
+  ciudad_poblacion_usuario_extranjero_separado VARCHAR(120) NOT NULL DEFAULT '',
+  colonia_usuario_extranjero_separado VARCHAR(120) NOT NULL DEFAULT '',
+  calle_usuario_extranjero_separado VARCHAR(120) NOT NULL DEFAULT '',
+  tipo_identificacion_usuario VARCHAR(120) NOT NULL DEFAULT '',
+  numero_identificacion_usuario VARCHAR(120) NOT NULL DEFAULT '',
+  clave_pais_telefono_usuario VARCHAR(120) NOT NULL DEFAULT '',
+  numero_telefono_usuario VARCHAR(120) NOT NULL DEFAULT '',
+  extension_telefono_usuario VARCHAR(120) NOT NULL DEFAULT '',
+  correo_electronico_usuario VARCHAR(120) NOT NULL DEFAULT '', fiel_usuario VARCHAR(120) NOT NULL DEFAULT '',
+  nombre_pf_cliente VARCHAR(120) NOT NULL DEFAULT '', apellido_paterno_pf_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  apellido_materno_pf_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  fecha_nacimiento_pf_cliente VARCHAR(120) NOT NULL DEFAULT '', curp_pf_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  rfc_pf_cliente VARCHAR(120) NOT NULL DEFAULT '', pais_nacimiento_pf_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  pais_nacionalidad_pf_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  actividad_economica_pf_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  domicilio_nacional_unificado_pf_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  ciudad_poblacion_nacional_unificado_pf_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  colonia_nacional_unificado_pf_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  entidad_federativa_nacional_separado_pf_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  codigo_postal_nacional_separado_pf_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  ciudad_poblacion_nacional_separado_pf_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  delegacion_municipio_nacional_separado_pf_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  colonia_nacional_separado_pf_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  calle_nacional_separado_pf_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  numero_exterior_nacional_separado_pf_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  numero_interior_nacional_separado_pf_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  pais_extranjero_pf_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  domicilio_extranjero_unificado_pf_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  ciudad_poblacion_extranjero_unificado_pf_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  colonia_extranjero_unificado_pf_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  estado_provincia_extranjero_separado_pf_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  codigo_postal_extranjero_separado_pf_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  ciudad_poblacion_extranjero_separado_pf_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  colonia_extranjero_separado_pf_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  calle_extranjero_separado_pf_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  numero_exterior_extranjero_separado_pf_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  numero_interior_extranjero_separado_pf_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  clave_pais_telefono_pf_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  numero_telefono_pf_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  extension_telefono_pf_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  correo_electronico_pf_cliente VARCHAR(120) NOT NULL DEFAULT '', fiel_pf_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  denominacion_razon_pm_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  fecha_constitucion_pm_cliente VARCHAR(120) NOT NULL DEFAULT '', rfc_pm_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  pais_nacionalidad_pm_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  giro_mercantil_pm_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  domicilio_nacional_unificado_pm_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  ciudad_poblacion_nacional_unificado_pm_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  colonia_nacional_unificado_pm_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  entidad_federativa_nacional_separado_pm_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  codigo_postal_nacional_separado_pm_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  ciudad_poblacion_nacional_separado_pm_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  delegacion_municipio_nacional_separado_pm_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  colonia_nacional_separado_pm_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  calle_nacional_separado_pm_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  numero_exterior_nacional_separado_pm_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  numero_interior_nacional_separado_pm_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  pais_extranjero_pm_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  domicilio_extranjero_unificado_pm_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  ciudad_poblacion_extranjero_unificado_pm_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  colonia_extranjero_unificado_pm_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  estado_provincia_extranjero_separado_pm_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  codigo_postal_extranjero_separado_pm_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  ciudad_poblacion_extranjero_separado_pm_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  colonia_extranjero_separado_pm_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  calle_extranjero_separado_pm_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  numero_exterior_extranjero_separado_pm_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  numero_interior_extranjero_separado_pm_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  clave_pais_telefono_pm_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  numero_telefono_pm_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  extension_telefono_pm_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  correo_electronico_pm_cliente VARCHAR(120) NOT NULL DEFAULT '', fiel_pm_cliente VARCHAR(120) NOT NULL DEFAULT '',
+  apoderado_legal_pm_cliente VARCHAR(120) NOT NULL DEFAULT ''
+);
+-- Every product table with its product id, for the CNBV files.
+CREATE OR REPLACE VIEW reg_operacion AS
+  SELECT 1 AS IdProducto, t.* FROM BANCATRADICIONAL t UNION ALL SELECT 2, t.* FROM MERCADODECAPITALES t UNION ALL
+  SELECT 3, t.* FROM MERCADODECAPITALES t UNION ALL SELECT 4, t.* FROM SOCIEDADESDEINVERSION t UNION ALL
+  SELECT 5, t.* FROM TESORERIA t UNION ALL SELECT 6, t.* FROM DERIVADOS t UNION ALL
+  SELECT 7, t.* FROM BANCAINTERNACIONAL t UNION ALL SELECT 8, t.* FROM CREDITO t UNION ALL SELECT 11, t.* FROM DIVISAS t;
+
+-- SEC
+-- MariaDB, sql_mode=MSSQL. SEC, CFG and RISK additions (exchange rates, risk groups, group parameters, patterns).
+-- Uses sp_ConsultaPatrones (staging/inu.sql) and spLlenaComboProducto (staging/mgt.sql) as they are.
+
+-- Parameters of the alarm patterns (thresholds); their values per risk group live in GRUPOPARAMETRO.
+CREATE TABLE PARAMETROPATRON (IdParametro INT PRIMARY KEY, Parametro VARCHAR(100) NOT NULL, IdPatron INT NOT NULL);
+-- Risk group of an account (MyAsignaGrupo).
+ALTER TABLE CUENTA ADD COLUMN IF NOT EXISTS IdGrupoRiesgo INT;

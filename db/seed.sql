@@ -164,5 +164,52 @@ INSERT INTO CAT_ESTATUSALARMA (IDESTATUSALARMA, ESTATUSALARMA) VALUES
 -- Other rows referred to by value.
 INSERT INTO CAT_MONEDA (IDMONEDA, Moneda, ALIASID) VALUES (1, 'PESO MEXICANO', 'MXN'), (2, 'DOLAR AMERICANO', 'USD');
 INSERT INTO CAT_TIPOCONSULTA (IdTipoConsulta, TipoConsulta) VALUES (1, 'Nombre'), (2, 'NIC Cliente'), (3, 'Numero de Cuenta');
-INSERT INTO verifriesgo (Riesgo, mesesverificacion) VALUES ('BAJO', 36), ('MEDIO', 18), ('ALTO', 12);
+-- FrmAlarmas reads mesesverificacion as the warning window before a file's review date (12/18/36 months after
+-- FECHA_PRORROGA, as PopUp counts it): one month, as PopUp warns.
+INSERT INTO verifriesgo (Riesgo, mesesverificacion) VALUES ('BAJO', 1), ('MEDIO', 1), ('ALTO', 1);
 INSERT INTO IEF_TIPOVIGENCIA (clave, nombre) VALUES ('01', 'INDEFINIDA'), ('02', 'DEFINIDA');
+
+-- CAT
+-- Catalogue names as the screens compare them (frmCatalogosBinarios turns 'á' of its caption into 'a').
+INSERT INTO CATALOGOS (IdCatalogo, Catalogo, Tabla, CampoId, CampoNombre, CampoActivo, CampoExtra) VALUES
+  (0, 'Catalogos', 'CATALOGOS', 'IdCatalogo', 'Catalogo', 'Activo', 'Tabla'),
+  (1, 'Tipo Operación', 'cat_tipooperacion', 'idtipooperacion', 'tipooperacion', 'Activo', NULL),
+  (2, 'Moneda', 'CAT_MONEDA', 'IDMONEDA', 'Moneda', 'ACTIVO', NULL),
+  (3, 'Productos', 'cat_producto', 'idproducto', 'producto', 'activo', 'NoCamposLayout'),
+  (4, 'SubProductos', 'cat_subproducto', 'IdSubProducto', 'SubProducto', 'activo', NULL),
+  (5, 'Instrumento Monetario', 'CAT_INSTRUMENTOMONETARIO', 'IdInstrumentoMonetario', 'Nombre', 'Activo', NULL),
+  (6, 'Organismo Internacional', 'CAT_ORGANISMOINTERNACIONAL', 'IdOrganismo', 'Organismo', 'Activo', NULL),
+  (7, 'Oficiales', 'CAT_OFICIAL', 'IdOficial', 'Oficial', 'Activo', NULL),
+  (9, 'Institucionales', 'CAT_INSTITUCIONAL', 'IdInstitucional', 'Institucional', 'Activo', NULL),
+  (10, 'Institución Financiera', 'IEF_CATENTFIN', 'clave', 'nombre', 'Activo', NULL),
+  (11, 'Nacionalidad', 'CAT_NACIONALIDAD', 'IdNacionalidad', 'Nacionalidad', 'Activo', NULL),
+  (12, 'Género', 'CAT_GENERO', 'IdSexo', 'Sexo', 'Activo', NULL),
+  (13, 'Municipio', 'CAT_MUNICIPIO', 'IdMunicipio', 'Municipio', 'Activo', NULL),
+  (14, 'Actividad Económica', 'CAT_ACTIVIDADECONOMICA', 'IdActividadEconomica', 'ActividadEconomica', 'Activo', NULL),
+  (16, 'Clasificación País', 'CAT_CLASIFICACIONPAIS', 'IdClasificacion', 'Clasificacion', 'Activo', NULL),
+  (17, 'Aplicativo', 'CAT_APLICATIVO', 'IdAplicativo', 'Aplicativo', 'Activo', NULL);
+INSERT INTO CAT_APLICATIVO (IdAplicativo, Aplicativo) VALUES (1, 'VELDAZO'), (2, 'GNP');
+
+-- KYC
+-- Statuses of a client-list match (FrmCalStatus), KYC statuses the letters screen lists by value (6, 7),
+-- and the 16 documents of FrmDocChk (Id = row of the screen; TipoPersona 1 fisica, 2 moral, 0 both).
+INSERT INTO status (Id_status, descStatus) VALUES (1, 'PENDIENTE'), (2, 'FALSO POSITIVO'), (3, 'COINCIDENCIA CONFIRMADA');
+INSERT INTO CAT_KYCESTATUS (IDKYCESTATUS, KYCESTATUS) VALUES (6, 'AUTORIZADO'), (7, 'BAJA');
+INSERT INTO DoctosCheckList (ID_DoctoCheckList, Nombre, TipoPersona, obligatorio) VALUES
+  (1, 'Acta Constitutiva', 2, 1), (2, 'Poderes', 2, 1), (3, 'RFC', 2, 1), (4, 'Identificaciones de los Apoderados', 2, 1),
+  (5, 'Identificaciones de los Personas Autorizadas a celebrar Operaciones', 2, 0),
+  (6, 'Identificaciones de los Personas Autorizadas a cofirmar Operaciones', 2, 0), (7, 'Comprobante de Domicilio', 2, 1),
+  (8, 'Carta con instrucciones de liquidacion estandard', 2, 0), (9, 'Contrato Marco para Celebrar Operaciones de Mercado de Dinero', 2, 0),
+  (10, 'Contrato Marco para Celebrar Operaciones de Derivadas', 2, 0), (11, 'Estados Financieros', 2, 1), (12, 'Estructura Accionaria', 2, 1),
+  (13, 'Constancia del Resultado de la Entrevista Personal', 0, 0), (14, 'Constancia del Resultado de la Visita para Corroborar los Datos', 0, 0),
+  (15, 'Identificacion', 1, 1), (16, 'Clave Unica de Registro de Poblacion', 1, 1);
+
+-- REG
+-- Regulators listed by the notice, report and request screens (no screen maintains them; each selects item 0 on load).
+INSERT INTO IEF_CATORGANISMOS (Clave, Nombre) VALUES ('1002', 'COMISION NACIONAL BANCARIA Y DE VALORES');
+
+-- SEC
+-- Threshold parameters of the alarm patterns (no screen creates them).
+INSERT INTO PARAMETROPATRON (IdParametro, Parametro, IdPatron) VALUES
+(1, 'MONTO MINIMO POR OPERACION', 2), (2, 'NUMERO DE OPERACIONES FRACCIONADAS', 3), (3, 'MONTO ACUMULADO FRACCIONADAS', 3),
+(4, 'NUMERO DE TRANSACCIONES', 5);

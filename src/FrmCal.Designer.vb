@@ -16,20 +16,21 @@ Partial Class FrmCal
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.Calendario = New System.Windows.Forms.MonthCalendar
+        Me.Calendario = New System.Windows.Forms.DateTimePicker
         Me.btnAceptar = New System.Windows.Forms.Button
         Me.SuspendLayout()
         '
         'Calendario
         '
         Me.Calendario.Location = New System.Drawing.Point(10, 10)
-        Me.Calendario.MaxSelectionCount = 1
+        Me.Calendario.Format = System.Windows.Forms.DateTimePickerFormat.Short
         Me.Calendario.Name = "Calendario"
+        Me.Calendario.Size = New System.Drawing.Size(120, 20)
         Me.Calendario.TabIndex = 0
         '
         'btnAceptar
         '
-        Me.btnAceptar.Location = New System.Drawing.Point(10, 180)
+        Me.btnAceptar.Location = New System.Drawing.Point(140, 10)
         Me.btnAceptar.Name = "btnAceptar"
         Me.btnAceptar.Size = New System.Drawing.Size(85, 25)
         Me.btnAceptar.TabIndex = 1
@@ -38,7 +39,7 @@ Partial Class FrmCal
         'FrmCal
         '
         Me.AcceptButton = Me.btnAceptar
-        Me.ClientSize = New System.Drawing.Size(250, 215)
+        Me.ClientSize = New System.Drawing.Size(240, 45)
         Me.Controls.Add(Me.Calendario)
         Me.Controls.Add(Me.btnAceptar)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
@@ -50,6 +51,6 @@ Partial Class FrmCal
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents Calendario As System.Windows.Forms.MonthCalendar
+    Friend WithEvents Calendario As System.Windows.Forms.DateTimePicker
     Friend WithEvents btnAceptar As System.Windows.Forms.Button
 End Class

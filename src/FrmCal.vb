@@ -2,8 +2,8 @@
 ''' Date picker: hands the chosen date back in clsVaribles.FechaComodin as a short date.
 ''' </summary>
 Public Class FrmCal
-    Private Sub btnAceptar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAceptar.Click, Calendario.DateSelected
-        clsVaribles.FechaComodin = Calendario.SelectionStart.ToShortDateString
+    Private Sub btnAceptar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAceptar.Click
+        clsVaribles.FechaComodin = Calendario.Value.ToShortDateString
         Me.Close()
     End Sub
 End Class

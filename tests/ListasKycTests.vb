@@ -277,7 +277,7 @@ Public Class ListasKycTests
                  Assert.Equal(CLng(sin), clsVaribles.IDCliente)
                  doc.RDBvigente3.Checked = True
                  AlAbrir(Of FrmCal)(Sub(c)
-                                        c.Calendario.SetDate(New Date(2031, 5, 20))
+                                        c.Calendario.Value = New Date(2031, 5, 20)
                                         c.btnAceptar.PerformClick()
                                     End Sub)
                  doc.BTFecha3.PerformClick()
@@ -358,7 +358,7 @@ Public Class ListasKycTests
                      Evento(d.LSTDoctos, "OnClick")
                      d.RDBvigente.Checked = True
                      AlAbrir(Of FrmCal)(Sub(c)
-                                            c.Calendario.SetDate(New Date(2030, 4, 3))
+                                            c.Calendario.Value = New Date(2030, 4, 3)
                                             c.btnAceptar.PerformClick()
                                         End Sub)
                      d.BTFecha.PerformClick()

@@ -3,7 +3,8 @@
 # database, runs the tests under Xvfb and ends with the line "N passed, N failed".
 set -euo pipefail
 cd "$(dirname "$0")/.."
-export MONO_IOMAP=all
+# The program reads and writes dates in its users' culture.
+export MONO_IOMAP=all LANG=es_MX.UTF-8
 log=$(mktemp)
 dotnet build tests/tests.vbproj -nologo -v q -o tests/bin/out >"$log" 2>&1 || { cat "$log"; exit 1; }
 bash stubs/SqlServer/start.sh --reload

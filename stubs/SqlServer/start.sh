@@ -37,7 +37,7 @@ fi
 
 if [ "$1" = "--reload" ] || ! "${mysql[@]}" -e "USE \`$db\`" 2>/dev/null; then
     "${mysql[@]}" -e "DROP DATABASE IF EXISTS \`$db\`; CREATE DATABASE \`$db\` CHARACTER SET utf8mb4 COLLATE utf8mb4_general_ci"
-    for f in "$root"/db/schema.sql "$root"/db/procedures.sql "$root"/db/seed.sql "$root"/db/staging/*.sql; do
+    for f in "$root"/db/schema.sql "$root"/db/procedures.sql "$root"/db/seed.sql ; do
         if [ -f "$f" ]; then
             "${mysql[@]}" --init-command="SET sql_mode='$mode'" "$db" <"$f" || { echo "loading $f failed"; exit 1; }
         fi
