@@ -8,6 +8,7 @@ export MONO_IOMAP=all LANG=es_MX.UTF-8
 log=$(mktemp)
 dotnet build tests/tests.vbproj -nologo -v q -o tests/bin/out >"$log" 2>&1 || { cat "$log"; exit 1; }
 bash stubs/SqlServer/start.sh --reload
+bash stubs/ServiceMT/start.sh
 runner=$(ls -d ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48)
 set +e
 # Its own HOME keeps the program's registry settings of this run apart from any other.
