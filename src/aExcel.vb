@@ -336,6 +336,7 @@ Public Class aExcel
 
             xlWorkSheet = Nothing
             xlWorkBook = Nothing
+            Threading.Thread.CurrentThread.CurrentCulture = culture
         Catch ex As Exception
             MessageBox.Show("Problemas al exportar " & ex.Message, "Zenlerio", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try

@@ -241,7 +241,7 @@ Public Class TdsWriter
                 Dim d = Convert.ToDecimal(v)
                 B(If(d < 0, 0, 1))
                 Dim bits = Decimal.GetBits(Math.Abs(d))
-                Dim m = (New BigInteger(CUInt(bits(2))) << 64) Or (New BigInteger(CUInt(bits(1))) << 32) Or New BigInteger(CUInt(bits(0)))
+                Dim m = (New BigInteger(CUInt(bits(2) And &HFFFFFFFFL)) << 64) Or (New BigInteger(CUInt(bits(1) And &HFFFFFFFFL)) << 32) Or New BigInteger(CUInt(bits(0) And &HFFFFFFFFL))
                 Dim sc = (bits(3) >> 16) And &HFF
                 If sc < c.Scale Then m *= BigInteger.Pow(10, c.Scale - sc)
                 If sc > c.Scale Then m = BigInteger.Divide(m + BigInteger.Pow(10, sc - c.Scale) / 2, BigInteger.Pow(10, sc - c.Scale))
