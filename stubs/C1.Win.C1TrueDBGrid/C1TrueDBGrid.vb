@@ -340,6 +340,11 @@ Namespace C1.Win.C1TrueDBGrid
                 If a.Cancel Then Return
             End If
             MyBase.OnMouseDown(e)
+            ' A click on a row header makes that row the current one, as the real grid does.
+            If hit.Type = DataGridViewHitTestType.RowHeader AndAlso hit.RowIndex >= 0 AndAlso FirstDisplayedCell IsNot Nothing AndAlso CurrentCellAddress.Y <> hit.RowIndex Then
+                CurrentCell = Rows(hit.RowIndex).Cells(FirstDisplayedCell.ColumnIndex)
+                Rows(hit.RowIndex).Selected = True
+            End If
         End Sub
 
         ' ColEdit: a cell was changed by the user (check boxes at once, other cells when left).
