@@ -17,7 +17,6 @@ Partial Public Class frmConfiguracion
         Me.cboServidorDB.Items.Add("Oracle")
         Me.cboServidorDB.Items.Add("MS Access")
 
-        Dim arrsettings(,) As String
 
 
         'Despliega Configuracion
@@ -31,8 +30,8 @@ Partial Public Class frmConfiguracion
             objConexion.Password = DesEncripta(GetSetting("ZenleRioAgro", "Conexion", "Password"))
         Catch
             Select Case Err.Number()
-                ' Error 91 means there is no saved configuration, so the form opens with empty
-                ' fields.
+                ' Error 91 leaves the form with empty fields; with no saved configuration the values
+                ' simply read back empty.
                 Case 91
 
                 ' Any other error shows its message and End closes the whole application.
