@@ -16,6 +16,13 @@ Namespace My
             Return MyBase.OnStartup(e)
         End Function
 
+        ' Windows reports a fault the screens leave uncaught and goes on. Mono's DataGrid throws on leaving a grid that has
+        ' no list yet, where Windows' does nothing: that one is passed over.
+        Private Sub MyApplication_UnhandledException(ByVal sender As Object, ByVal e As ApplicationServices.UnhandledExceptionEventArgs) Handles Me.UnhandledException
+            e.ExitApplication = False
+            If Not (TypeOf e.Exception Is NullReferenceException AndAlso e.Exception.TargetSite.Name = "OnLeave") Then MsgBox(e.Exception.Message, MsgBoxStyle.Critical)
+        End Sub
+
         Protected Overrides Sub OnCreateMainForm()
             Me.MainForm = New FrmPrincipal
         End Sub
