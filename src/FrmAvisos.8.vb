@@ -96,7 +96,7 @@ Partial Public Class FrmAvisos
 
     Private Sub TxtRFC_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtRFC.TextChanged
         'Validacion de Caracteres
-        If CaracteresNoValidos(Me.TxtRFC.Text, 5) = True Then
+        If CaracteresNoValidos(Me.TxtRFC.Text.Replace(Me.TxtRFC.PromptChar, ""), 5) = True Then
             MsgBox("Existen caracteres invalidos, verifique por favor", MsgBoxStyle.Exclamation)
             Me.TxtRFC.Text = ""
         End If
@@ -108,7 +108,7 @@ Partial Public Class FrmAvisos
 
     Private Sub TxtCurp_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtCurp.TextChanged
         'Validacion de Caracteres
-        If CaracteresNoValidos(Me.TxtCurp.Text, 5) = True Then
+        If CaracteresNoValidos(Me.TxtCurp.Text.Replace(Me.TxtCurp.PromptChar, ""), 5) = True Then
             MsgBox("Existen caracteres invalidos, verifique por favor", MsgBoxStyle.Exclamation)
             Me.TxtCurp.Text = ""
         End If

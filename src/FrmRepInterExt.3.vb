@@ -303,28 +303,28 @@ Partial Public Class FrmRepInterExt
 
         wr.WriteStartElement(ET_DatosOperaciones)
         wr.WriteString(DatosOperaciones)
-        ' The loop count comes from DGVDatosReporte, but the values are read from DGVOperaciones
-        ' at the same index. DGVOperaciones therefore needs at least as many rows as
-        ' DGVDatosReporte.
+        ' Each chosen row carries in its Tag the operation it was taken from; rows loaded from a
+        ' saved request carry none and read the operation at the same position of DGVOperaciones.
         For X = 0 To DGVDatosReporte.RowCount - 1
+            Dim Op As DataRowView = If(DGVDatosReporte.Rows(X).Tag, DGVOperaciones.Rows(X).DataBoundItem)
 
             ' A null cell becomes 0 before the value is stored in the String fields. The same
             ' applies to the instrument and account cells on the next two lines.
-            CveTipOperxEntidad = IIf(IsDBNull(DGVOperaciones.Rows.Item(X).Cells("IDTIPOOPERACION").Value), 0, DGVOperaciones.Rows.Item(X).Cells("IDTIPOOPERACION").Value)
-            CveInstruMoneOper = IIf(IsDBNull(DGVOperaciones.Rows.Item(X).Cells("IDINSTRUMENTOMONETARIO").Value), 0, DGVOperaciones.Rows.Item(X).Cells("IDINSTRUMENTOMONETARIO").Value)
-            CtaContrOper = IIf(IsDBNull(DGVOperaciones.Rows.Item(X).Cells("CUENTA").Value), 0, DGVOperaciones.Rows.Item(X).Cells("CUENTA").Value)
-            MontoOperFormat = IIf(IsDBNull(DGVOperaciones.Rows.Item(X).Cells("MONTO").Value), 0, DGVOperaciones.Rows.Item(X).Cells("MONTO").Value)
+            CveTipOperxEntidad = IIf(IsDBNull(Op("IDTIPOOPERACION")), 0, Op("IDTIPOOPERACION"))
+            CveInstruMoneOper = IIf(IsDBNull(Op("IDINSTRUMENTOMONETARIO")), 0, Op("IDINSTRUMENTOMONETARIO"))
+            CtaContrOper = IIf(IsDBNull(Op("CUENTA")), 0, Op("CUENTA"))
+            MontoOperFormat = IIf(IsDBNull(Op("MONTO")), 0, Op("MONTO"))
             ' The "0.00" format uses the current culture's decimal separator. For example, 1500
             ' gives "1500.00" where the separator is a point and "1500,00" where it is a comma.
             MontoOper = MontoOperFormat.ToString("0.00")
-            CveMoneda = IIf(IsDBNull(DGVOperaciones.Rows.Item(X).Cells("IDMONEDA").Value), 0, DGVOperaciones.Rows.Item(X).Cells("IDMONEDA").Value)
+            CveMoneda = IIf(IsDBNull(Op("IDMONEDA")), 0, Op("IDMONEDA"))
             ' The currency element carries what RegresaDato returns for CveMoneda, not the raw
             ' IDMONEDA.
             CveMonDivisa = RegresaDato("CAT_MONEDA", "IDMONEDA", "NOMBRE", CveMoneda)
 
             ' A null date becomes the string "01/01/1900", which is converted to Date under the
             ' current culture.
-            Dim FecHora As Date = IIf(IsDBNull(DGVOperaciones.Rows.Item(X).Cells("FECHA").Value), "01/01/1900", DGVOperaciones.Rows.Item(X).Cells("FECHA").Value)
+            Dim FecHora As Date = IIf(IsDBNull(Op("FECHA")), "01/01/1900", Op("FECHA"))
             ' HH is the 24-hour clock, so 5 March 2024 at 15:30:45 gives 20240305153045. The
             ' 14-digit number fits in a Double and is written back out with all its digits.
             FechaHoraOper = CDbl(FecHora.ToString("yyyyMMddHHmmss"))

@@ -127,13 +127,14 @@ Partial Public Class FrmRepInterExt
                 ' From here on, each insert runs on its own. A failure jumps to the outer handler,
                 ' and the rows inserted before it stay written.
                 For I = 0 To DGVDatosReporte.RowCount - 1
+                    Dim Op As DataRowView = If(DGVDatosReporte.Rows(I).Tag, DGVOperaciones.Rows(I).DataBoundItem)
                     ' Missing type, instrument, account, amount and currency default to 0. Type
                     ' and instrument go into the SQL unquoted, so they must be numeric.
-                    CveTipOperxEntidad = IIf(IsDBNull(DGVOperaciones.Rows(I).Cells("IDTIPOOPERACION").Value), 0, DGVOperaciones.Rows(I).Cells("IDTIPOOPERACION").Value)
-                    CveInstruMoneOper = IIf(IsDBNull(DGVOperaciones.Rows(I).Cells("IDINSTRUMENTOMONETARIO").Value), 0, DGVOperaciones.Rows(I).Cells("IDINSTRUMENTOMONETARIO").Value)
-                    CtaContrOper = IIf(IsDBNull(DGVOperaciones.Rows(I).Cells("CUENTA").Value), 0, DGVOperaciones.Rows(I).Cells("CUENTA").Value)
-                    MontoOper = IIf(IsDBNull(DGVOperaciones.Rows(I).Cells("MONTO").Value), 0, DGVOperaciones.Rows(I).Cells("MONTO").Value)
-                    CveMoneda = IIf(IsDBNull(DGVOperaciones.Rows(I).Cells("IDMONEDA").Value), 0, DGVOperaciones.Rows(I).Cells("IDMONEDA").Value)
+                    CveTipOperxEntidad = IIf(IsDBNull(Op("IDTIPOOPERACION")), 0, Op("IDTIPOOPERACION"))
+                    CveInstruMoneOper = IIf(IsDBNull(Op("IDINSTRUMENTOMONETARIO")), 0, Op("IDINSTRUMENTOMONETARIO"))
+                    CtaContrOper = IIf(IsDBNull(Op("CUENTA")), 0, Op("CUENTA"))
+                    MontoOper = IIf(IsDBNull(Op("MONTO")), 0, Op("MONTO"))
+                    CveMoneda = IIf(IsDBNull(Op("IDMONEDA")), 0, Op("IDMONEDA"))
                     ' The grid's currency id is replaced by the catalog's TIF code before it is
                     ' stored.
                     CveMonDivisa = RegresaDato("CAT_MONEDA", "IDMONEDA", "TIF", CveMoneda)
@@ -141,8 +142,8 @@ Partial Public Class FrmRepInterExt
                     Dim FHOpe As Date
                     ' A missing operation date falls back to the text "01/01/1900", which converts
                     ' to a Date under the current culture.
-                    FHOpe = IIf(IsDBNull(DGVOperaciones.Rows(I).Cells("FECHA").Value), "01/01/1900", DGVOperaciones.Rows(I).Cells("FECHA").Value)
-                    NumeroReferencia = IIf(IsDBNull(DGVOperaciones.Rows(I).Cells("NUMEROREFERENCIA").Value), "", DGVOperaciones.Rows(I).Cells("NUMEROREFERENCIA").Value)
+                    FHOpe = IIf(IsDBNull(Op("FECHA")), "01/01/1900", Op("FECHA"))
+                    NumeroReferencia = IIf(IsDBNull(Op("NUMEROREFERENCIA")), "", Op("NUMEROREFERENCIA"))
                     ' The 14-digit yyyyMMddHHmmss value fits in a Double without loss. It prints
                     ' back as the same digits when concatenated into the quoted value.
                     FechaHoraOper = FHOpe.ToString("yyyyMMddHHmmss")

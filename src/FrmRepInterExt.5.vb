@@ -69,14 +69,15 @@ Partial Public Class FrmRepInterExt
             Sql = "DELETE FROM IEF_REPORTE_OPERACIONES WHERE ANIO=" & Anio & " AND CONSECUTIVO=" & Consecutivo & ""
             Cliente.sbModifica2(Sql)
             For Id = 0 To DGVDatosReporte.RowCount - 1
-                CveTipOperxEntidad = IIf(IsDBNull(DGVOperaciones.Rows(Id).Cells.Item("IDTIPOOPERACION").Value), 0, DGVOperaciones.Rows(Id).Cells.Item("IDTIPOOPERACION").Value)
-                CveInstruMoneOper = IIf(IsDBNull(DGVOperaciones.Rows(Id).Cells.Item("IDINSTRUMENTOMONETARIO").Value), 0, DGVOperaciones.Rows(Id).Cells.Item("IDINSTRUMENTOMONETARIO").Value)
-                CtaContrOper = IIf(IsDBNull(DGVOperaciones.Rows(Id).Cells.Item("CUENTA").Value), 0, DGVOperaciones.Rows(Id).Cells.Item("CUENTA").Value)
-                MontoOper = IIf(IsDBNull(DGVOperaciones.Rows(Id).Cells.Item("MONTO").Value), 0, DGVOperaciones.Rows(Id).Cells.Item("MONTO").Value)
-                CveMoneda = IIf(IsDBNull(DGVOperaciones.Rows(Id).Cells.Item("IDMONEDA").Value), 0, DGVOperaciones.Rows(Id).Cells.Item("IDMONEDA").Value)
+                Dim Op As DataRowView = If(DGVDatosReporte.Rows(Id).Tag, DGVOperaciones.Rows(Id).DataBoundItem)
+                CveTipOperxEntidad = IIf(IsDBNull(Op("IDTIPOOPERACION")), 0, Op("IDTIPOOPERACION"))
+                CveInstruMoneOper = IIf(IsDBNull(Op("IDINSTRUMENTOMONETARIO")), 0, Op("IDINSTRUMENTOMONETARIO"))
+                CtaContrOper = IIf(IsDBNull(Op("CUENTA")), 0, Op("CUENTA"))
+                MontoOper = IIf(IsDBNull(Op("MONTO")), 0, Op("MONTO"))
+                CveMoneda = IIf(IsDBNull(Op("IDMONEDA")), 0, Op("IDMONEDA"))
                 CveMonDivisa = RegresaDato("CAT_MONEDA", "IDMONEDA", "ALIASID", CveMoneda)
-                Dim FechaOper As Date = IIf(IsDBNull(DGVOperaciones.Rows(Id).Cells.Item("FECHA").Value), "01/01/1900", DGVOperaciones.Rows(Id).Cells.Item("FECHA").Value)
-                NumeroReferencia = IIf(IsDBNull(DGVOperaciones.Rows(Id).Cells.Item("NUMEROREFERENCIA").Value), "", DGVOperaciones.Rows(Id).Cells.Item("NUMEROREFERENCIA").Value)
+                Dim FechaOper As Date = IIf(IsDBNull(Op("FECHA")), "01/01/1900", Op("FECHA"))
+                NumeroReferencia = IIf(IsDBNull(Op("NUMEROREFERENCIA")), "", Op("NUMEROREFERENCIA"))
                 FechaHoraOper = CDbl(FechaOper.ToString("yyyyMMddHHmmss"))
                 Sql = "INSERT INTO IEF_REPORTE_OPERACIONES (ANIO,CONSECUTIVO,ID_TIPO_OPERACION,ID_INSTR_MONETARIO,NUM_CTA_CONTRATO,MONTO_OPERACIONES,ID_MONEDA_DIVISA,FECHA_HORA_OPERACIONES,NUMEROREFERENCIA) VALUES (" & Anio & "," & Consecutivo & "," & CveTipOperxEntidad & "," & CveInstruMoneOper & ",'" & Replace(CtaContrOper, "'", "''") & "','" & Replace(MontoOper, "'", "''") & "','" & CveMonDivisa & "','" & FechaHoraOper & "','" & Replace(NumeroReferencia, "'", "''") & "')"
                 Cliente.sbModifica2(Sql)

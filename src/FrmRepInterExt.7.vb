@@ -115,6 +115,7 @@ Partial Public Class FrmRepInterExt
         ElseIf CboTipoPersona.Text = "FIDEICOMISO" Then
             AgregaRenglonFI(v("NOMBREORAZONS1"), v("NUMEROREFERENCIA"), v("RFC"), v("IDTIPOOPERACION"), v("IDINSTRUMENTOMONETARIO"), v("CUENTA"), CStr(Monto), v("IDMONEDA"), v("FECHA"), v("NUMEROREFERENCIA"))
         End If
+        If DGVDatosReporte.Rows.Count > 0 Then DGVDatosReporte.Rows(DGVDatosReporte.Rows.Count - 1).Tag = r.DataBoundItem
     End Sub
 
     Private Sub DGVOperaciones_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGVOperaciones.CellContentClick

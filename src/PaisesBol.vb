@@ -72,7 +72,7 @@ Public Class PaisesBol
 
             clGrid.fdtDataSetTabla(fsSQL)
             ' The grid binds the table named "Tabla", while the count below reads the first table.
-            DataGrid1.SetDataBinding(clGrid.ds, "Tabla")
+            DataGrid1.SetDataBinding(clGrid.ds.Tables("Tabla"), "")
             ifNumFilas = clGrid.ds.Tables(0).Rows.Count
             Me.lblResultados.Text = "Elementos: " & ifNumFilas
         Catch ex As Exception

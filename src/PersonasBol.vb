@@ -51,7 +51,7 @@ Public Class PersonasBol
             strMensaje = fsDefineSQL("spBuscaPerBol ")
 
             clGrid.fdtDataSetTabla(strMensaje)
-            DataGrid1.SetDataBinding(clGrid.ds, "Tabla")
+            DataGrid1.SetDataBinding(clGrid.ds.Tables("Tabla"), "")
             ' The count reads Tables(0), so it matches the grid only while "Tabla" is the first
             ' table.
             intResultados = clGrid.ds.Tables(0).Rows.Count

@@ -146,14 +146,19 @@ Public Class ListasKycTests
                  p.cmbOrganismo.SelectedValue = org
                  p.txtPersona.Text = "wenceslao"
                  Pulsa(p.tlbInusualesDivisas, p.tlbInusualesDivisas.Buttons.Cast(Of ToolBarButton).First(Function(b) b.Text = "Consultar"))
-                 Assert.Equal({"WENCESLAO ORTIGOZA"}, CType(p.DataGrid1.DataSource, DataSet).Tables("Tabla").Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Nombre"))))
+                 Assert.Equal({"WENCESLAO ORTIGOZA"}, CType(p.DataGrid1.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Nombre"))))
+                 ' A second search on the same form shows its own rows.
+                 p.cmbOrganismo.SelectedIndex = -1
+                 p.txtPersona.Text = "otro wenceslao"
+                 Pulsa(p.tlbInusualesDivisas, p.tlbInusualesDivisas.Buttons.Cast(Of ToolBarButton).First(Function(b) b.Text = "Consultar"))
+                 Assert.Equal("OTRO WENCESLAO", CStr(p.DataGrid1(0, 0)))
                  p.Close()
                  Dim q As New PaisesBol
                  q.Show()
                  Evento(q.cmbOrganismo, "OnDropDown")
                  q.cmbOrganismo.SelectedValue = org
                  q.btnConsulta.PerformClick()
-                 Dim filas = CType(q.DataGrid1.DataSource, DataSet).Tables("Tabla").Rows
+                 Dim filas = CType(q.DataGrid1.DataSource, DataTable).Rows
                  Assert.Equal("ZZ ISLAS KYC", CStr(filas.Cast(Of DataRow).Single()("Pais")))
                  Assert.Equal("PARAISO FISCAL KYC", CStr(filas(0)("Tipo de Pais")))
                  Assert.Empty(Mensajes)

@@ -440,7 +440,7 @@ Public Class RegulatoriosTests
         Consulta("INSERT INTO BANCATRADICIONAL (IdTransaccion, IdCuenta, IdTipoOperacion, IdInstrumentoMonetario, IdMoneda, Monto, Fecha, NumeroReferencia) VALUES (93001, 93001, 1, 2, 1, 2500.75, '2033-05-10 14:20:30', 'R1')")
         Consulta("INSERT INTO CREDITO (IdTransaccion, IdCuenta, IdTipoOperacion, IdInstrumentoMonetario, IdMoneda, Monto, Fecha, NumeroReferencia) VALUES (93002, 93001, 3, 4, 2, 800, '2033-05-12 09:00:00', 'R2')")
         Dim archivo = Path.Combine(Carpeta("fii"), "05032024-N93001.fii")
-        Dim pais = Consulta("SELECT IDPAIS FROM CAT_PAIS WHERE ISO = 'US'").Rows(0)(0)
+        Dim pais = Consulta("SELECT IDPAIS FROM CAT_PAIS WHERE ISO = 'US'").Rows(0)(0), ref = ""
         EnUI(Sub()
                  Dim cultura = Threading.Thread.CurrentThread.CurrentCulture
                  Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-MX") ' the date search writes dates as the culture does
@@ -463,7 +463,7 @@ Public Class RegulatoriosTests
                      f.TxtCargoFuncVaDirigido.Text = "DIRECTOR"
                      f.TxtArchivoAnexo.Text = "ANEXO_A1"
                      f.CmdGuardar.PerformClick()
-                     CeldaDobleClic(f.DGVOperaciones, 0)
+                     ref = CStr(f.DGVOperaciones.Rows(1).Cells("NUMEROREFERENCIA").Value) ' only the second operation is chosen
                      CeldaDobleClic(f.DGVOperaciones, 1)
                      f.CmdGuardar.PerformClick()
                      rutaDialogo = archivo
@@ -473,7 +473,7 @@ Public Class RegulatoriosTests
                      f.DTPFeRecFin.Value = #3/31/2024#
                      f.CmdBuscarFechas.PerformClick()
                      CeldaDobleClic(f.DGVBuscaDatos, 0)
-                     Assert.Equal({"DIAZ", "DIAZ"}, f.DGVDatosReporte.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(2).Value)).ToArray())
+                     Assert.Equal({"DIAZ"}, f.DGVDatosReporte.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(2).Value)).ToArray())
                      f.CmdEnviados.PerformClick()
                      f.Close()
                      Assert.Equal({"Seleccione un registro por favor", "Es necesario seleccionar alguna operación dando doble click en la lista operaciones" & Chr(13), "La información ha sido guardada exitosamente", "El Archivo: 05032024-N93001.fii se ha creado correctamente ", "¿ Desea marcar el registro como enviado ?", "El registro se actualizo como enviado"}, Mensajes.ToArray())
@@ -481,10 +481,10 @@ Public Class RegulatoriosTests
                      Threading.Thread.CurrentThread.CurrentCulture = cultura
                  End Try
              End Sub)
-        Assert.Equal({"2024-1 ENVIADO OFICIAL US MARIA GOMEZ DIAZ 2"}, Consulta("SELECT CONCAT(FOLIO, ' ', STATUS, ' ', CARGO_FUNC_ENT_EXT, ' ', ID_PAIS_ENT_EXTRAN, ' ', NOMBRE, ' ', APE_PATERNO, ' ', APE_MATERNO, ' ', (SELECT COUNT(*) FROM IEF_REPORTE_OPERACIONES O WHERE O.ANIO = R.ANIO AND O.CONSECUTIVO = R.CONSECUTIVO)) FROM IEF_REPORTE_ENT_EXT R JOIN IEF_DATOS_PERSONA P ON P.ANIO = R.ANIO AND P.CONSECUTIVO = R.CONSECUTIVO WHERE R.IDCLIENTE = 93001").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
+        Assert.Equal({"2024-1 ENVIADO OFICIAL US MARIA GOMEZ DIAZ " & ref}, Consulta("SELECT CONCAT(FOLIO, ' ', STATUS, ' ', CARGO_FUNC_ENT_EXT, ' ', ID_PAIS_ENT_EXTRAN, ' ', NOMBRE, ' ', APE_PATERNO, ' ', APE_MATERNO, ' ', (SELECT GROUP_CONCAT(NUMEROREFERENCIA) FROM IEF_REPORTE_OPERACIONES O WHERE O.ANIO = R.ANIO AND O.CONSECUTIVO = R.CONSECUTIVO)) FROM IEF_REPORTE_ENT_EXT R JOIN IEF_DATOS_PERSONA P ON P.ANIO = R.ANIO AND P.CONSECUTIVO = R.CONSECUTIVO WHERE R.IDCLIENTE = 93001").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
         Dim ns As XNamespace = "http://www.uif.shcp.gob.mx/recepcion/fii"
         Dim x = XDocument.Load(archivo).Root
         Assert.Equal({"2024-1", "FOREIGN BANK", "US", "MARIA", "GOMEZ", "DIAZ"}, {"folio_consecutivo", "nombre_entidad_solicitante", "pais_entidad_solicitante", "nombre", "apellido_paterno", "apellido_materno"}.Select(Function(n) x.Descendants(ns + n).Single.Value).ToArray())
-        Assert.Equal({"1 2 CTA93001 2500.75 MXN 20330510142030", "3 4 CTA93001 800.00 USD 20330512090000"}, x.Descendants(ns + "operacion").Select(Function(o) String.Join(" ", o.Elements.Select(Function(e) e.Value))).OrderBy(Function(s) s).ToArray())
+        Assert.Equal({If(ref = "R1", "1 2 CTA93001 2500.75 MXN 20330510142030", "3 4 CTA93001 800.00 USD 20330512090000")}, x.Descendants(ns + "operacion").Select(Function(o) String.Join(" ", o.Elements.Select(Function(e) e.Value))).ToArray())
     End Sub
 End Class
