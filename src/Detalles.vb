@@ -69,7 +69,7 @@ Public Class Detalles
             End If
             ' This runs on both paths. It selects the combo item whose clave matches the current
             ' status, so it overrides the Text set above when that id is in the catalog.
-            cmbEstatus.SelectedValue = CStr(clsVaribles.Id_EstatusTransaccion)
+            cmbEstatus.SelectedValue = CInt(clsVaribles.Id_EstatusTransaccion)
             txtNo_Referencia.Text = clsVaribles.No_Referencia
             txtNombre.Text = clsVaribles.Nombre
             txtReportadoPor.Text = clsVaribles.ReportadoPor

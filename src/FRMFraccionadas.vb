@@ -98,7 +98,10 @@ Public Class FRMFraccionadas
                 cboProducto.Focus()
                 Exit Sub
             End If
+            ' As in Limpiar: emptying the grid can raise SelectionChanged for the row it removes.
+            limpiando = True
             dgvFraccionada.Columns.Clear()
+            limpiando = False
             ' id de la transaccion
             lista.Add(IIf(cboProducto.SelectedValue <> Nothing, cboProducto.SelectedValue, "NULL"))
             lista.Add(IIf(cmbCliente.SelectedValue <> Nothing, cmbCliente.SelectedValue, "NULL"))
@@ -375,12 +378,18 @@ Public Class FRMFraccionadas
         End Try
     End Sub
 
+    ' A double-click on a row header opens Detalles (Mono's grid raises no RowHeaderMouseDoubleClick).
+    Private Sub dgvFraccionada_MouseDoubleClick(sender As Object, e As MouseEventArgs) Handles dgvFraccionada.MouseDoubleClick
+        Dim hit = dgvFraccionada.HitTest(e.X, e.Y)
+        If hit.Type = DataGridViewHitTestType.RowHeader Then dgvFraccionada_RowHeaderMouseDoubleClick(sender, New DataGridViewCellMouseEventArgs(-1, hit.RowIndex, e.X, e.Y, e))
+    End Sub
+
     ''' <summary>
     ''' Loads the shared clsVaribles from the clicked row, reading its columns by name. Every
     ''' product's summary procedure has to return NOMBREORAZONS, NUMEROREFERENCIA, IDTRANSACCION,
     ''' IDSUBPRODUCTO and idestatusalarma.
     ''' </summary>
-    Private Sub dgvFraccionada_RowHeaderMouseDoubleClick(sender As Object, e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles dgvFraccionada.RowHeaderMouseDoubleClick
+    Private Sub dgvFraccionada_RowHeaderMouseDoubleClick(sender As Object, e As System.Windows.Forms.DataGridViewCellMouseEventArgs)
         Try
             Dim id As Integer
             Dim strNombre As String

@@ -104,7 +104,7 @@ Public Class InusualesTests
         Next
     End Sub
 
-    ' Detalles: an alarm in status 3, 4 or 5 opens read-only; any other status can be saved.
+    ' Detalles: shows the alarm's status; one in status 3, 4 or 5 opens read-only, any other can be saved.
     <Fact>
     Public Sub Detalles_solo_lectura_para_estatus_cerrados()
         For Each estatus In {1, 3, 4, 5}
@@ -116,6 +116,7 @@ Public Class InusualesTests
                      Assert.Equal(estatus = 1, d.BtnGuardar.Enabled)
                      Assert.Equal(estatus = 1, d.txtRazon.Enabled)
                      Assert.Equal(estatus = 1, d.btnAgregarEvidencia.Enabled)
+                     Assert.Equal(CStr(estatus), CStr(d.cmbEstatus.SelectedValue))
                      d.Close()
                  End Sub)
         Next
@@ -140,6 +141,8 @@ Public Class InusualesTests
                  Pulsa(frm.tlbInusualesDivisas, frm.btnConsultar)
                  Assert.Equal(1, frm.C1TrueDBGrid1.RowCount)
                  Assert.Equal("PATRON MONTO", frm.C1TrueDBGrid1.Columns("PATRON").Text)
+                 Assert.False(frm.C1TrueDBGrid1.Splits(0).DisplayColumns("idTransaccion").Visible)
+                 Assert.Equal(Drawing.Color.Red, Color(frm.C1TrueDBGrid1, 5))
                  AlAbrir(Of Detalles)(Sub(d)
                                           d.BtnGuardar.PerformClick()
                                           Assert.Contains("Debe de indicar una razon", Mensajes.Last())
@@ -150,7 +153,9 @@ Public Class InusualesTests
                                           d.BtnGuardar.PerformClick()
                                       End Sub)
                  frm.C1TrueDBGrid1.Row = 0
+                 frm.C1TrueDBGrid1.BeginEdit(False)
                  DobleClic(frm.C1TrueDBGrid1)
+                 Assert.Equal(1, frm.C1TrueDBGrid1.RowCount)
                  AlAbrir(Of MontoGrafica)(Sub(g) montos = Serie(g))
                  Invoca(frm.lblMonto, "OnClick", EventArgs.Empty)
                  AlAbrir(Of FechaGrafica)(Sub(g) diarias = Serie(g))
@@ -394,7 +399,8 @@ Public Class InusualesTests
                                           d.txtRazon.Text = "Estructuracion confirmada"
                                           d.BtnGuardar.PerformClick()
                                       End Sub)
-                 Invoca(frm.dgvFraccionada, "OnRowHeaderMouseDoubleClick", New DataGridViewCellMouseEventArgs(-1, 0, 0, 0, New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0)))
+                 Dim cabecera = frm.dgvFraccionada.GetCellDisplayRectangle(-1, 0, False)
+                 Invoca(frm.dgvFraccionada, "OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, cabecera.X + 5, cabecera.Y + 5, 0))
                  frm.Close()
              End Sub)
         Assert.Contains("Actualizacion Realizada", Mensajes)

@@ -108,6 +108,7 @@ Namespace C1.Win.C1TrueDBGrid
             If ds IsNot Nothing AndAlso ds.Tables.Contains(mMember) Then table = ds.Tables(mMember)
             mView = TryCast(dataSource, System.Data.DataView)
             If table IsNot Nothing Then mView = New System.Data.DataView(table)
+            If mView IsNot Nothing Then AddHandler mView.ListChanged, AddressOf ViewChanged
             ' The grid builds its columns from every column of the table: one whose ColumnMapping is
             ' Hidden still has its grid column, which the screens hide and read by name.
             If table IsNot Nothing Then
@@ -118,6 +119,12 @@ Namespace C1.Win.C1TrueDBGrid
             MyBase.DataSource = Nothing
             MyBase.DataMember = If(mView Is Nothing, mMember, "")
             MyBase.DataSource = If(mView, dataSource)
+        End Sub
+
+        ' The rows are replaced (a new query into the same table) while a cell is open: the edit is
+        ' dropped first, as Mono's grid loses all its rows otherwise.
+        Private Sub ViewChanged(sender As Object, e As System.ComponentModel.ListChangedEventArgs)
+            If e.ListChangedType = System.ComponentModel.ListChangedType.Reset AndAlso IsCurrentCellInEditMode Then CancelEdit()
         End Sub
 
         ' Removes the columns; the grid stays attached to its DataSource but shows nothing.
@@ -294,6 +301,24 @@ Namespace C1.Win.C1TrueDBGrid
             MyBase.OnColumnAdded(e)
             e.Column.SortMode = DataGridViewColumnSortMode.NotSortable ' as in the original, a header click does not sort
             If DefColWidth > 0 Then e.Column.Width = DefColWidth
+        End Sub
+
+        ' Mono's grid builds its bound columns anew when its window is made (a grid bound while
+        ' hidden): the new columns take over what the screen set on the old ones.
+        Protected Overrides Sub OnHandleCreated(e As EventArgs)
+            Dim old = mCols.Values.ToList()
+            MyBase.OnHandleCreated(e)
+            For Each dc In old
+                If MyBase.Columns.Contains(dc.Col) OrElse dc.Col.DataPropertyName = "" Then Continue For
+                Dim n = MyBase.Columns.Cast(Of DataGridViewColumn)().FirstOrDefault(Function(c) c.DataPropertyName = dc.Col.DataPropertyName AndAlso Not mCols.ContainsKey(c))
+                If n Is Nothing Then Continue For
+                n.Visible = dc.Col.Visible
+                n.Width = dc.Col.Width
+                n.ReadOnly = dc.Col.ReadOnly
+                n.DefaultCellStyle = dc.Col.DefaultCellStyle
+                dc.Col = n
+                mCols(n) = dc
+            Next
         End Sub
 
         Protected Overrides Sub OnColumnRemoved(e As DataGridViewColumnEventArgs)

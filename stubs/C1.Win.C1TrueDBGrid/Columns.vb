@@ -7,7 +7,7 @@ Namespace C1.Win.C1TrueDBGrid
     ' A data column: the values of one field, read from the grid's rows.
     Public Class C1DataColumn
         Friend ReadOnly Grid As C1TrueDBGrid
-        Friend ReadOnly Col As DataGridViewColumn
+        Friend Col As DataGridViewColumn
         Friend ReadOnly Display As C1DisplayColumn
         Private mFormat As String = ""
         Private mFilter As String = ""
