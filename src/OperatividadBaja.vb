@@ -116,9 +116,8 @@ Public Class OperatividadBaja
             Dim strSQL As String = ""
             strSQL = fsDefineSQL("spOperatividadBaja ")
             clCmp.fdtDataSetTabla(strSQL)
-            ' The grid binds by the table name "Tabla", while the count, export and chart read
-            ' Tables(0).
-            dtgOperatividadBaja.SetDataBinding(clCmp.ds, "Tabla")
+            ' Bound to the table itself so each search shows its own rows; the count, export and chart read Tables(0).
+            dtgOperatividadBaja.SetDataBinding(clCmp.ds.Tables("Tabla"), "")
         Catch ex As Exception
             MessageBox.Show("Error al llenar el grid 'Sub: sbBuscar' " & ex.Message, "ZENLERIO", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try

@@ -143,11 +143,15 @@ Public Class ReportesTests
                  Assert.Equal({"Es necesario seleccionar un producto"}, Mensajes.ToArray())
                  Evento(f.cmbProducto, "OnDropDown")
                  f.cmbProducto.SelectedValue = 1
+                 f.dtpFechaInicio.Value = #1/1/1990#
+                 f.dtpFechaFin.Value = #1/2/1990#
+                 Pulsa(f.tlbOperatividadBaja, f.btnConsultar)
                  f.dtpFechaInicio.Value = #2/1/2022#
                  f.dtpFechaFin.Value = #2/28/2022#
                  Pulsa(f.tlbOperatividadBaja, f.btnConsultar)
-                 Dim tabla = CType(f.dtgOperatividadBaja.DataSource, DataSet).Tables("Tabla")
-                 Dim cuentas = tabla.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("No_cuenta"))).ToList()
+                 ' What the grid shows (a search after one with no rows).
+                 Dim lista = CType(f.BindingContext(f.dtgOperatividadBaja.DataSource, f.dtgOperatividadBaja.DataMember), CurrencyManager).List
+                 Dim cuentas = lista.Cast(Of DataRowView).Select(Function(r) CStr(r("No_cuenta"))).ToList()
                  Assert.Contains("MGT-OB-1", cuentas)
                  Assert.DoesNotContain("MGT-OB-2", cuentas)
                  f.dtgOperatividadBaja.CurrentRowIndex = cuentas.IndexOf("MGT-OB-1")

@@ -337,7 +337,7 @@ Namespace SoftwareFX.ChartFX
         Private Sub DrawLines(g As Graphics, r As Rectangle)
             Dim all = _values.SelectMany(Function(v) v).Where(Function(v) Not Double.IsNaN(v)).ToList()
             Dim lo = If(all.Count > 0, all.Min(), 0), hi = If(all.Count > 0, all.Max(), 1)
-            If Not AxisY.AutoScale Then lo = Math.Min(lo, 0) : hi = Math.Max(hi, 0)
+            lo = Math.Min(lo, 0) : hi = Math.Max(hi, 0)
             If hi <= lo Then hi = lo + Math.Max(1, Math.Abs(lo))
             Dim raw = (hi - lo) / 5, mag = Math.Pow(10, Math.Floor(Math.Log10(raw)))
             Dim stp = {1, 2, 5, 10}.Select(Function(m) m * mag).First(Function(x) x >= raw)

@@ -99,7 +99,6 @@ Namespace SoftwareFX.ChartFX
 
     Public Class Axis
         Inherits ChartPart
-        Private _autoScale As Boolean = True
         Private _font As Font
         Private _labelAngle As Integer
         Public ReadOnly Property Title As New Title
@@ -111,16 +110,8 @@ Namespace SoftwareFX.ChartFX
             LabelsFormat.Owner = c
         End Sub
 
-        ''' <summary>True: the scale fits the values. False: it also takes in zero.</summary>
-        Public Property AutoScale As Boolean
-            Get
-                Return _autoScale
-            End Get
-            Set(value As Boolean)
-                _autoScale = value
-                Changed()
-            End Set
-        End Property
+        ''' <summary>Kept only: the scale always fits the values and takes in zero.</summary>
+        Public Property AutoScale As Boolean = True
 
         ''' <summary>Font of the axis labels; Nothing means the chart's font.</summary>
         Public Property Font As Font
