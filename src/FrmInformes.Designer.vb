@@ -96,6 +96,7 @@ Partial Public Class FrmInformes
     Private Sub Pon(ByVal padre As Control, ByVal c As Control, ByVal x As Integer, ByVal y As Integer, ByVal ancho As Integer, ByVal alto As Integer, Optional ByVal texto As String = Nothing)
         c.SetBounds(x, y, ancho, alto)
         If texto IsNot Nothing Then c.Text = texto
+        If TypeOf c Is Label OrElse TypeOf c Is RadioButton OrElse TypeOf c Is CheckBox Then c.AutoSize = True
         If TypeOf c Is TextBox Then CType(c, TextBox).CharacterCasing = CharacterCasing.Upper
         padre.Controls.Add(c)
     End Sub

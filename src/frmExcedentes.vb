@@ -57,6 +57,7 @@ Public Class frmExcedentes
             Dim SQL As String = ""
             SQL = fsDefineSQL("spReporteExcedente  ")
             clCmp.fdtDataSetTabla(SQL)
+            OcultaColums()
 
             Dim Util As ClassMyUtils = New ClassMyUtils()
 

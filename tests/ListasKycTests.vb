@@ -133,6 +133,7 @@ Public Class ListasKycTests
         Dim org = Organismo("ORG PERSONAS PAISES")
         Lista("WENCESLAO ORTIGOZA", org, "")
         Lista("OTRO WENCESLAO", Organismo("ORG AJENO"), "")
+        Lista("ROSENDO PALMA", org, "")
         Consulta("INSERT INTO CAT_CLASIFICACIONPAIS (Clasificacion) VALUES ('PARAISO FISCAL KYC')")
         Dim clas = CInt(Valor("SELECT MAX(IdClasificacion) FROM CAT_CLASIFICACIONPAIS"))
         Consulta("INSERT INTO CAT_PAIS (ISO, PAIS) VALUES ('ZK', 'ZZ ISLAS KYC')")
@@ -148,10 +149,9 @@ Public Class ListasKycTests
                  Pulsa(p.tlbInusualesDivisas, p.tlbInusualesDivisas.Buttons.Cast(Of ToolBarButton).First(Function(b) b.Text = "Consultar"))
                  Assert.Equal({"WENCESLAO ORTIGOZA"}, CType(p.DataGrid1.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Nombre"))))
                  ' A second search on the same form shows its own rows.
-                 p.cmbOrganismo.SelectedIndex = -1
-                 p.txtPersona.Text = "otro wenceslao"
+                 p.txtPersona.Text = "rosendo"
                  Pulsa(p.tlbInusualesDivisas, p.tlbInusualesDivisas.Buttons.Cast(Of ToolBarButton).First(Function(b) b.Text = "Consultar"))
-                 Assert.Equal("OTRO WENCESLAO", CStr(p.DataGrid1(0, 0)))
+                 Assert.Equal("ROSENDO PALMA", CStr(p.DataGrid1(0, 0)))
                  p.Close()
                  Dim q As New PaisesBol
                  q.Show()

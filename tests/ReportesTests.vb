@@ -187,6 +187,7 @@ Public Class ReportesTests
                  Pulsa(f.tlbInusualesDivisas, f.btnConsultar)
                  Assert.Equal({"MGT-EX-1"}, Columna(f.C1TrueDBGrid1, "Cuenta"))
                  Assert.Equal(30000D, CDec(f.C1TrueDBGrid1.Item(0, "Monto")))
+                 Assert.False(f.C1TrueDBGrid1.Splits(0).DisplayColumns("IdTransaccion").Visible)
                  Respuesta = DialogResult.Yes
                  Pulsa(f.tlbInusualesDivisas, f.btnExportar)
                  Assert.Contains("MGT-EX-1", Celdas())

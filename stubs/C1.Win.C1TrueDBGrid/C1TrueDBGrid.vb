@@ -110,10 +110,10 @@ Namespace C1.Win.C1TrueDBGrid
             If table IsNot Nothing Then mView = New System.Data.DataView(table)
             If mView IsNot Nothing Then AddHandler mView.ListChanged, AddressOf ViewChanged
             ' The grid builds its columns from every column of the table: one whose ColumnMapping is
-            ' Hidden still has its grid column, which the screens hide and read by name.
+            ' Hidden still has its grid column, not shown (OnColumnAdded), which the screens read by name.
             If table IsNot Nothing Then
                 For Each c As System.Data.DataColumn In table.Columns
-                    If c.ColumnMapping = System.Data.MappingType.Hidden Then c.ColumnMapping = System.Data.MappingType.Element
+                    If c.ColumnMapping = System.Data.MappingType.Hidden Then c.ColumnMapping = System.Data.MappingType.Element : c.ExtendedProperties("Hidden") = True
                 Next
             End If
             MyBase.DataSource = Nothing
@@ -301,6 +301,8 @@ Namespace C1.Win.C1TrueDBGrid
             MyBase.OnColumnAdded(e)
             e.Column.SortMode = DataGridViewColumnSortMode.NotSortable ' as in the original, a header click does not sort
             If DefColWidth > 0 Then e.Column.Width = DefColWidth
+            Dim t = mView?.Table
+            If t IsNot Nothing AndAlso t.Columns.Contains(e.Column.DataPropertyName) AndAlso t.Columns(e.Column.DataPropertyName).ExtendedProperties.ContainsKey("Hidden") Then e.Column.Visible = False
         End Sub
 
         ' Mono's grid builds its bound columns anew when its window is made (a grid bound while
@@ -366,8 +368,8 @@ Namespace C1.Win.C1TrueDBGrid
             End If
             MyBase.OnMouseDown(e)
             ' A click on a row header makes that row the current one, as the real grid does.
-            If hit.Type = DataGridViewHitTestType.RowHeader AndAlso hit.RowIndex >= 0 AndAlso FirstDisplayedCell IsNot Nothing AndAlso CurrentCellAddress.Y <> hit.RowIndex Then
-                CurrentCell = Rows(hit.RowIndex).Cells(FirstDisplayedCell.ColumnIndex)
+            If hit.Type = DataGridViewHitTestType.RowHeader AndAlso hit.RowIndex >= 0 AndAlso CurrentCellAddress.Y <> hit.RowIndex Then
+                Row = hit.RowIndex
                 Rows(hit.RowIndex).Selected = True
             End If
         End Sub
