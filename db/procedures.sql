@@ -889,13 +889,14 @@ BEGIN
   WHERE IdTransaccion = pId AND IdProducto = pProducto AND IdPatron = 104;
 END$$
 
--- Legacy fractioned grid (RepFraccionadas): fractioned alarms of any product in the period.
-CREATE OR REPLACE PROCEDURE spGridFraccionadas(IN pIni DATE, IN pFin DATE, IN pCliente INT, IN pCuenta VARCHAR(30), IN pProducto INT)
+-- Legacy fractioned grid (RepFraccionadas): fractioned alarms of any product in the period (dates as the client's short date, dd/MM/yyyy).
+CREATE OR REPLACE PROCEDURE spGridFraccionadas(IN pIni VARCHAR(40), IN pFin VARCHAR(40), IN pCliente INT, IN pCuenta VARCHAR(30), IN pProducto INT)
 BEGIN
   SELECT a.IdTransaccion, a.producto AS PRODUCTO, a.NombreCliente AS CLIENTE, a.no_cuenta AS CUENTA, a.Fecha AS FECHA,
          a.Monto AS MONTO, a.ESTATUSALARMA AS ESTATUS
   FROM inu_alarma a
-  WHERE a.IdPatron = 104 AND DATE(a.FechaAlarma) BETWEEN pIni AND pFin AND (pCliente IS NULL OR a.idcliente = pCliente)
+  WHERE a.IdPatron = 104 AND DATE(a.FechaAlarma) BETWEEN STR_TO_DATE(LEFT(pIni, 10), '%d/%m/%Y') AND STR_TO_DATE(LEFT(pFin, 10), '%d/%m/%Y')
+    AND (pCliente IS NULL OR a.idcliente = pCliente)
     AND (pCuenta IS NULL OR a.no_cuenta = pCuenta) AND (pProducto IS NULL OR a.IdProducto = pProducto);
 END$$
 

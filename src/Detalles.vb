@@ -147,7 +147,7 @@ Public Class Detalles
                 clCmp.sbGuardaModifica(Upd)
                 MessageBox.Show("Actualizacion Realizada", "ZENLERIO", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Dim Obs As String = "Reportado por:" & txtReportadoPor.Text & ", Nombre:" & txtNombre.Text & ", No. Referencia:" & txtNo_Referencia.Text & ", Estatus:" & cmbEstatus.Text & ", IdProducto:" & clsVaribles.Id_Producto & ", Patron:" & clsVaribles.Id_Patron
-                myU.RT_Auditoria(clsVaribles.varUsuario, 112, 1, "Cambio de estatus de alarma: " & Obs)
+                myU.RT_Auditoria(clsVaribles.varUsuario, 112, 1, "Cierre de alarma: " & Obs)
 
             ElseIf cmbEstatus.Text <> "Cerrado" Then
                 Dim Upd As String = ""
@@ -155,7 +155,7 @@ Public Class Detalles
                 clCmp.sbGuardaModifica(Upd)
                 MessageBox.Show("Actualizacion Realizada", "ZENLERIO", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Dim Obs As String = "Reportado por:" & txtReportadoPor.Text & ", Nombre:" & txtNombre.Text & ", No. Referencia:" & txtNo_Referencia.Text & ", Estatus:" & cmbEstatus.Text & ", IdProducto:" & clsVaribles.Id_Producto & ", Patron:" & clsVaribles.Id_Patron
-                myU.RT_Auditoria(clsVaribles.varUsuario, 112, 1, "Cierre de alarma: " & Obs)
+                myU.RT_Auditoria(clsVaribles.varUsuario, 112, 1, "Cambio de estatus de alarma: " & Obs)
             End If
                 ' The form closes only after the update and audit succeed. An exception keeps it
                 ' open with the user's text intact.

@@ -20,6 +20,7 @@ Public Class RepFraccionadas
         ' its action.
         Select Case e.Button.Text
             Case "Buscar"
+                sbBuscar()
                 Label21.Visible = True
             Case "Exportar"
                 MessageBox.Show("Realiza una consulta ", "ZENLERIO", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -45,6 +46,7 @@ Public Class RepFraccionadas
         Dim lsSQL As String
         lsSQL = fsDefineSQL("spGridFraccionadas")
         clCmp.sbLlenaDataGrid(lsSQL, dtgFraccionadas)
+        Label21.Text = clCmp.dt.Rows.Count
     End Sub
     Public Sub sbExportar()
         Dim lsSQL As String

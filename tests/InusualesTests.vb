@@ -167,7 +167,7 @@ Public Class InusualesTests
         Dim r = Fila(id, 8, 2)
         Assert.Equal({"3", "Revisada", "Sin sustento", "True"}, {CStr(r(0)), CStr(r(1)), CStr(r(2)), CStr(CBool(r(3)))})
         Assert.Contains("Actualizacion Realizada", Mensajes)
-        Assert.NotEmpty(Consulta("SELECT 1 FROM AUDITORIA WHERE IdSuceso = 112 AND CTxtAud LIKE '%INU REVISION%'").Rows)
+        Assert.NotEmpty(Consulta("SELECT 1 FROM AUDITORIA WHERE IdSuceso = 112 AND CTxtAud LIKE 'Cierre de alarma:%INU REVISION%'").Rows)
     End Sub
 
     <Fact>
@@ -456,6 +456,35 @@ Public Class InusualesTests
                  Assert.Equal("evidencia.pdf", lista.grdLista.Columns(1).Text)
                  Assert.Equal(datos, sql.ObtenerArchivoAlarma(lista.grdLista.Columns(0).Text))
                  lista.Close()
+             End Sub)
+    End Sub
+
+    ' The older fractioned screen (nothing opens it): Buscar fills the grid by dates, client, account and product and counts it.
+    <Fact>
+    Public Sub Fraccionadas_anterior_busca_por_cliente_y_cuenta()
+        Dim c = Cliente("INU RFRAC", "INU-RFR-1"), otro = Cliente("INU RFRAC OTRO", "INU-RFR-2")
+        Dim dia As New Date(2041, 10, 23)
+        Alarma(Operacion("CREDITO", c(1), 7000D, dia, "REF-RFR-1"), 8, 104, 2, dia)
+        Alarma(Operacion("CREDITO", otro(1), 7100D, dia, "REF-RFR-2"), 8, 104, 2, dia)
+        EnUI(Sub()
+                 Limpia()
+                 Dim cultura = Threading.Thread.CurrentThread.CurrentCulture
+                 Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-MX") ' its SQL writes dates as the culture does
+                 Dim frm As New RepFraccionadas
+                 frm.Show()
+                 frm.DateTimePicker1.Value = dia
+                 frm.DateTimePicker2.Value = dia
+                 frm.cboProducto.SelectedValue = 8
+                 Despliega(frm.cboCliente)
+                 frm.cboCliente.SelectedValue = c(0)
+                 Despliega(frm.cboCuenta)
+                 frm.cboCuenta.SelectedValue = "INU-RFR-1"
+                 Pulsa(frm.tlbCliente, frm.btnBuscar)
+                 Dim t = CType(frm.dtgFraccionadas.DataSource, DataTable)
+                 Assert.Equal({"INU-RFR-1"}, t.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("CUENTA"))))
+                 Assert.Equal("1", frm.Label21.Text)
+                 frm.Close()
+                 Threading.Thread.CurrentThread.CurrentCulture = cultura
              End Sub)
     End Sub
 End Class
