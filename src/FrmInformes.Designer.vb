@@ -31,7 +31,7 @@ Partial Public Class FrmInformes
         Pon(Me, Label1, 10, 9, 200, 13, "Clave Organismo Regulador") : Pon(Me, CmbOrg, 12, 25, 208, 21)
         Pon(Me, Label2, 223, 9, 200, 13, "Clave Institución de Crédito") : Pon(Me, CmbInst, 226, 25, 206, 21)
         Pon(Me, Label3, 435, 9, 130, 13, "Fecha Firma del Convenio") : Pon(Me, DtpFechaConvenio, 438, 25, 116, 20)
-        Pon(Me, Label4, 571, 9, 100, 13, "Vigencia") : Pon(Me, CmbVigencia, 574, 25, 113, 21)
+        Pon(Me, Label4, 590, 9, 100, 13, "Vigencia") : Pon(Me, CmbVigencia, 574, 25, 113, 21)
         Pon(Me, GbFechas, 693, 9, 229, 55, "Fechas Vigencia del Convenio")
         Pon(GbFechas, Label12, 5, 14, 40, 13, "Inicio") : Pon(GbFechas, DtpFechaIni, 8, 30, 90, 20)
         Pon(GbFechas, Label13, 110, 14, 40, 13, "Fin") : Pon(GbFechas, DtpFechaFin, 113, 30, 90, 20)
@@ -49,8 +49,8 @@ Partial Public Class FrmInformes
             g.AllowUserToAddRows = False : g.AllowUserToDeleteRows = False : g.ReadOnly = True : g.RowHeadersVisible = False
         Next
 
-        Pon(Me, GbTD, 12, 261, 271, 39, "Tipo de Domicilio Entidad Extranjera")
-        Pon(GbTD, RDBUnificado, 12, 15, 120, 17, "Domicilio Unificado") : Pon(GbTD, RDBSeparado, 139, 15, 125, 17, "Domicilio Separado")
+        Pon(Me, GbTD, 12, 261, 310, 39, "Tipo de Domicilio Entidad Extranjera")
+        Pon(GbTD, RDBUnificado, 12, 15, 120, 17, "Domicilio Unificado") : Pon(GbTD, RDBSeparado, 160, 15, 125, 17, "Domicilio Separado")
 
         Pon(Me, GRPDomicilioUnificado, 13, 306, 906, 102, "Domicilio Entidad Financiera Extranjera Unificado")
         Pon(GRPDomicilioUnificado, Label19, 8, 13, 200, 13, "Domicilio (Calle y Número)") : Pon(GRPDomicilioUnificado, TxtDomicilioU, 11, 29, 553, 26)
@@ -62,8 +62,8 @@ Partial Public Class FrmInformes
         Pon(Me, GRPDomicilioSeparado, 12, 306, 909, 102, "Domicilio Entidad Financiera Extranjera Separado")
         Pon(GRPDomicilioSeparado, Label35, 6, 16, 60, 13, "Calle") : Pon(GRPDomicilioSeparado, TxtCalleS, 6, 32, 305, 20)
         Pon(GRPDomicilioSeparado, Label37, 316, 16, 85, 13, "Número Exterior") : Pon(GRPDomicilioSeparado, TxtNumExtS, 317, 32, 81, 20)
-        Pon(GRPDomicilioSeparado, Label36, 404, 16, 85, 13, "Número Interior") : Pon(GRPDomicilioSeparado, TxtNumIntS, 405, 32, 78, 20)
-        Pon(GRPDomicilioSeparado, Label31, 489, 16, 40, 13, "C.P.") : Pon(GRPDomicilioSeparado, TxtCPS, 489, 32, 95, 20)
+        Pon(GRPDomicilioSeparado, Label36, 420, 16, 85, 13, "Número Interior") : Pon(GRPDomicilioSeparado, TxtNumIntS, 405, 32, 78, 20)
+        Pon(GRPDomicilioSeparado, Label31, 525, 16, 40, 13, "C.P.") : Pon(GRPDomicilioSeparado, TxtCPS, 489, 32, 95, 20)
         Pon(GRPDomicilioSeparado, Label18, 3, 55, 40, 13, "País") : Pon(GRPDomicilioSeparado, CmbPaisS, 6, 71, 166, 21)
         Pon(GRPDomicilioSeparado, Label34, 177, 55, 120, 13, "Estado o Provincia") : Pon(GRPDomicilioSeparado, TxtEstadoS, 178, 71, 167, 21)
         Pon(GRPDomicilioSeparado, Label33, 348, 55, 60, 13, "Ciudad") : Pon(GRPDomicilioSeparado, TxtCiudadS, 351, 72, 217, 20)

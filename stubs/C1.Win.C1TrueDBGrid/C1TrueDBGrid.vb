@@ -149,7 +149,7 @@ Namespace C1.Win.C1TrueDBGrid
                 If value < 0 OrElse value >= Rows.Count Then Return
                 Dim c = CurrentCellAddress.X
                 If c < 0 OrElse Not MyBase.Columns(c).Visible Then
-                    Dim first = MyBase.Columns.GetFirstColumn(DataGridViewElementStates.Visible)
+                    Dim first = MyBase.Columns.Cast(Of DataGridViewColumn)().Where(Function(x) x.Visible).OrderBy(Function(x) x.DisplayIndex).FirstOrDefault() ' Mono's GetFirstColumn finds none here
                     If first Is Nothing Then Return
                     c = first.Index
                 End If
