@@ -20,7 +20,7 @@ Namespace My
         ' no list yet, where Windows' does nothing: that one is passed over.
         Private Sub MyApplication_UnhandledException(ByVal sender As Object, ByVal e As ApplicationServices.UnhandledExceptionEventArgs) Handles Me.UnhandledException
             e.ExitApplication = False
-            If Not (TypeOf e.Exception Is NullReferenceException AndAlso e.Exception.TargetSite.Name = "OnLeave") Then MsgBox(e.Exception.Message, MsgBoxStyle.Critical)
+            If Not (TypeOf e.Exception Is NullReferenceException AndAlso e.Exception.TargetSite IsNot Nothing AndAlso e.Exception.TargetSite.Name = "OnLeave") Then MsgBox(e.Exception.Message, MsgBoxStyle.Critical)
         End Sub
 
         Protected Overrides Sub OnCreateMainForm()
