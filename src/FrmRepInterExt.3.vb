@@ -303,10 +303,8 @@ Partial Public Class FrmRepInterExt
 
         wr.WriteStartElement(ET_DatosOperaciones)
         wr.WriteString(DatosOperaciones)
-        ' Each chosen row carries in its Tag the operation it was taken from; rows loaded from a
-        ' saved request carry none and read the operation at the same position of DGVOperaciones.
         For X = 0 To DGVDatosReporte.RowCount - 1
-            Dim Op As DataRowView = If(DGVDatosReporte.Rows(X).Tag, DGVOperaciones.Rows(X).DataBoundItem)
+            Dim Op = OperacionElegida(X)
 
             ' A null cell becomes 0 before the value is stored in the String fields. The same
             ' applies to the instrument and account cells on the next two lines.

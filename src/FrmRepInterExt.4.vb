@@ -127,7 +127,7 @@ Partial Public Class FrmRepInterExt
                 ' From here on, each insert runs on its own. A failure jumps to the outer handler,
                 ' and the rows inserted before it stay written.
                 For I = 0 To DGVDatosReporte.RowCount - 1
-                    Dim Op As DataRowView = If(DGVDatosReporte.Rows(I).Tag, DGVOperaciones.Rows(I).DataBoundItem)
+                    Dim Op = OperacionElegida(I)
                     ' Missing type, instrument, account, amount and currency default to 0. Type
                     ' and instrument go into the SQL unquoted, so they must be numeric.
                     CveTipOperxEntidad = IIf(IsDBNull(Op("IDTIPOOPERACION")), 0, Op("IDTIPOOPERACION"))

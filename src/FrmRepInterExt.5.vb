@@ -69,7 +69,7 @@ Partial Public Class FrmRepInterExt
             Sql = "DELETE FROM IEF_REPORTE_OPERACIONES WHERE ANIO=" & Anio & " AND CONSECUTIVO=" & Consecutivo & ""
             Cliente.sbModifica2(Sql)
             For Id = 0 To DGVDatosReporte.RowCount - 1
-                Dim Op As DataRowView = If(DGVDatosReporte.Rows(Id).Tag, DGVOperaciones.Rows(Id).DataBoundItem)
+                Dim Op = OperacionElegida(Id)
                 CveTipOperxEntidad = IIf(IsDBNull(Op("IDTIPOOPERACION")), 0, Op("IDTIPOOPERACION"))
                 CveInstruMoneOper = IIf(IsDBNull(Op("IDINSTRUMENTOMONETARIO")), 0, Op("IDINSTRUMENTOMONETARIO"))
                 CtaContrOper = IIf(IsDBNull(Op("CUENTA")), 0, Op("CUENTA"))

@@ -118,6 +118,12 @@ Partial Public Class FrmRepInterExt
         If DGVDatosReporte.Rows.Count > 0 Then DGVDatosReporte.Rows(DGVDatosReporte.Rows.Count - 1).Tag = r.DataBoundItem
     End Sub
 
+    ' The operation of chosen row i: the one it was taken from (its Tag); rows loaded from a saved
+    ' request carry none and read the operation at the same position of DGVOperaciones.
+    Private Function OperacionElegida(ByVal i As Integer) As DataRowView
+        Return If(DGVDatosReporte.Rows(i).Tag, DGVOperaciones.Rows(i).DataBoundItem)
+    End Function
+
     Private Sub DGVOperaciones_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGVOperaciones.CellContentClick
 
     End Sub
