@@ -106,6 +106,7 @@ Namespace C1.Win.C1TrueDBGrid
             Dim table = TryCast(dataSource, System.Data.DataTable)
             Dim ds = TryCast(dataSource, System.Data.DataSet)
             If ds IsNot Nothing AndAlso ds.Tables.Contains(mMember) Then table = ds.Tables(mMember)
+            If mView IsNot Nothing Then RemoveHandler mView.ListChanged, AddressOf ViewChanged
             mView = TryCast(dataSource, System.Data.DataView)
             If table IsNot Nothing Then mView = New System.Data.DataView(table)
             If mView IsNot Nothing Then AddHandler mView.ListChanged, AddressOf ViewChanged
