@@ -42,6 +42,7 @@ Namespace C1.Win.C1TrueDBGrid
         Private mFilterBar As Boolean
         Private mResized As DataGridViewColumn
         Private mMouseDown As Boolean
+        Private mDownAt As Integer
         Private mEditValue As Object
         Private ReadOnly mCols As New Dictionary(Of DataGridViewColumn, C1DataColumn)
         Private ReadOnly mBoxes As New Dictionary(Of DataGridViewColumn, TextBox)
@@ -358,6 +359,7 @@ Namespace C1.Win.C1TrueDBGrid
         Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
             Dim hit = HitTest(e.X, e.Y)
             mMouseDown = True
+            mDownAt = Environment.TickCount
             If e.Button = System.Windows.Forms.MouseButtons.Right AndAlso hit.Type = DataGridViewHitTestType.Cell Then
                 CurrentCell = Rows(hit.RowIndex).Cells(hit.ColumnIndex)
             End If
@@ -373,6 +375,18 @@ Namespace C1.Win.C1TrueDBGrid
                 Row = hit.RowIndex
                 Rows(hit.RowIndex).Selected = True
             End If
+        End Sub
+
+        ' A double-click on a cell is the grid's double-click, as in the real grid, also in a cell being
+        ' edited, or when its first click opened the cell for editing and the second lands in the editor.
+        Protected Overrides Sub OnEditingControlShowing(e As DataGridViewEditingControlShowingEventArgs)
+            MyBase.OnEditingControlShowing(e)
+            RemoveHandler e.Control.MouseDown, AddressOf EditorMouseDown
+            AddHandler e.Control.MouseDown, AddressOf EditorMouseDown
+        End Sub
+
+        Private Sub EditorMouseDown(sender As Object, e As MouseEventArgs)
+            If e.Clicks > 1 OrElse Environment.TickCount - mDownAt <= SystemInformation.DoubleClickTime Then OnDoubleClick(EventArgs.Empty)
         End Sub
 
         ' ColEdit: a cell was changed by the user (check boxes at once, other cells when left).
