@@ -213,6 +213,13 @@ Public Class ReportesTests
                  f.BTEjecutar.PerformClick()
                  Assert.Empty(Mensajes)
                  Assert.Equal({"3/13000/10000", "4/2000/10000"}, Enumerable.Range(0, f.GRDMasterRep.RowCount).Select(Function(r) f.GRDMasterRep.Item(r, 2) & "/" & CDec(f.GRDMasterRep.Item(r, 8)).ToString("0") & "/" & CDec(f.GRDMasterRep.Item(r, 9)).ToString("0")))
+                 ' The month above its threshold is shown red, the other one is not.
+                 Dim fondo = Function(r As Integer)
+                                 Dim e As New DataGridViewCellFormattingEventArgs(3, r, f.GRDMasterRep.Rows(r).Cells(3).Value, GetType(String), New DataGridViewCellStyle)
+                                 Invoca(f.GRDMasterRep, "OnCellFormatting", e)
+                                 Return e.CellStyle.BackColor
+                             End Function
+                 Assert.Equal({Drawing.Color.Red, Drawing.Color.Empty}, {fondo(0), fondo(1)})
                  Respuesta = DialogResult.Yes
                  f.BTExportar.PerformClick()
                  Assert.Contains("MGT UMB A MGT", Celdas())

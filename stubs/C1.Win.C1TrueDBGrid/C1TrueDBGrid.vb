@@ -15,8 +15,10 @@ Namespace C1.Win.C1TrueDBGrid
         Public Event ColEdit(sender As Object, e As ColEventArgs)
         Public Event SelChange(sender As Object, e As CancelEventArgs)
 
-        ' Set in InitializeComponent; they only describe the original layout or printing.
+        ' The layout saved with the form, lines of Setting=Value; DisplayColumns.FetchStyle=True makes the
+        ' display columns built from the bound data raise FetchCellStyle.
         Public Property PropBag As String
+        ' Set in InitializeComponent; they only describe the original layout or printing.
         Public Property GroupByCaption As String
         ' When the grid loses the focus, an edited row is written to the bound data.
         Public Property AllowUpdateOnBlur As Boolean = True
@@ -46,6 +48,12 @@ Namespace C1.Win.C1TrueDBGrid
         Private mEditValue As Object
         Private ReadOnly mCols As New Dictionary(Of DataGridViewColumn, C1DataColumn)
         Private ReadOnly mBoxes As New Dictionary(Of DataGridViewColumn, TextBox)
+
+        Friend ReadOnly Property LayoutFetchStyle As Boolean
+            Get
+                Return If(PropBag, "").Split(ControlChars.Cr, ControlChars.Lf).Any(Function(l) l.Trim() = "DisplayColumns.FetchStyle=True")
+            End Get
+        End Property
 
         Public Sub New()
             AllowUserToAddRows = False

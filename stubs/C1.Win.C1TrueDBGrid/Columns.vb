@@ -104,6 +104,7 @@ Namespace C1.Win.C1TrueDBGrid
 
         Friend Sub New(data As C1DataColumn)
             mData = data
+            mFetch = data.Grid.LayoutFetchStyle
             Style = New Style(data.Col.DefaultCellStyle)
         End Sub
 
