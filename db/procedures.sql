@@ -280,11 +280,13 @@ CREATE OR REPLACE FUNCTION cat_IdPorNombre(pNombre VARCHAR(100)) RETURNS INT
   RETURN (SELECT IdCatalogo FROM CATALOGOS WHERE Catalogo = TRIM(pNombre) LIMIT 1)$$
 
 -- 'Catalogos' lists the catalogues themselves (row 0 maps CATALOGOS), any other name that catalogue's entries.
+-- The key comes as a 32-bit INT, the type of the Integer id the screen selects it by (CAST AS SIGNED of an INT column
+-- gives BIGINT, and Mono's combo matches a value of another type with no item).
 CREATE OR REPLACE PROCEDURE spcbDatosCombo(IN pNombre VARCHAR(100))
 BEGIN
   DECLARE t, ci, cn, ca, ce VARCHAR(64);
   CALL cat_Mapa(cat_IdPorNombre(pNombre), t, ci, cn, ca, ce);
-  CALL cat_Ejecuta(CONCAT('SELECT CAST(', ci, ' AS SIGNED) AS clave, ', cn, ' AS nombre FROM ', t, ' ORDER BY ', cn));
+  CALL cat_Ejecuta(CONCAT('SELECT CAST(CAST(', ci, ' AS CHAR(9)) AS SIGNED) AS clave, ', cn, ' AS nombre FROM ', t, ' ORDER BY ', cn));
 END$$
 
 CREATE OR REPLACE PROCEDURE spcbDatosGridCatalogos(IN pIdCatalogo INT)
