@@ -137,11 +137,13 @@ INSERT INTO ParametrosGenerales (idParametro, ValorNumerico, Descripcion, idEsta
 INSERT INTO condorparametros (idcondorparametros, valor) VALUES (1, '');
 
 -- Products (the product name without spaces is its transaction table; MERCADO DE DINERO uses MERCADODECAPITALES).
-INSERT INTO cat_producto (idproducto, producto, alias, activo) VALUES
-(1, 'BANCA TRADICIONAL', 'OPERACIONES COMERCIALES', 1), (2, 'MERCADO DE DINERO', 'MERCADO DE DINERO', 1),
-(3, 'MERCADO DE CAPITALES', 'MERCADO DE CAPITALES', 0), (4, 'SOCIEDADES DE INVERSION', 'SOCIEDADES DE INVERSION', 1),
-(5, 'TESORERIA', 'TESORERIA', 1), (6, 'DERIVADOS', 'DERIVADOS', 1), (7, 'BANCA INTERNACIONAL', 'BANCA INTERNACIONAL', 1),
-(8, 'CREDITO', 'CREDITO', 1), (11, 'DIVISAS', 'DIVISAS', 1);
+-- NoCamposLayout is the number of fields of the product's layout, its transaction table (12, alike for every product);
+-- Catálogos > Productos shows it and takes only a number for it.
+INSERT INTO cat_producto (idproducto, producto, alias, activo, NoCamposLayout) VALUES
+(1, 'BANCA TRADICIONAL', 'OPERACIONES COMERCIALES', 1, 12), (2, 'MERCADO DE DINERO', 'MERCADO DE DINERO', 1, 12),
+(3, 'MERCADO DE CAPITALES', 'MERCADO DE CAPITALES', 0, 12), (4, 'SOCIEDADES DE INVERSION', 'SOCIEDADES DE INVERSION', 1, 12),
+(5, 'TESORERIA', 'TESORERIA', 1, 12), (6, 'DERIVADOS', 'DERIVADOS', 1, 12), (7, 'BANCA INTERNACIONAL', 'BANCA INTERNACIONAL', 1, 12),
+(8, 'CREDITO', 'CREDITO', 1, 12), (11, 'DIVISAS', 'DIVISAS', 1, 12);
 
 -- Patterns: ids tested in code (1 internal worrying, 3/104 fractioned, 4 new unusual, 5 transactions) and the texts
 -- the alarm screens switch on.
