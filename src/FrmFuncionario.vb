@@ -179,14 +179,16 @@ Public Class FrmFuncionario
         txtApeMaterno.Text = GridMaster.Columns.Item("ApellidoMaterno").Value.ToString
         txtNumEmpleado.Text = GridMaster.Columns.Item("NoEmpleado").Value.ToString
         If GridMaster.Columns.Item("FECHANACIMIENTO").Value.ToString.Trim <> "" Then
+            ' Windows' picker ticks its box when given a value, Mono's does not; unticked, the save sends no birth date.
+            dtpFechaNac.Checked = True
             dtpFechaNac.Value = CType(GridMaster.Columns.Item("FECHANACIMIENTO").Value.ToString, Date)
         End If
-        cboGenero.SelectedValue = IIf(GridMaster.Columns.Item("IDSEXO").Value.ToString.Trim = "", -1, GridMaster.Columns.Item("IDSEXO").Value.ToString)
-        cboEstadoNac.SelectedValue = IIf(GridMaster.Columns.Item("IDESTADONACIMIENTO").Value.ToString.Trim = "", -1, GridMaster.Columns.Item("IDESTADONACIMIENTO").Value.ToString)
-        cboPaisNac.SelectedValue = IIf(GridMaster.Columns.Item("IDPAISNACIMIENTO").Value.ToString.Trim = "", -1, GridMaster.Columns.Item("IDPAISNACIMIENTO").Value.ToString)
+        cboGenero.SelectedValue = IIf(GridMaster.Columns.Item("IDSEXO").Value.ToString.Trim = "", -1, GridMaster.Columns.Item("IDSEXO").Value)
+        cboEstadoNac.SelectedValue = IIf(GridMaster.Columns.Item("IDESTADONACIMIENTO").Value.ToString.Trim = "", -1, GridMaster.Columns.Item("IDESTADONACIMIENTO").Value)
+        cboPaisNac.SelectedValue = IIf(GridMaster.Columns.Item("IDPAISNACIMIENTO").Value.ToString.Trim = "", -1, GridMaster.Columns.Item("IDPAISNACIMIENTO").Value)
         txtNoInterior.Text = GridMaster.Columns.Item("NUMEROINT").Value.ToString
         txtNoExterior.Text = GridMaster.Columns.Item("NUMEROEXT").Value.ToString()
-        cboPais.SelectedValue = IIf(GridMaster.Columns.Item("IDPAIS").Value.ToString = "", -1, GridMaster.Columns.Item("IDPAIS").Value.ToString)
+        cboPais.SelectedValue = IIf(GridMaster.Columns.Item("IDPAIS").Value.ToString = "", -1, GridMaster.Columns.Item("IDPAIS").Value)
         txtArea.Text = GridMaster.Columns.Item("Area").Value.ToString
         txtRFC.Text = GridMaster.Columns.Item("RFC").Value.ToString
         txtCurp.Text = GridMaster.Columns.Item("CURP").Value.ToString
@@ -196,11 +198,11 @@ Public Class FrmFuncionario
         txtTelefono.Text = GridMaster.Columns.Item("Telefono").Value.ToString
         txtPuesto.Text = GridMaster.Columns.Item("Puesto").Value.ToString
         txtDepartamento.Text = GridMaster.Columns.Item("Departamento").Value.ToString
-        cboSucursal.SelectedValue = IIf(GridMaster.Columns.Item("IdSucursal").Value.ToString = "", -1, GridMaster.Columns.Item("IdSucursal").Value.ToString)
-        cboEstado.SelectedValue = IIf(GridMaster.Columns.Item("IdEstado").Value.ToString = "", -1, GridMaster.Columns.Item("IdEstado").Value.ToString)
-        cboNacionalidad.SelectedValue = IIf(GridMaster.Columns.Item("IdNacionalidad").Value.ToString = "", -1, GridMaster.Columns.Item("IdNacionalidad").Value.ToString)
-        cbobPlaza.SelectedValue = IIf(GridMaster.Columns.Item("IdPlaza").Value.ToString = "", -1, GridMaster.Columns.Item("IdPlaza").Value.ToString)
-        cboDelegacion.SelectedValue = IIf(GridMaster.Columns.Item("IDMUNICIPIO").Value.ToString = "", -1, GridMaster.Columns.Item("IDMUNICIPIO").Value.ToString)
+        cboSucursal.SelectedValue = IIf(GridMaster.Columns.Item("IdSucursal").Value.ToString = "", -1, GridMaster.Columns.Item("IdSucursal").Value)
+        cboEstado.SelectedValue = IIf(GridMaster.Columns.Item("IdEstado").Value.ToString = "", -1, GridMaster.Columns.Item("IdEstado").Value)
+        cboNacionalidad.SelectedValue = IIf(GridMaster.Columns.Item("IdNacionalidad").Value.ToString = "", -1, GridMaster.Columns.Item("IdNacionalidad").Value)
+        cbobPlaza.SelectedValue = IIf(GridMaster.Columns.Item("IdPlaza").Value.ToString = "", -1, GridMaster.Columns.Item("IdPlaza").Value)
+        cboDelegacion.SelectedValue = IIf(GridMaster.Columns.Item("IDMUNICIPIO").Value.ToString = "", -1, GridMaster.Columns.Item("IDMUNICIPIO").Value)
         txtEmail.Text = GridMaster.Columns.Item("EMAIL").Value
         chkActivo.Checked = IIf(IsDBNull(GridMaster.Columns.Item("ESTATUS").Value) = True, 0, GridMaster.Columns.Item("ESTATUS").Value)
         chkActivo.Enabled = True
