@@ -13,11 +13,38 @@ Namespace My
             Me.HideSplashScreen()
             Dim acceso As New Login
             e.Cancel = acceso.ShowDialog() <> DialogResult.OK
+            System.Windows.Forms.Application.AddMessageFilter(New SalidaDeDataGrid)
             Return MyBase.OnStartup(e)
         End Function
 
+        ''' <summary>
+        ''' Mono's DataGrid.OnLeave ends the current edit of its list manager without asking whether it has one; a grid
+        ''' with no DataSource has none, so leaving it throws. A click on another control moves the focus inside that
+        ''' control's mouse-down, before the control takes the press, so the fault dropped the click. Here the clicked
+        ''' control takes the focus before the press reaches it, that fault is passed over, and the press does its job.
+        ''' </summary>
+        Private Class SalidaDeDataGrid
+            Implements IMessageFilter
+
+            Public Function PreFilterMessage(ByRef m As Message) As Boolean Implements IMessageFilter.PreFilterMessage
+                Const WM_LBUTTONDOWN As Integer = &H201
+                If m.Msg <> WM_LBUTTONDOWN Then Return False
+                Dim destino = Control.FromHandle(m.HWnd)
+                Dim forma = If(destino Is Nothing, Nothing, destino.FindForm())
+                Dim grid = If(forma Is Nothing, Nothing, TryCast(forma.ActiveControl, DataGrid))
+                If grid IsNot Nothing AndAlso grid.DataSource Is Nothing AndAlso grid IsNot destino AndAlso Not grid.Contains(destino) AndAlso destino.CanSelect Then
+                    Try
+                        destino.Select()
+                    Catch ex As NullReferenceException When ex.TargetSite IsNot Nothing AndAlso ex.TargetSite.Name = "OnLeave"
+                    End Try
+                End If
+                Return False
+            End Function
+        End Class
+
         ' Windows reports a fault the screens leave uncaught and goes on. Mono's DataGrid throws on leaving a grid that has
-        ' no list yet, where Windows' does nothing: that one is passed over.
+        ' no list yet, where Windows' does nothing: that one is passed over (a click is saved by SalidaDeDataGrid; a
+        ' leave by the keyboard still comes here).
         Private Sub MyApplication_UnhandledException(ByVal sender As Object, ByVal e As ApplicationServices.UnhandledExceptionEventArgs) Handles Me.UnhandledException
             e.ExitApplication = False
             If Not (TypeOf e.Exception Is NullReferenceException AndAlso e.Exception.TargetSite IsNot Nothing AndAlso e.Exception.TargetSite.Name = "OnLeave") Then MsgBox(e.Exception.Message, MsgBoxStyle.Critical)
