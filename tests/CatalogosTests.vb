@@ -156,6 +156,51 @@ Public Class CatalogosTests
     End Sub
 
     <Fact>
+    Public Sub Unitario_abre_Productos_y_tras_Cancelar_su_lista_sigue_y_un_clic_carga_la_fila()
+        EnSesion(Sub()
+                     Dim f As New frmCatalogosBinarios With {.Text = "Productos"}
+                     Abre(f)
+                     Assert.Equal("12", f.txtExtra.Text)
+                     Pulsa(f.tlbCatUnuarios, f.btnAgrergar)
+                     f.txtNombre.Text = "Factoraje"
+                     f.btnAceptar.PerformClick()
+                     f.btnCancelar.PerformClick()
+                     Assert.Equal({"1", "BANCA TRADICIONAL"}, {f.txtComodin.Text, f.cboRegCat.Text})
+                     Dim celda = f.dtgCat.GetCellBounds(1, 2)
+                     Invoca(f.dtgCat, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, celda.X + 5, celda.Y + 5, 0))
+                     Assert.Equal({"2", "MERCADO DE DINERO", "12"}, {f.txtComodin.Text, f.cboRegCat.Text, f.txtExtra.Text})
+                     Assert.Equal({"Tipo de Datos Incorrecto"}, Mensajes.ToArray())
+                     f.Close()
+                 End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Funcionario_editado_muestra_sus_claves_y_las_conserva_al_grabar()
+        For Each t In {"CAT_GENERO (IdSexo, Sexo", "CAT_PAIS (IDPAIS, PAIS", "Cat_Estado (IdEstado, Estado", "CAT_MUNICIPIO (IdMunicipio, Municipio",
+                       "CAT_PLAZA (IDPLAZA, PLAZA", "CAT_NACIONALIDAD (IdNacionalidad, Nacionalidad", "CAT_SUCURSAL (IDSUCURSAL, NOMBRESUCURSAL"}
+            Consulta("INSERT INTO " & t & ") VALUES (9401, 'UNO PRUEBA'), (9402, 'DOS PRUEBA')")
+        Next
+        Consulta("INSERT INTO FUNCIONARIO (NoEmpleado, Nombre, ApellidoPaterno, ApellidoMaterno, FechaNacimiento, IdSexo, IdPaisNacimiento, IdEstadoNacimiento, IdPais, IdEstado, IdMunicipio, IdPlaza, IdNacionalidad, IdSucursal, Estatus) " &
+                 "VALUES ('9401', 'OFICIAL', 'DE', 'PRUEBA', '1980-03-04', 9402, 9401, 9402, 9402, 9401, 9402, 9401, 9402, 9401, 1)")
+        Dim id = Consulta("SELECT IdFuncionario FROM FUNCIONARIO WHERE NoEmpleado = '9401'").Rows(0)(0)
+        EnSesion(Sub()
+                     Dim f = CType(Abre(New FrmFuncionario), FrmFuncionario)
+                     DobleClic(f.GridMaster, "IdFuncionario", id)
+                     Assert.Equal("DOS UNO DOS DOS UNO DOS UNO DOS UNO", String.Join(" ", {f.cboGenero, f.cboPaisNac, f.cboEstadoNac, f.cboPais, f.cboEstado, f.cboDelegacion, f.cbobPlaza, f.cboNacionalidad, f.cboSucursal}.Select(Function(c) c.Text.Split(" "c)(0))))
+                     f.BtnEditar.PerformClick()
+                     f.txtPuesto.Text = "OFICIAL PLD"
+                     f.BtnOk.PerformClick()
+                     Assert.Equal({"Operacion Satisfactoria "}, Mensajes.ToArray())
+                 End Sub)
+        Assert.Equal("1980-03-04 9402 9401 9402 9402 9401 9402 9401 9402 9401 OFICIAL PLD", String.Join(" ", Consulta("SELECT DATE_FORMAT(FechaNacimiento, '%Y-%m-%d'), IdSexo, IdPaisNacimiento, IdEstadoNacimiento, IdPais, IdEstado, IdMunicipio, IdPlaza, IdNacionalidad, IdSucursal, Puesto FROM FUNCIONARIO WHERE IdFuncionario = @p0", id).Rows(0).ItemArray))
+        Consulta("DELETE FROM FUNCIONARIO WHERE IdFuncionario = @p0", id)
+        For Each t In {"CAT_GENERO WHERE IdSexo", "CAT_PAIS WHERE IDPAIS", "Cat_Estado WHERE IdEstado", "CAT_MUNICIPIO WHERE IdMunicipio",
+                       "CAT_PLAZA WHERE IDPLAZA", "CAT_NACIONALIDAD WHERE IdNacionalidad", "CAT_SUCURSAL WHERE IDSUCURSAL"}
+            Consulta("DELETE FROM " & t & " IN (9401, 9402)")
+        Next
+    End Sub
+
+    <Fact>
     Public Sub Catalogos_por_grupo_graban_y_borran_en_la_tabla_del_grupo()
         EnSesion(Sub()
                      Dim f As New frmCatalogos
