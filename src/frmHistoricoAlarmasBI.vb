@@ -135,7 +135,7 @@ Public Class frmHistoricoAlarmasBI
             End If
             C1TrueDBGrid1.ExportToDelimitedFile(path & "\Reporte.csv", C1.Win.C1TrueDBGrid.RowSelectorEnum.AllRows, ",")
             ' Opens the file with whatever program is associated with .csv on this machine.
-            System.Diagnostics.Process.Start(path & "\Reporte.csv")
+            System.Diagnostics.Process.Start("explorer.exe", path & "\Reporte.csv")
 
 
         Catch ex As Exception

@@ -122,7 +122,7 @@ Public Class frmHistoricoAlarmasDIV
                 file.Delete()
             End If
             C1TrueDBGrid1.ExportToDelimitedFile(patharchivo & "\Reporte.csv", RowSelectorEnum.AllRows, ",", "", "", True, "ASCII")
-            Process.Start(patharchivo & "\Reporte.csv")
+            Process.Start("explorer.exe", patharchivo & "\Reporte.csv")
         Catch ex As Exception
             MessageBox.Show(ex.Message, "ZENLERIO", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try

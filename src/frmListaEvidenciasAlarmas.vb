@@ -38,7 +38,7 @@ Public Class frmListaEvidenciasAlarmas
         ' Column 0 is the hidden IdArchivo of the current row.
         archivoAdjunto = cla.ObtenerArchivoAlarma(Me.grdLista.Columns(0).Text())
 
-        Dim carpeta As String = "C:\temp"
+        Dim carpeta As String = System.IO.Path.GetTempPath().TrimEnd(System.IO.Path.DirectorySeparatorChar)
         Dim nombreArchivo As String = System.IO.Path.GetFileName(Me.grdLista.Columns(1).Text())
         If String.IsNullOrEmpty(nombreArchivo) Then
             Exit Sub
