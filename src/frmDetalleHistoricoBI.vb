@@ -201,8 +201,8 @@ Public Class frmDetalleHistoricoBI
     Private Sub C1TrueDBGrid1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles C1TrueDBGrid1.DoubleClick
         Try
 
-            ' Rows whose first column reads RELEVANTE do not open the detail dialog.
-            If C1TrueDBGrid1.Columns(0).Text <> "RELEVANTE" Then
+            ' Rows whose alarm type reads RELEVANTE do not open the detail dialog.
+            If C1TrueDBGrid1.Columns("TipoAlarma").Text <> "RELEVANTE" Then
 
                 Dim nFila As Integer = C1TrueDBGrid1.Row
                 Dim dtRow As DataRow = clCmp.ds.Tables(0).Rows(nFila)

@@ -211,8 +211,8 @@ Public Class frmDetalleHistoricoBT
     End Sub
     Private Sub C1TrueDBGrid1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles C1TrueDBGrid1.DoubleClick
         Try
-            ' Rows whose first column reads "RELEVANTE" do not open a detail.
-            If C1TrueDBGrid1.Columns(0).Text = "RELEVANTE" Then
+            ' Rows whose alarm type reads "RELEVANTE" do not open a detail.
+            If C1TrueDBGrid1.Columns("TipoAlarma").Text = "RELEVANTE" Then
                 Exit Sub
             End If
 

@@ -177,6 +177,8 @@ Public Class InusualesTests
         Dim ahora = Operacion("BANCAINTERNACIONAL", c(1), 900D, New Date(2041, 5, 5), "REF-HIS-2")
         Alarma(antes, 7, 6, 2, New Date(2041, 1, 5))
         Alarma(ahora, 7, 2, 2, New Date(2041, 5, 5))
+        Dim relevante = Operacion("BANCAINTERNACIONAL", c(1), 700D, New Date(2041, 2, 5), "REF-HIS-3")
+        Alarma(relevante, 7, 6, 1, New Date(2041, 2, 5))
         EnUI(Sub()
                  Limpia()
                  Dim frm As New frmHistoricoAlarmasBI
@@ -193,11 +195,17 @@ Public Class InusualesTests
                  AlAbrir(Of frmDetalleHistoricoBI)(Sub(d)
                                                        previas = d.C1TrueDBGrid1.RowCount
                                                        Assert.Equal("REF-HIS-1", d.C1TrueDBGrid1.Columns("NumeroReferencia").Text)
+                                                       ' A relevant alarm opens no Detalles.
+                                                       Dim editable = False
+                                                       AlAbrir(Of Detalles)(Sub(x) editable = True)
+                                                       d.C1TrueDBGrid1.Row = 1
+                                                       DobleClic(d.C1TrueDBGrid1)
+                                                       Assert.False(editable)
                                                    End Sub)
                  frm.C1TrueDBGrid1.Row = 0
                  DobleClic(frm.C1TrueDBGrid1)
                  frm.Close()
-                 Assert.Equal(1, previas)
+                 Assert.Equal(2, previas)
              End Sub)
     End Sub
 
