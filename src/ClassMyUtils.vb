@@ -101,9 +101,9 @@ Public Class ClassMyUtils
             Case UCase("Credito")
                 ObtenNombreProducto = "Credito"
             Case UCase("BANCATRADICIONAL")
-                ObtenNombreProducto = "BANCATRADICIONAL"
+                ObtenNombreProducto = "BANCA TRADICIONAL"
             Case UCase("BANCAINTERNACIONAL")
-                ObtenNombreProducto = "BANCAINTERNACIONAL"
+                ObtenNombreProducto = "BANCA INTERNACIONAL"
             Case UCase("TESORERIA")
                 ObtenNombreProducto = "TESORERIA"
         End Select

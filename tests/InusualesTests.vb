@@ -381,6 +381,10 @@ Public Class InusualesTests
         Dim p2 = Operacion("CREDITO", c(1), 4500D, dia, "REF-FRA-2")
         Consulta("INSERT INTO FraccionadasDET VALUES (@p0, @p0), (@p0, @p1)", p2, p1)
         Alarma(p2, 8, 104, 2, dia)
+        Dim b1 = Operacion("BANCATRADICIONAL", c(1), 3000D, dia, "REF-FRA-3")
+        Dim b2 = Operacion("BANCATRADICIONAL", c(1), 3500D, dia, "REF-FRA-4")
+        Consulta("INSERT IGNORE INTO FraccionadasDET VALUES (@p0, @p0), (@p0, @p1)", b2, b1)
+        Alarma(b2, 1, 104, 2, dia)
         EnUI(Sub()
                  Limpia()
                  Dim frm As New FRMFraccionadas
@@ -409,6 +413,13 @@ Public Class InusualesTests
                                       End Sub)
                  Dim cabecera = frm.dgvFraccionada.GetCellDisplayRectangle(-1, 0, False)
                  Invoca(frm.dgvFraccionada, "OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, cabecera.X + 5, cabecera.Y + 5, 0))
+                 ' Banca Tradicional's detail finds its product too.
+                 frm.cboProducto.SelectedValue = 1
+                 Pulsa(frm.tlbCliente, frm.btnBuscar)
+                 Dim partes = 0
+                 AlAbrir(Of FrmFraccionadaDET)(Sub(d) partes = Enumerable.Range(0, d.C1TrueDBGrid1.RowCount).Count(Function(i) CStr(d.C1TrueDBGrid1(i, "Producto")) = "Banca Tradicional"))
+                 Invoca(frm.dgvFraccionada, "OnCellDoubleClick", New DataGridViewCellEventArgs(2, 0))
+                 Assert.Equal(2, partes)
                  frm.Close()
              End Sub)
         Assert.Contains("Actualizacion Realizada", Mensajes)
