@@ -61,6 +61,7 @@ Public Class ClassMyUtils
                 varPC & "','"
             varSql = varSql & varProgram & "','" & My.User.Name & "','" & My.Computer.Name & "',getdate()"
             varSql = varSql & ")"
+            objd.sbInserta(varSql)
         Catch ex As Exception
             MessageBox.Show("Error en RT_Auditoria: " & ex.Message, "ZENLERIO", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try

@@ -126,6 +126,8 @@ Public Class ListasKycTests
         Dim r = Consulta("SELECT id_Status, Comentario, fechaCambio FROM listacliente WHERE id_figura = @p0", cli).Rows(0)
         Assert.Equal(2, CInt(r(0)))
         Assert.Equal(Date.Today.ToString("yyyyMMdd"), CStr(r(2)))
+        ' The search and the qualification leave their audit rows.
+        Assert.Equal({"113", "115"}, Consulta("SELECT DISTINCT IdSuceso FROM AUDITORIA WHERE CTxtAud LIKE '%Cliente=ZENOBIA%' OR CTxtAud LIKE '%homonimo%' ORDER BY IdSuceso").Rows.Cast(Of DataRow).Select(Function(x) CStr(x(0))).ToArray())
     End Sub
 
     <Fact>
