@@ -61,6 +61,7 @@ Public Class ClassMyUtils
                 varPC & "','"
             varSql = varSql & varProgram & "','" & My.User.Name & "','" & My.Computer.Name & "',getdate()"
             varSql = varSql & ")"
+            objd.sbInserta(varSql)
         Catch ex As Exception
             MessageBox.Show("Error en RT_Auditoria: " & ex.Message, "ZENLERIO", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -101,9 +102,9 @@ Public Class ClassMyUtils
             Case UCase("Credito")
                 ObtenNombreProducto = "Credito"
             Case UCase("BANCATRADICIONAL")
-                ObtenNombreProducto = "BANCATRADICIONAL"
+                ObtenNombreProducto = "BANCA TRADICIONAL"
             Case UCase("BANCAINTERNACIONAL")
-                ObtenNombreProducto = "BANCAINTERNACIONAL"
+                ObtenNombreProducto = "BANCA INTERNACIONAL"
             Case UCase("TESORERIA")
                 ObtenNombreProducto = "TESORERIA"
         End Select

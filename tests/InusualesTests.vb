@@ -177,6 +177,8 @@ Public Class InusualesTests
         Dim ahora = Operacion("BANCAINTERNACIONAL", c(1), 900D, New Date(2041, 5, 5), "REF-HIS-2")
         Alarma(antes, 7, 6, 2, New Date(2041, 1, 5))
         Alarma(ahora, 7, 2, 2, New Date(2041, 5, 5))
+        Dim relevante = Operacion("BANCAINTERNACIONAL", c(1), 700D, New Date(2041, 2, 5), "REF-HIS-3")
+        Alarma(relevante, 7, 6, 1, New Date(2041, 2, 5))
         EnUI(Sub()
                  Limpia()
                  Dim frm As New frmHistoricoAlarmasBI
@@ -193,11 +195,17 @@ Public Class InusualesTests
                  AlAbrir(Of frmDetalleHistoricoBI)(Sub(d)
                                                        previas = d.C1TrueDBGrid1.RowCount
                                                        Assert.Equal("REF-HIS-1", d.C1TrueDBGrid1.Columns("NumeroReferencia").Text)
+                                                       ' A relevant alarm opens no Detalles.
+                                                       Dim editable = False
+                                                       AlAbrir(Of Detalles)(Sub(x) editable = True)
+                                                       d.C1TrueDBGrid1.Row = 1
+                                                       DobleClic(d.C1TrueDBGrid1)
+                                                       Assert.False(editable)
                                                    End Sub)
                  frm.C1TrueDBGrid1.Row = 0
                  DobleClic(frm.C1TrueDBGrid1)
                  frm.Close()
-                 Assert.Equal(1, previas)
+                 Assert.Equal(2, previas)
              End Sub)
     End Sub
 
@@ -373,6 +381,10 @@ Public Class InusualesTests
         Dim p2 = Operacion("CREDITO", c(1), 4500D, dia, "REF-FRA-2")
         Consulta("INSERT INTO FraccionadasDET VALUES (@p0, @p0), (@p0, @p1)", p2, p1)
         Alarma(p2, 8, 104, 2, dia)
+        Dim b1 = Operacion("BANCATRADICIONAL", c(1), 3000D, dia, "REF-FRA-3")
+        Dim b2 = Operacion("BANCATRADICIONAL", c(1), 3500D, dia, "REF-FRA-4")
+        Consulta("INSERT IGNORE INTO FraccionadasDET VALUES (@p0, @p0), (@p0, @p1)", b2, b1)
+        Alarma(b2, 1, 104, 2, dia)
         EnUI(Sub()
                  Limpia()
                  Dim frm As New FRMFraccionadas
@@ -401,6 +413,13 @@ Public Class InusualesTests
                                       End Sub)
                  Dim cabecera = frm.dgvFraccionada.GetCellDisplayRectangle(-1, 0, False)
                  Invoca(frm.dgvFraccionada, "OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, cabecera.X + 5, cabecera.Y + 5, 0))
+                 ' Banca Tradicional's detail finds its product too.
+                 frm.cboProducto.SelectedValue = 1
+                 Pulsa(frm.tlbCliente, frm.btnBuscar)
+                 Dim partes = 0
+                 AlAbrir(Of FrmFraccionadaDET)(Sub(d) partes = Enumerable.Range(0, d.C1TrueDBGrid1.RowCount).Count(Function(i) CStr(d.C1TrueDBGrid1(i, "Producto")) = "Banca Tradicional"))
+                 Invoca(frm.dgvFraccionada, "OnCellDoubleClick", New DataGridViewCellEventArgs(2, 0))
+                 Assert.Equal(2, partes)
                  frm.Close()
              End Sub)
         Assert.Contains("Actualizacion Realizada", Mensajes)
