@@ -489,16 +489,6 @@ CREATE TABLE ReporteInusualesPaso (
   nota LONGTEXT,
   razon LONGTEXT
 );
-CREATE TABLE reporterelevantes (
-  idtransaccion INT PRIMARY KEY,
-  idproducto INT,
-  fecha DATETIME,
-  monto DECIMAL(18,2),
-  idmoneda INT,
-  nota LONGTEXT,
-  no_cuenta VARCHAR(30),
-  id_estatus INT
-);
 CREATE TABLE graficamonto (Fecha DATETIME, Monto DECIMAL(18,2));
 
 -- Risk groups
@@ -737,6 +727,13 @@ CREATE OR REPLACE VIEW inu_alarma AS
   LEFT JOIN cat_patron p ON p.IDPATRON = tr.IdPatron
   LEFT JOIN CAT_ESTATUSALARMA e ON e.IDESTATUSALARMA = tr.IdEstatusAlarma
   LEFT JOIN cat_producto cp ON cp.idproducto = tr.IdProducto;
+-- The relevant-operation alarms (type 1) with their operation, as RepRelevantes reads them.
+CREATE OR REPLACE VIEW reporterelevantes AS
+  SELECT tr.IdTransaccion AS idtransaccion, tr.IdProducto AS idproducto, o.Fecha AS fecha, o.Monto AS monto,
+         o.IdMoneda AS idmoneda, tr.Nota AS nota, o.no_cuenta, tr.IdEstatusAlarma AS id_estatus
+  FROM TransaccionReporte tr
+  JOIN inu_oper o ON o.IdProducto = tr.IdProducto AND o.IdTransaccion = tr.IdTransaccion
+  WHERE tr.IdTipoAlarma = 1;
 
 -- KYC
 CREATE TABLE IF NOT EXISTS PAISCLASIFICACION (

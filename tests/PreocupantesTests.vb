@@ -271,11 +271,11 @@ Public Class PreocupantesTests
         Assert.Equal(1, Id("SELECT COUNT(*) FROM AUDITORIA WHERE IdSuceso = 11 AND CTxtAud LIKE 'Exportacion a Excel Relevantes%'"))
     End Sub
 
-    ' The legacy screen lists reporterelevantes rows and opens Detalles on the chosen one.
+    ' The legacy screen lists the relevant alarms and opens Detalles on the chosen one.
     <Fact>
     Public Sub Relevantes_anterior_busca_y_abre_el_detalle()
-        Dim a = Operacion("PRE LEGADO", "BANCATRADICIONAL", 1, 160000D)
-        Consulta("INSERT INTO reporterelevantes VALUES (@p0, 7, @p1, 160000, 1, 'legado', 'C-PRE LEGADO', 2)", a(1) + 900000, Dia)
+        Dim a = Operacion("PRE LEGADO", "BANCAINTERNACIONAL", 7, 160000D)
+        Alarma(a(1), 7, 5, 1)
         Dim visto As String = Nothing
         EnUI(Sub()
                  Limpia()
@@ -286,7 +286,7 @@ Public Class PreocupantesTests
                  frm.DTMInicio.Value = Dia
                  frm.DTMFinal.Value = Dia
                  frm.cboProducto.SelectedValue = 7
-                 frm.cmbStatus.SelectedValue = 2
+                 frm.cmbStatus.SelectedValue = 1
                  Pulsa(frm.tlbCliente, frm.btnBuscar)
                  Assert.Equal(1, frm.dtgFraccionadas.RowCount)
                  Assert.Equal("1", frm.Label21.Text)
@@ -296,6 +296,6 @@ Public Class PreocupantesTests
                  Threading.Thread.CurrentThread.CurrentCulture = cultura
              End Sub)
         Assert.Equal("Detalle Divisas", visto)
-        Assert.Equal(a(1) + 900000, clsVaribles.idtransaccion)
+        Assert.Equal(a(1), clsVaribles.idtransaccion)
     End Sub
 End Class
