@@ -74,7 +74,7 @@ Public Class RepFraccionadas
         End If
 
         If cboCuenta.SelectedIndex <> -1 Then
-            lsCuenta = cboCuenta.SelectedText
+            lsCuenta = cboCuenta.Text
             ' Single quotes are doubled so that account text containing ' stays one string
             ' literal.
             lsCuenta = "'" & lsCuenta.Replace("'", "''") & "'"

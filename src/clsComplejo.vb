@@ -252,6 +252,8 @@ Public Class clsComplejo
             dt.Clear()
 
             ad.Fill(dt)
+            ' Unbound first: Mono's DataGrid keeps the old rows when the refilled table is bound again.
+            miDataGrid.DataSource = Nothing
             miDataGrid.DataSource = dt
         Catch ex As Exception
             MessageBox.Show("Error en ClsComplejo; sbLlenaDataGrid: " & ex.Message, "ZENLERIO", _

@@ -475,14 +475,18 @@ Public Class InusualesTests
                  frm.DateTimePicker1.Value = dia
                  frm.DateTimePicker2.Value = dia
                  frm.cboProducto.SelectedValue = 8
+                 Pulsa(frm.tlbCliente, frm.btnBuscar)
+                 Assert.Equal("2", frm.Label21.Text)
                  Despliega(frm.cboCliente)
                  frm.cboCliente.SelectedValue = c(0)
                  Despliega(frm.cboCuenta)
                  frm.cboCuenta.SelectedValue = "INU-RFR-1"
+                 frm.cboCuenta.SelectionLength = 0 ' the chosen account's text no longer highlighted
                  Pulsa(frm.tlbCliente, frm.btnBuscar)
                  Dim t = CType(frm.dtgFraccionadas.DataSource, DataTable)
                  Assert.Equal({"INU-RFR-1"}, t.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("CUENTA"))))
                  Assert.Equal("1", frm.Label21.Text)
+                 Assert.Equal(1, frm.dtgFraccionadas.VisibleRowCount) ' the grid shows the new search, not the first one
                  frm.Close()
                  Threading.Thread.CurrentThread.CurrentCulture = cultura
              End Sub)
