@@ -409,7 +409,7 @@ Partial Public Class FrmRepInterExt
             ' Changing the person type reloads the client grid and clears both operation grids.
             ' This keeps rows picked for one type out of a report for another.
             Llenagrid()
-            DGVOperaciones.DataSource = Nothing
+            DGVOperaciones.DataSource = CType(DGVOperaciones.DataSource, DataTable)?.Clone()
             DGVDatosReporte.Rows.Clear()
 
         Catch ex As Exception

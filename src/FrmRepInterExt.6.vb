@@ -125,7 +125,7 @@ Partial Public Class FrmRepInterExt
 
             ' Both grids are cleared first so a failed load never leaves the previous customer's
             ' rows on screen.
-            DGVOperaciones.DataSource = Nothing
+            DGVOperaciones.DataSource = CType(DGVOperaciones.DataSource, DataTable)?.Clone()
             DGVDatosReporte.Rows.Clear()
 
             ' The id comes from CurrentRow, not e.RowIndex, so a header double-click uses the

@@ -364,8 +364,8 @@ Partial Public Class FrmRepInterExt
         TxtCargoFuncVaDirigido.Text = ""
         TxtArchivoAnexo.Text = ""
 
-        DGVClientes.DataSource = Nothing
-        DGVOperaciones.DataSource = Nothing
+        DGVClientes.DataSource = CType(DGVClientes.DataSource, DataTable)?.Clone()
+        DGVOperaciones.DataSource = CType(DGVOperaciones.DataSource, DataTable)?.Clone()
         DGVDatosReporte.Rows.Clear()
         DGVDatosReporte.Columns.Clear()
         DGVBuscaDatos.DataSource = Nothing

@@ -387,7 +387,7 @@ Partial Class FrmRepInterExt
         DataGridViewCellStyle21.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
         Me.DGVClientes.RowHeadersDefaultCellStyle = DataGridViewCellStyle21
         Me.DGVClientes.RowHeadersVisible = False
-        Me.DGVClientes.RowTemplate.Height = 15
+        Me.DGVClientes.RowTemplate.Height = 18
         Me.DGVClientes.Size = New System.Drawing.Size(254, 113)
         Me.DGVClientes.TabIndex = 34
         '

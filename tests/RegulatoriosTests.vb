@@ -468,7 +468,11 @@ Public Class RegulatoriosTests
                      f.CmdGuardar.PerformClick()
                      rutaDialogo = archivo
                      f.BTGenerar.PerformClick()
+                     f.DGVOperaciones.CurrentCell = f.DGVOperaciones.Rows(1).Cells("NUMEROREFERENCIA") ' scrolls the grid to its last column
                      f.CmdNuevo.PerformClick()
+                     Using b As New Drawing.Bitmap(f.DGVOperaciones.Width, f.DGVOperaciones.Height), lienzo = Drawing.Graphics.FromImage(b)
+                         Invoca(f.DGVOperaciones, "OnPaint", New PaintEventArgs(lienzo, f.DGVOperaciones.ClientRectangle)) ' as the screen repaints it
+                     End Using
                      f.DTPFeRecInicio.Value = #3/1/2024#
                      f.DTPFeRecFin.Value = #3/31/2024#
                      f.CmdBuscarFechas.PerformClick()
