@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Letter-generation screen: the checklist lists client names, and hidden buttons show clients by
-''' KYC status in the grid; clicking one there opens its document checklist.
+''' KYC status in the grid and store the clicked client.
 ''' </summary>
 Public Class FrmCartas
 
@@ -162,8 +162,6 @@ Public Class FrmCartas
             ' If this lookup fails, IDCliente already holds the new client but TipoPersona keeps
             ' the previous one.
             clsVaribles.TipoPersona = oCliente.BuscaValores("tipopersona", "cliente", "idcliente = " & clsVaribles.IDCliente)
-            Dim frmDoctos As New FrmDoctosCh
-            frmDoctos.ShowDialog()
         Catch ex As Exception
 
         End Try

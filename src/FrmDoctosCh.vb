@@ -491,9 +491,9 @@ Public Class FrmDoctosCh
     End Sub
 
     Private Sub LSTDoctos_ItemCheck(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemCheckEventArgs) Handles LSTDoctos.ItemCheck
-        ' Runs before the new check state is applied. It matches the selected item's exact text
+        ' Runs before the new check state is applied. It matches the checked item's exact text
         ' and forces Original for that document.
-        If LSTDoctos.GetItemText(LSTDoctos.Items.Item(LSTDoctos.SelectedIndex)) = "Tarjeta de Firma (Crédito)" Then
+        If LSTDoctos.GetItemText(LSTDoctos.Items.Item(e.Index)) = "Tarjeta de Firma (Crédito)" Then
             RDBOriginal.Checked = True
         End If
     End Sub

@@ -124,6 +124,7 @@ Public Class FrmPrincipal
         Opcion(grupo, "Clientes sin KYC", 0, Function() New frmclientes)
         Opcion(grupo, "Perfíl Transaccional", 71, Function() New FRAlarmasKYC)
         Opcion(grupo, "ChekList de Documentación", 0, Function() New FrmChekList)
+        Opcion(grupo, "Checklist de Documentación", 0, Function() New FrmDoctosCh)
         Opcion(grupo, "Alarmas KYC", 0, Function() New FrmAlarmas)
 
         DatosBarra(sbInformacion, Login.NombreUsuario)

@@ -302,39 +302,50 @@ Public Class ListasKycTests
     End Sub
 
     <Fact>
-    Public Sub Cartas_lista_por_estatus_y_abre_FrmDoctosCh_que_inserta_el_documento()
+    Public Sub Cartas_lista_por_estatus_y_FrmDoctosCh_muestra_e_inserta_documentos_del_cliente_de_ChekList()
         Dim id = Cliente("KYC-DC1", "AAA DOCTOS AUTORIZADO", 1)
         Consulta("INSERT INTO CAT_PLAZA (PLAZA) VALUES ('PLAZA KYC')")
         Consulta("UPDATE CLIENTE SET id_plaza = (SELECT MAX(IDPLAZA) FROM CAT_PLAZA) WHERE idcliente = @p0", id)
         Consulta("INSERT INTO Cat_Estado (Estado) VALUES ('ESTADO KYC')")
         Consulta("INSERT INTO kyc_datosgenerales (idcliente, cp, id_estado, id_estatusKYC) VALUES (@p0, '01000', (SELECT MAX(IdEstado) FROM Cat_Estado), 6)", id)
+        Cliente("KYC-DC2", "AAA DOCTOS SIN CHECKLIST", 2) ' FrmChekList opens on the moral clients lacking a checklist; under Mono its grid fails when there are none
+        For Each d In {13, 16}
+            Consulta("INSERT INTO KYC_CHECKLIST (idcliente, Id_DoctoCheckList, CUMPLE, FECHA_PRORROGA) VALUES (@p0, @p1, 1, '2025-02-03')", id, d)
+        Next
         EnUI(Sub()
                  Limpia()
                  Dim f As New FrmCartas
                  f.Show()
                  Assert.Contains("AAA DOCTOS AUTORIZADO", f.ChkClientes.Items.Cast(Of Object).Select(Function(x) CStr(x)))
                  Evento(f.BTAutorizacion2, "OnClick")
-                 Dim ds = CType(f.GrdBusqueda.DataSource, DataSet)
-                 Dim fila = ds.Tables("Tabla").Rows.IndexOf(ds.Tables("Tabla").Select("idcliente = " & id).Single())
+                 Assert.Single(CType(f.GrdBusqueda.DataSource, DataSet).Tables("Tabla").Select("idcliente = " & id))
                  Evento(f.BTBajas, "OnClick")
                  Assert.Null(f.GrdBusqueda.DataSource)
-                 Evento(f.BTAutorizacion2, "OnClick")
-                 f.GrdBusqueda.Visible = True  ' the designer hides the by-status grid and buttons
-                 f.GrdBusqueda.CurrentRowIndex = fila
-                 AlAbrir(Of FrmDoctosCh)(Sub(d)
-                                             Assert.Equal("AAA DOCTOS AUTORIZADO APE AMA", d.LBLCliente.Text)
-                                             d.LSTDoctos.SelectedValue = 15
-                                             Evento(d.LSTDoctos, "OnClick")
-                                             d.RDBvigente.Checked = True
-                                             d.RDBOriginal.Checked = True
-                                             d.TXT0FechaId.Text = New Date(2030, 7, 7).ToShortDateString()
-                                             d.DTPfecha_vigencia.Value = New Date(2026, 1, 2)
-                                             d.BTActuaizar.PerformClick()
-                                             d.Close()
-                                         End Sub)
-                 Evento(f.GrdBusqueda, "OnClick")
-                 Assert.Equal("Actualizacion Realizada con Exito ", Mensajes.Single())
                  f.Close()
+
+                 ' The client is picked in the compliance checklist; KYC's menu then opens its document checklist.
+                 Dim c As New FrmChekList
+                 c.Show()
+                 c.RDBFisica.Checked = True
+                 c.BTTodos.PerformClick()
+                 c.GrdBusqueda.CurrentRowIndex = CType(c.GrdBusqueda.DataSource, DataSet).Tables("Tabla").Rows.Cast(Of DataRow).ToList().FindIndex(Function(x) CInt(x(0)) = id)
+                 Evento(c.GrdBusqueda, "OnDoubleClick")
+                 Application.OpenForms.OfType(Of FrmDocChk).Single().Close()
+                 Dim d As New FrmDoctosCh
+                 d.Show()
+                 Assert.Equal("AAA DOCTOS AUTORIZADO APE AMA", d.LBLCliente.Text)
+                 Assert.Equal({13, 16}, d.LSTDoctos.CheckedItems.Cast(Of DataRowView).Select(Function(x) CInt(x("clave"))).ToArray())
+                 Assert.Equal(New Date(2025, 2, 3), d.DTPfecha_vigencia.Value.Date)
+                 d.LSTDoctos.SelectedValue = 15
+                 Evento(d.LSTDoctos, "OnClick")
+                 d.RDBvigente.Checked = True
+                 d.RDBOriginal.Checked = True
+                 d.TXT0FechaId.Text = New Date(2030, 7, 7).ToShortDateString()
+                 d.DTPfecha_vigencia.Value = New Date(2026, 1, 2)
+                 d.BTActuaizar.PerformClick()
+                 Assert.Equal("Actualizacion Realizada con Exito ", Mensajes.Single())
+                 d.Close()
+                 c.Close()
              End Sub)
         Dim r = Consulta("SELECT FECHA_VIGENCIA, vigente, original, FECHA_PRORROGA FROM KYC_CHECKLIST WHERE idcliente = @p0 AND Id_DoctoCheckList = 15", id).Rows(0)
         Assert.Equal(New Date(2030, 7, 7), CDate(r(0)))
