@@ -1,14 +1,11 @@
 ''' <summary>
 ''' Fills the caller's DataTable with the rows of a query and shows it in a DataGrid, through
-''' clsComplejo.sbLlenaDataGrid. The grid lets go of the table first: bound again to the same table,
-''' Mono's DataGrid keeps its list manager and does not rebuild its rows, and a read-only grid then
-''' shows only its header.
+''' clsComplejo.sbLlenaDataGrid.
 ''' </summary>
 Public Class LlenaGrid
     Public Sub LlenaData(ByVal sql As String, ByVal grid As DataGrid, ByVal dt As DataTable)
         Dim datos As New clsComplejo
         datos.dt = dt
-        grid.DataSource = Nothing
         datos.sbLlenaDataGrid(sql, grid)
     End Sub
 End Class

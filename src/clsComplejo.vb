@@ -249,11 +249,11 @@ Public Class clsComplejo
             cm.CommandText = SQL
             ad.SelectCommand = cm
 
+            ' Unbound first: Mono's DataGrid keeps the old rows when the refilled table is bound again.
+            miDataGrid.DataSource = Nothing
             dt.Clear()
 
             ad.Fill(dt)
-            ' Unbound first: Mono's DataGrid keeps the old rows when the refilled table is bound again.
-            miDataGrid.DataSource = Nothing
             miDataGrid.DataSource = dt
         Catch ex As Exception
             MessageBox.Show("Error en ClsComplejo; sbLlenaDataGrid: " & ex.Message, "ZENLERIO", _
