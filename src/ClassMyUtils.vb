@@ -57,7 +57,7 @@ Public Class ClassMyUtils
             varSql = varSql & "VALUES (" & CStr(varUser) & "," & _
                 CStr(varSuceso) & ",convert(datetime,'" & _
                 cls.ObtenFecha(Now.Date, "dd/mm/yyyy") & "',103),'" & _
-                varCTxtAud & "','" & _
+                Replace(varCTxtAud, "'", "''") & "','" & _
                 varPC & "','"
             varSql = varSql & varProgram & "','" & My.User.Name & "','" & My.Computer.Name & "',getdate()"
             varSql = varSql & ")"
