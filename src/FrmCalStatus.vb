@@ -36,7 +36,7 @@ Public Class FrmCalStatus
         txtfecha.Text = fecha
         txtidlistarestringida.Text = pb9
         txtcomentarios.Text = Comentario
-        cmbstatus.SelectedValue = pb5
+        cmbstatus.SelectedValue = CInt(pb5)
         txtNomFigura.Text = pbNomFigura
         TxtId_Figura.Text = pbIdFigura
     End Sub

@@ -111,7 +111,9 @@ Public Class ListasKycTests
                  Pulsa(f.tlbInusualesDivisas, f.tlbInusualesDivisas.Buttons.Cast(Of ToolBarButton).First(Function(b) b.Text = "Buscar"))
                  Assert.Equal(1, f.dataGrid1.RowCount)
                  Assert.Equal("ZENOBIA FALCON", CStr(f.dataGrid1.Columns("CLIENTE").CellValue(0)))
+                 Dim mostrado As String = Nothing
                  AlAbrir(Of FrmCalStatus)(Sub(c)
+                                              mostrado = c.cmbstatus.Text
                                               c.btnInsertar.PerformClick()
                                               c.txtcomentarios.Text = "homonimo, fecha de nacimiento distinta"
                                               c.cmbstatus.SelectedValue = 2
@@ -119,6 +121,7 @@ Public Class ListasKycTests
                                           End Sub)
                  f.dataGrid1.Row = 0
                  Evento(f.dataGrid1, "OnDoubleClick")
+                 Assert.Equal("PENDIENTE", mostrado)  ' the match's stored status
                  Assert.Equal({"Es Necesario Introducir el Comentario ", "Datos Guardados correctamente"}, Mensajes)
                  Assert.Equal("FALSO POSITIVO", CStr(f.dataGrid1.Columns("Estatus").CellValue(0)))
                  f.Close()
