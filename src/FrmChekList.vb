@@ -396,6 +396,14 @@ Public Class FrmChekList
 
     End Sub
 
+    ' The lists are only read, so they take no new rows. Mono's DataGrid, entering an empty list that takes them, edits
+    ' its row 0 even when read-only, where it shows none, and fails; Windows' shows the empty grid.
+    Private Sub GrdBusqueda_DataSourceChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles GrdBusqueda.DataSourceChanged
+        If GrdBusqueda.DataSource IsNot Nothing Then
+            CType(CType(GrdBusqueda.BindingContext(GrdBusqueda.DataSource, GrdBusqueda.DataMember), CurrencyManager).List, DataView).AllowNew = False
+        End If
+    End Sub
+
     Private Sub GrdBusqueda_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles GrdBusqueda.DoubleClick
         Dim _frmDocCheck As New CLIENTE.FrmDocChk
         Dim _clscomplejo As New clsComplejo

@@ -303,6 +303,22 @@ Public Class ListasKycTests
         Assert.Equal(Date.Today, CDate(filas(0)(3)))
     End Sub
 
+    ' Every moral client gets a checklist row (of a document not obligatory): the list of those missing one is empty,
+    ' and opening the screen or entering its grid on that list shows no error.
+    <Fact>
+    Public Sub ChekList_entra_a_su_lista_vacia_sin_error()
+        Consulta("INSERT INTO KYC_CHECKLIST (idcliente, Id_DoctoCheckList, CUMPLE) SELECT idcliente, 5, 0 FROM CLIENTE WHERE TipoPersona = 2 AND idcliente NOT IN (SELECT idcliente FROM KYC_CHECKLIST)")
+        EnUI(Sub()
+                 Dim f As New FrmChekList
+                 f.Show()
+                 f.BTFaltantes.PerformClick()
+                 Assert.Equal(0, CType(f.GrdBusqueda.DataSource, DataSet).Tables("Tabla").Rows.Count)
+                 f.BTTodos.Select()
+                 f.GrdBusqueda.Select()
+                 f.Close()
+             End Sub)
+    End Sub
+
     <Fact>
     Public Sub Cartas_lista_por_estatus_y_FrmDoctosCh_muestra_e_inserta_documentos_del_cliente_de_ChekList()
         Dim id = Cliente("KYC-DC1", "AAA DOCTOS AUTORIZADO", 1)
@@ -310,7 +326,6 @@ Public Class ListasKycTests
         Consulta("UPDATE CLIENTE SET id_plaza = (SELECT MAX(IDPLAZA) FROM CAT_PLAZA) WHERE idcliente = @p0", id)
         Consulta("INSERT INTO Cat_Estado (Estado) VALUES ('ESTADO KYC')")
         Consulta("INSERT INTO kyc_datosgenerales (idcliente, cp, id_estado, id_estatusKYC) VALUES (@p0, '01000', (SELECT MAX(IdEstado) FROM Cat_Estado), 6)", id)
-        Cliente("KYC-DC2", "AAA DOCTOS SIN CHECKLIST", 2) ' FrmChekList opens on the moral clients lacking a checklist; under Mono its grid fails when there are none
         For Each d In {13, 16}
             Consulta("INSERT INTO KYC_CHECKLIST (idcliente, Id_DoctoCheckList, CUMPLE, FECHA_PRORROGA) VALUES (@p0, @p1, 1, '2025-02-03')", id, d)
         Next
