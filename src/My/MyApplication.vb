@@ -18,6 +18,10 @@ Namespace My
         End Function
 
         ''' <summary>
+        ''' Mono's DataGrid keeps its old columns when its DataSource is set to Nothing (the screens' Refrescar), so a press
+        ''' into it starts an edit of a cell (on taking the focus, or on the cell) or a sort (on a header) with no list
+        ''' manager, which throws; on Windows that press does nothing. Here such a press (or the second of a double-click)
+        ''' is kept from the grid, which so does not take the focus either: Mono's would start that edit on entering.
         ''' Mono's DataGrid.OnLeave ends the current edit of its list manager without asking whether it has one; a grid
         ''' with no DataSource has none, so leaving it throws. A click on another control moves the focus inside that
         ''' control's mouse-down, before the control takes the press, so the fault dropped the click. Here the clicked
@@ -27,9 +31,10 @@ Namespace My
             Implements IMessageFilter
 
             Public Function PreFilterMessage(ByRef m As Message) As Boolean Implements IMessageFilter.PreFilterMessage
-                Const WM_LBUTTONDOWN As Integer = &H201
-                If m.Msg <> WM_LBUTTONDOWN Then Return False
+                Const WM_LBUTTONDOWN As Integer = &H201, WM_LBUTTONDBLCLK As Integer = &H203
+                If m.Msg <> WM_LBUTTONDOWN AndAlso m.Msg <> WM_LBUTTONDBLCLK Then Return False
                 Dim destino = Control.FromHandle(m.HWnd)
+                If TypeOf destino Is DataGrid AndAlso CType(destino, DataGrid).DataSource Is Nothing Then Return True
                 Dim forma = If(destino Is Nothing, Nothing, destino.FindForm())
                 Dim grid = If(forma Is Nothing, Nothing, TryCast(forma.ActiveControl, DataGrid))
                 If grid IsNot Nothing AndAlso grid.DataSource Is Nothing AndAlso grid IsNot destino AndAlso Not grid.Contains(destino) AndAlso destino.CanSelect Then
