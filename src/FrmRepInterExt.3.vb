@@ -409,6 +409,7 @@ Partial Public Class FrmRepInterExt
             ' Changing the person type reloads the client grid and clears both operation grids.
             ' This keeps rows picked for one type out of a report for another.
             Llenagrid()
+            PrimeraColumna(DGVOperaciones)
             DGVOperaciones.DataSource = CType(DGVOperaciones.DataSource, DataTable)?.Clone()
             DGVDatosReporte.Rows.Clear()
 

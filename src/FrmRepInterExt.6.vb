@@ -125,6 +125,7 @@ Partial Public Class FrmRepInterExt
 
             ' Both grids are cleared first so a failed load never leaves the previous customer's
             ' rows on screen.
+            PrimeraColumna(DGVOperaciones)
             DGVOperaciones.DataSource = CType(DGVOperaciones.DataSource, DataTable)?.Clone()
             DGVDatosReporte.Rows.Clear()
 

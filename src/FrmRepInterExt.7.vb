@@ -89,6 +89,7 @@ Partial Public Class FrmRepInterExt
             Case Else
                 columnas = {"RAZON SOCIAL", "NUMERO FIDEICOMISO", "RFC", "TIPO OPERACION", "INSTRUMENTO MONETARIO", "CUENTA", "MONTO", "MONEDA", "FECHA", "NUMERO REFERENCIA"}
         End Select
+        PrimeraColumna(DGVDatosReporte)
         DGVDatosReporte.Rows.Clear()
         DGVDatosReporte.Columns.Clear()
         For Each nombre In columnas
@@ -364,6 +365,7 @@ Partial Public Class FrmRepInterExt
         TxtCargoFuncVaDirigido.Text = ""
         TxtArchivoAnexo.Text = ""
 
+        PrimeraColumna(DGVClientes, DGVOperaciones, DGVDatosReporte)
         DGVClientes.DataSource = CType(DGVClientes.DataSource, DataTable)?.Clone()
         DGVOperaciones.DataSource = CType(DGVOperaciones.DataSource, DataTable)?.Clone()
         DGVDatosReporte.Rows.Clear()
@@ -373,6 +375,20 @@ Partial Public Class FrmRepInterExt
         TxtFolioBusca.Text = ""
 
 
+    End Sub
+
+    ' Mono keeps the column a grid is scrolled to when its columns are cleared or rebound, and paints
+    ' from there on: past the last column that is "Index was out of range" and a red cross for good.
+    ' Its HorizontalScrollingOffset and FirstDisplayedScrollingColumnIndex only store the value; making
+    ' a cell of the first column current scrolls back to it, as clearing does on Windows. That column
+    ' is shown for it, since the clearing or rebinding that follows replaces it.
+    Private Sub PrimeraColumna(ByVal ParamArray grids() As DataGridView)
+        For Each g In grids
+            If g.Rows.Count > 0 Then
+                g.Columns(0).Visible = True
+                g.CurrentCell = g(0, 0)
+            End If
+        Next
     End Sub
 
     Private Sub TxtBuscaCliente_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtBuscaCliente.TextChanged

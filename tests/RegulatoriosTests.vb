@@ -469,9 +469,11 @@ Public Class RegulatoriosTests
                      rutaDialogo = archivo
                      f.BTGenerar.PerformClick()
                      f.DGVOperaciones.CurrentCell = f.DGVOperaciones.Rows(1).Cells("NUMEROREFERENCIA") ' scrolls the grid to its last column
+                     f.DGVDatosReporte.CurrentCell = f.DGVDatosReporte.Rows(0).Cells("CUENTA") ' and the chosen operations sideways
                      f.CmdNuevo.PerformClick()
                      Using b As New Drawing.Bitmap(f.DGVOperaciones.Width, f.DGVOperaciones.Height), lienzo = Drawing.Graphics.FromImage(b)
                          Invoca(f.DGVOperaciones, "OnPaint", New PaintEventArgs(lienzo, f.DGVOperaciones.ClientRectangle)) ' as the screen repaints it
+                         Invoca(f.DGVDatosReporte, "OnPaint", New PaintEventArgs(lienzo, f.DGVDatosReporte.ClientRectangle))
                      End Using
                      f.DTPFeRecInicio.Value = #3/1/2024#
                      f.DTPFeRecFin.Value = #3/31/2024#
