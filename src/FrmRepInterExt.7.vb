@@ -381,9 +381,11 @@ Partial Public Class FrmRepInterExt
     ' from there on: past the last column that is "Index was out of range" and a red cross for good.
     ' Its HorizontalScrollingOffset and FirstDisplayedScrollingColumnIndex only store the value; making
     ' a cell of the first column current scrolls back to it, as clearing does on Windows. That column
-    ' is shown for it, since the clearing or rebinding that follows replaces it.
+    ' is shown for it, and an emptied unbound grid gets a row for it, since the clearing or rebinding
+    ' that follows replaces both.
     Private Sub PrimeraColumna(ByVal ParamArray grids() As DataGridView)
         For Each g In grids
+            If g.Rows.Count = 0 AndAlso g.DataSource Is Nothing AndAlso g.ColumnCount > 0 Then g.Rows.Add()
             If g.Rows.Count > 0 Then
                 g.Columns(0).Visible = True
                 g.CurrentCell = g(0, 0)

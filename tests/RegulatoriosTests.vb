@@ -469,7 +469,8 @@ Public Class RegulatoriosTests
                      rutaDialogo = archivo
                      f.BTGenerar.PerformClick()
                      f.DGVOperaciones.CurrentCell = f.DGVOperaciones.Rows(1).Cells("NUMEROREFERENCIA") ' scrolls the grid to its last column
-                     f.DGVDatosReporte.CurrentCell = f.DGVDatosReporte.Rows(0).Cells("CUENTA") ' and the chosen operations sideways
+                     f.DGVDatosReporte.CurrentCell = f.DGVDatosReporte.Rows(0).Cells("CUENTA") ' and the chosen operations sideways,
+                     Invoca(f.DGVDatosReporte, "OnCellDoubleClick", New DataGridViewCellEventArgs(f.DGVDatosReporte.CurrentCell.ColumnIndex, 0)) ' which are then removed
                      f.CmdNuevo.PerformClick()
                      Using b As New Drawing.Bitmap(f.DGVOperaciones.Width, f.DGVOperaciones.Height), lienzo = Drawing.Graphics.FromImage(b)
                          Invoca(f.DGVOperaciones, "OnPaint", New PaintEventArgs(lienzo, f.DGVOperaciones.ClientRectangle)) ' as the screen repaints it
@@ -482,7 +483,7 @@ Public Class RegulatoriosTests
                      Assert.Equal({"DIAZ"}, f.DGVDatosReporte.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(2).Value)).ToArray())
                      f.CmdEnviados.PerformClick()
                      f.Close()
-                     Assert.Equal({"Seleccione un registro por favor", "Es necesario seleccionar alguna operación dando doble click en la lista operaciones" & Chr(13), "La información ha sido guardada exitosamente", "El Archivo: 05032024-N93001.fii se ha creado correctamente ", "¿ Desea marcar el registro como enviado ?", "El registro se actualizo como enviado"}, Mensajes.ToArray())
+                     Assert.Equal({"Seleccione un registro por favor", "Es necesario seleccionar alguna operación dando doble click en la lista operaciones" & Chr(13), "La información ha sido guardada exitosamente", "El Archivo: 05032024-N93001.fii se ha creado correctamente ", "¿ Desea eliminar el registro seleccionado ?", "¿ Desea marcar el registro como enviado ?", "El registro se actualizo como enviado"}, Mensajes.ToArray())
                  Finally
                      Threading.Thread.CurrentThread.CurrentCulture = cultura
                  End Try
