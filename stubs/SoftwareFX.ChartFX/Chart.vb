@@ -10,7 +10,7 @@ Namespace SoftwareFX.ChartFX
     Public Class Chart
         Inherits UserControl
 
-        Private Shared ReadOnly Palette As Color() = {Color.RoyalBlue, Color.Firebrick, Color.ForestGreen, Color.DarkOrange,
+        Private Shared ReadOnly Palette As Color() = {Color.RoyalBlue, Color.ForestGreen, Color.Firebrick, Color.DarkOrange,
             Color.MediumPurple, Color.Teal, Color.Goldenrod, Color.DeepPink, Color.SaddleBrown, Color.SlateGray}
         Private ReadOnly _labels As New List(Of String)
         Private ReadOnly _names As New List(Of String)
