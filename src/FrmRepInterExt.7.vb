@@ -119,10 +119,9 @@ Partial Public Class FrmRepInterExt
         If DGVDatosReporte.Rows.Count > 0 Then DGVDatosReporte.Rows(DGVDatosReporte.Rows.Count - 1).Tag = r.DataBoundItem
     End Sub
 
-    ' The operation of chosen row i: the one it was taken from (its Tag); rows loaded from a saved
-    ' request carry none and read the operation at the same position of DGVOperaciones.
+    ' The operation of chosen row i: the one it was taken from or loaded with (its Tag).
     Private Function OperacionElegida(ByVal i As Integer) As DataRowView
-        Return If(DGVDatosReporte.Rows(i).Tag, DGVOperaciones.Rows(i).DataBoundItem)
+        Return DGVDatosReporte.Rows(i).Tag
     End Function
 
     Private Sub DGVOperaciones_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGVOperaciones.CellContentClick
@@ -324,6 +323,8 @@ Partial Public Class FrmRepInterExt
                 If CboTipoPersona.Text = "FIDEICOMISO" Then '2
                     AgregaRenglonFI(PRazonSoc, NumRef, PRFC, TipoOperacion, InstrMetar, NumCta, Monto, Moneda, Fecha, NumReferencia)
                 End If  '2
+                ' The loaded row points to its own operation, as one added by a double click does.
+                DGVDatosReporte.Rows(DGVDatosReporte.Rows.Count - 1).Tag = DGVOperaciones.Rows.Cast(Of DataGridViewRow).First(Function(o) Convert.ToString(o.Cells("NUMEROREFERENCIA").Value) = NumReferencia).DataBoundItem
             Next
         End If
 

@@ -481,9 +481,10 @@ Public Class RegulatoriosTests
                      f.CmdBuscarFechas.PerformClick()
                      CeldaDobleClic(f.DGVBuscaDatos, 0)
                      Assert.Equal({"DIAZ"}, f.DGVDatosReporte.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(2).Value)).ToArray())
+                     f.CmdGuardar.PerformClick() ' saved again unchanged, it keeps its operation, not DGVOperaciones's first
                      f.CmdEnviados.PerformClick()
                      f.Close()
-                     Assert.Equal({"Seleccione un registro por favor", "Es necesario seleccionar alguna operación dando doble click en la lista operaciones" & Chr(13), "La información ha sido guardada exitosamente", "El Archivo: 05032024-N93001.fii se ha creado correctamente ", "¿ Desea eliminar el registro seleccionado ?", "¿ Desea marcar el registro como enviado ?", "El registro se actualizo como enviado"}, Mensajes.ToArray())
+                     Assert.Equal({"Seleccione un registro por favor", "Es necesario seleccionar alguna operación dando doble click en la lista operaciones" & Chr(13), "La información ha sido guardada exitosamente", "El Archivo: 05032024-N93001.fii se ha creado correctamente ", "¿ Desea eliminar el registro seleccionado ?", "La información ha sido guardada exitosamente", "¿ Desea marcar el registro como enviado ?", "El registro se actualizo como enviado"}, Mensajes.ToArray())
                  Finally
                      Threading.Thread.CurrentThread.CurrentCulture = cultura
                  End Try
