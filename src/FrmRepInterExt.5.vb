@@ -127,6 +127,7 @@ Partial Public Class FrmRepInterExt
             End If
             If CboTipoPersona.Text = "FIDEICOMISO" Then
                 strComando = strComando & "WHERE IDTIPOPERSONA = 7"
+                AgregaColumnasOperaciones("FIDEICOMISO")
             End If
 
             ds = ClsTipOpXEnt.fdtDataSet(strComando)

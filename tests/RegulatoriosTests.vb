@@ -494,4 +494,26 @@ Public Class RegulatoriosTests
         Assert.Equal({"2024-1", "FOREIGN BANK", "US", "MARIA", "GOMEZ", "DIAZ"}, {"folio_consecutivo", "nombre_entidad_solicitante", "pais_entidad_solicitante", "nombre", "apellido_paterno", "apellido_materno"}.Select(Function(n) x.Descendants(ns + n).Single.Value).ToArray())
         Assert.Equal({If(ref = "R1", "1 2 CTA93001 2500.75 MXN 20330510142030", "3 4 CTA93001 800.00 USD 20330512090000")}, x.Descendants(ns + "operacion").Select(Function(o) String.Join(" ", o.Elements.Select(Function(e) e.Value))).ToArray())
     End Sub
+
+    <Fact>
+    Public Sub Solicitud_de_informacion_de_un_fideicomiso_guardada_se_carga_con_sus_operaciones()
+        Catalogos()
+        Consulta("INSERT INTO CLIENTE (idcliente, NIC, CLIENTENOM, TipoPersona, RFC) VALUES (93501, 'N93501', 'FIDEICOMISO PRUEBA', 7, 'FPR900101AB1')")
+        Consulta("INSERT INTO CUENTA (IdCuenta, idcliente, no_cuenta, IdProducto) VALUES (93501, 93501, 'CTA93501', 1)")
+        Consulta("INSERT INTO BANCATRADICIONAL (IdTransaccion, IdCuenta, IdTipoOperacion, IdInstrumentoMonetario, IdMoneda, Monto, Fecha, NumeroReferencia) VALUES (93501, 93501, 1, 2, 1, 700, '2023-02-01 10:00:00', 'FI1')")
+        Consulta("INSERT INTO IEF_REPORTE_ENT_EXT (ANIO, CONSECUTIVO, ID_ORG_REGULADOR, ID_ENTIDAD_EMISORA, FOLIO, FECHA_RECEP_SOLIC, ENTIDAD_EXTRAN_SOLIC, ID_PAIS_ENT_EXTRAN, CARGO_FUNC_ENT_EXT, CARGO_FUNC_RECEP, NOMBRE_ARCHIVO, STATUS, IDTIPOPERSONA, IDCLIENTE) VALUES (2023, 1, '1002', '40060', '2023-1', '2023-02-05', 'TRUST BANK', 'US', 'OFICIAL', 'DIRECTOR', 'ANEXO', 'GUARDADO', 3, 93501)")
+        Consulta("INSERT INTO IEF_DATOS_PERSONA (ANIO, CONSECUTIVO, RAZON_SOC_FI, NUM_REFERENCIA_FI, RFC_FI) VALUES (2023, 1, 'FIDEICOMISO PRUEBA', 'FI1', 'FPR900101AB1')")
+        Consulta("INSERT INTO IEF_REPORTE_OPERACIONES (ANIO, CONSECUTIVO, ID_TIPO_OPERACION, ID_INSTR_MONETARIO, NUM_CTA_CONTRATO, MONTO_OPERACIONES, ID_MONEDA_DIVISA, FECHA_HORA_OPERACIONES, NUMEROREFERENCIA) VALUES (2023, 1, 1, 2, 'CTA93501', 700, 'MXN', '20230201100000', 'FI1')")
+        EnUI(Sub()
+                 Limpia()
+                 Dim f As New FrmRepInterExt
+                 f.Show()
+                 f.TxtFolioBusca.Text = "2023-1"
+                 f.CmdBuscar.PerformClick()
+                 CeldaDobleClic(f.DGVBuscaDatos, 0) ' a saved FIDEICOMISO request is loaded as the other person types are
+                 Assert.Equal({"FIDEICOMISO PRUEBA FI1 FPR900101AB1 1 2 CTA93501 700 FI1"}, f.DGVDatosReporte.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join(" ", r.Cells.Cast(Of DataGridViewCell).Where(Function(c) c.Visible).Select(Function(c) c.Value))).ToArray())
+                 f.Close()
+                 Assert.Empty(Mensajes)
+             End Sub)
+    End Sub
 End Class
