@@ -47,12 +47,16 @@ Namespace My
             End Function
         End Class
 
-        ' Windows reports a fault the screens leave uncaught and goes on. Mono's DataGrid throws on leaving a grid that has
-        ' no list yet, where Windows' does nothing: that one is passed over (a click is saved by SalidaDeDataGrid; a
-        ' leave by the keyboard still comes here).
+        ' Windows reports a fault the screens leave uncaught and goes on. Mono's DataGrid throws where Windows' does nothing
+        ' when a grid with no list, or an empty one, is reached: on leaving a grid with no list (a click is saved by
+        ' SalidaDeDataGrid; the keyboard still comes here), on entering one left with no DataSource (its column style starts
+        ' an edit with no list manager), and on entering, leaving or moving by a key in one with no rows (it reads the
+        ' first of its rows). So a fault thrown inside Mono's DataGrid or one of its column styles is passed over; one
+        ' thrown in the program's own code (or anywhere else) is shown.
         Private Sub MyApplication_UnhandledException(ByVal sender As Object, ByVal e As ApplicationServices.UnhandledExceptionEventArgs) Handles Me.UnhandledException
             e.ExitApplication = False
-            If Not (TypeOf e.Exception Is NullReferenceException AndAlso e.Exception.TargetSite IsNot Nothing AndAlso e.Exception.TargetSite.Name = "OnLeave") Then MsgBox(e.Exception.Message, MsgBoxStyle.Critical)
+            Dim sitio = If(e.Exception.TargetSite Is Nothing, Nothing, e.Exception.TargetSite.DeclaringType)
+            If sitio IsNot GetType(DataGrid) AndAlso Not GetType(DataGridColumnStyle).IsAssignableFrom(sitio) Then MsgBox(e.Exception.Message, MsgBoxStyle.Critical)
         End Sub
 
         Protected Overrides Sub OnCreateMainForm()
