@@ -22,10 +22,11 @@ Namespace My
         ''' into it starts an edit of a cell (on taking the focus, or on the cell) or a sort (on a header) with no list
         ''' manager, which throws; on Windows that press does nothing. Here such a press (or the second of a double-click)
         ''' is kept from the grid, which so does not take the focus either: Mono's would start that edit on entering.
-        ''' Mono's DataGrid.OnLeave ends the current edit of its list manager without asking whether it has one; a grid
-        ''' with no DataSource has none, so leaving it throws. A click on another control moves the focus inside that
-        ''' control's mouse-down, before the control takes the press, so the fault dropped the click. Here the clicked
-        ''' control takes the focus before the press reaches it, that fault is passed over, and the press does its job.
+        ''' Mono's DataGrid.OnLeave ends the current edit of its list manager without asking whether it has one, and
+        ''' redraws the header of its current row without asking whether it has rows; so leaving a grid with no DataSource,
+        ''' or one bound to no rows, throws. A click on another control moves the focus inside that control's mouse-down,
+        ''' before the control takes the press, so the fault dropped the click. Here the clicked control takes the focus
+        ''' before the press reaches it, a fault thrown inside the grid is passed over, and the press does its job.
         ''' </summary>
         Private Class SalidaDeDataGrid
             Implements IMessageFilter
@@ -37,10 +38,10 @@ Namespace My
                 If TypeOf destino Is DataGrid AndAlso CType(destino, DataGrid).DataSource Is Nothing Then Return True
                 Dim forma = If(destino Is Nothing, Nothing, destino.FindForm())
                 Dim grid = If(forma Is Nothing, Nothing, TryCast(forma.ActiveControl, DataGrid))
-                If grid IsNot Nothing AndAlso grid.DataSource Is Nothing AndAlso grid IsNot destino AndAlso Not grid.Contains(destino) AndAlso destino.CanSelect Then
+                If grid IsNot Nothing AndAlso (grid.DataSource Is Nothing OrElse grid.BindingContext(grid.DataSource, grid.DataMember).Count = 0) AndAlso grid IsNot destino AndAlso Not grid.Contains(destino) AndAlso destino.CanSelect Then
                     Try
                         destino.Select()
-                    Catch ex As NullReferenceException When ex.TargetSite IsNot Nothing AndAlso ex.TargetSite.Name = "OnLeave"
+                    Catch ex As Exception When ex.TargetSite IsNot Nothing AndAlso ex.TargetSite.DeclaringType Is GetType(DataGrid)
                     End Try
                 End If
                 Return False
