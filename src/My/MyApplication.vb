@@ -49,10 +49,9 @@ Namespace My
         End Class
 
         ' Windows reports a fault the screens leave uncaught and goes on. Mono's DataGrid throws where Windows' does nothing
-        ' when a grid with no list, or an empty one, is reached: on leaving a grid with no list (a click is saved by
-        ' SalidaDeDataGrid; the keyboard still comes here), on entering one left with no DataSource (its column style starts
-        ' an edit with no list manager), and on entering, leaving or moving by a key in one with no rows (it reads the
-        ' first of its rows). So a fault thrown inside Mono's DataGrid or one of its column styles is passed over; one
+        ' when a grid with no list, or an empty one, is reached: on leaving it (a click is saved by SalidaDeDataGrid; the
+        ' keyboard still comes here), on entering one left with no DataSource (its column style starts an edit with no list
+        ' manager), and on entering or moving by a key in one with no rows (it reads the first of its rows). So a fault thrown inside Mono's DataGrid or one of its column styles is passed over; one
         ' thrown in the program's own code (or anywhere else) is shown.
         Private Sub MyApplication_UnhandledException(ByVal sender As Object, ByVal e As ApplicationServices.UnhandledExceptionEventArgs) Handles Me.UnhandledException
             e.ExitApplication = False
