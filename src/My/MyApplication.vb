@@ -41,7 +41,7 @@ Namespace My
                 If grid IsNot Nothing AndAlso (grid.DataSource Is Nothing OrElse grid.BindingContext(grid.DataSource, grid.DataMember).Count = 0) AndAlso grid IsNot destino AndAlso Not grid.Contains(destino) AndAlso destino.CanSelect Then
                     Try
                         destino.Select()
-                    Catch ex As Exception When ex.TargetSite IsNot Nothing AndAlso ex.TargetSite.DeclaringType Is GetType(DataGrid)
+                    Catch ex As Exception When EnDataGrid(ex)
                     End Try
                 End If
                 Return False
@@ -51,13 +51,19 @@ Namespace My
         ' Windows reports a fault the screens leave uncaught and goes on. Mono's DataGrid throws where Windows' does nothing
         ' when a grid with no list, or an empty one, is reached: on leaving it (a click is saved by SalidaDeDataGrid; the
         ' keyboard still comes here), on entering one left with no DataSource (its column style starts an edit with no list
-        ' manager), and on entering or moving by a key in one with no rows (it reads the first of its rows). So a fault thrown inside Mono's DataGrid or one of its column styles is passed over; one
-        ' thrown in the program's own code (or anywhere else) is shown.
+        ' manager), and on entering or moving by a key in one with no rows (it reads the first of its rows). So a fault
+        ' thrown inside Mono's DataGrid or one of its column styles is passed over; one thrown in the program's own code (or
+        ' anywhere else) is shown.
         Private Sub MyApplication_UnhandledException(ByVal sender As Object, ByVal e As ApplicationServices.UnhandledExceptionEventArgs) Handles Me.UnhandledException
             e.ExitApplication = False
-            Dim sitio = If(e.Exception.TargetSite Is Nothing, Nothing, e.Exception.TargetSite.DeclaringType)
-            If sitio IsNot GetType(DataGrid) AndAlso Not GetType(DataGridColumnStyle).IsAssignableFrom(sitio) Then MsgBox(e.Exception.Message, MsgBoxStyle.Critical)
+            If Not EnDataGrid(e.Exception) Then MsgBox(e.Exception.Message, MsgBoxStyle.Critical)
         End Sub
+
+        ' Whether a fault was thrown inside Mono's DataGrid or one of its column styles.
+        Private Shared Function EnDataGrid(ByVal ex As Exception) As Boolean
+            Dim sitio = If(ex.TargetSite Is Nothing, Nothing, ex.TargetSite.DeclaringType)
+            Return sitio Is GetType(DataGrid) OrElse GetType(DataGridColumnStyle).IsAssignableFrom(sitio)
+        End Function
 
         Protected Overrides Sub OnCreateMainForm()
             Me.MainForm = New FrmPrincipal
