@@ -13,15 +13,19 @@ Module BarraInformacion
             Funciones.Lee(Funciones.spsql)
         Catch ex As Exception
             MessageBox.Show(ex.Message)
+            Exit Sub
 
         End Try
-        Barra.Panels(0).Text = usuario
-        Barra.Panels(2).Text = Funciones.dtReader.Item("Nombre")
-        Barra.Panels(1).Text = Funciones.dtReader.Item("NombrePerfil")
-        Barra.Panels(3).Text = Today
-        Barra.Panels(4).Text = dmModulo._Servidor
-        Barra.Panels(5).Text = dmModulo._DB
-        Funciones.dtReader.Close()
+        Try
+            Barra.Panels(0).Text = usuario
+            Barra.Panels(2).Text = Funciones.dtReader.Item("Nombre")
+            Barra.Panels(1).Text = Funciones.dtReader.Item("NombrePerfil")
+            Barra.Panels(3).Text = Today
+            Barra.Panels(4).Text = dmModulo._Servidor
+            Barra.Panels(5).Text = dmModulo._DB
+        Finally
+            Funciones.dtReader.Close()
+        End Try
 
     End Sub
 
