@@ -166,9 +166,14 @@ Public Class CierreGrupal
                     Dim txtPatronArr() As String = Split(txtPatron, ",")
                     Dim txtListaArr() As String = Split(txtLista.Text, ";")
                     Dim insertaOK As Boolean
+                    Dim todosOK As Boolean = True
                     For i = 0 To txtListaArr.Length - 1
                         If txtListaArr(i).Trim <> String.Empty Then
-                            insertaOK = clSql.IngresaArchivoAlarma(txtProductoArr(i), txtPatronArr(i), txtListaArr(i), theDialog.SafeFileName, data)
+                            If clSql.IngresaArchivoAlarma(txtProductoArr(i), txtPatronArr(i), txtListaArr(i), theDialog.SafeFileName, data) Then
+                                insertaOK = True
+                            Else
+                                todosOK = False
+                            End If
                         End If
                     Next
 
@@ -179,7 +184,9 @@ Public Class CierreGrupal
                         'Guardo la auditoria
                         clCompl.sbInserta(auditoria)
 
-                        MessageBox.Show("Los archivos se agregaron correctamente !", "ZENLERIO", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        If todosOK Then
+                            MessageBox.Show("Los archivos se agregaron correctamente !", "ZENLERIO", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        End If
                     End If
                 End If
             Catch ex As Exception
