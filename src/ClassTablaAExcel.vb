@@ -9,8 +9,8 @@ Public Class ClassTablaAExcel
     ''' on failure it returns False and the message is in sError.
     ''' </summary>
     Public Function ExportaExcel(ByVal sNombreArchivo As String, ByVal ExportDataTable As DataTable, ByRef sError As String) As Boolean
+        Dim oExcel As Object = Nothing
         Try
-            Dim oExcel As Object
             Dim oBook As Object
             Dim oSheet As Object
             Dim item As DataColumn
@@ -92,6 +92,14 @@ Public Class ClassTablaAExcel
         Catch ex As Exception
             sError = "Error: " & ex.Message & "" & _
                      "Stored Procedure Running Process " & CStr(0)
+            frmBarra.Close()
+            If oExcel IsNot Nothing Then
+                Try
+                    oExcel.DisplayAlerts = False
+                    oExcel.Quit()
+                Catch
+                End Try
+            End If
         End Try
 
     End Function
