@@ -48,7 +48,7 @@ Public Class ClientesBol
             Dim contlinea As Integer = 0
 
             strSQL = "sp_ConsultarLRClt " & IIf(cmbOrganismo.SelectedValue <> Nothing, cmbOrganismo.SelectedValue, "NULL")
-            strSQL = strSQL & "," & IIf(cmbPorcentaje.Text <> "", "'" & cmbPorcentaje.Text.Replace("%", "") & "'", "NULL")
+            strSQL = strSQL & "," & IIf(cmbPorcentaje.Text <> "", "'" & cmbPorcentaje.Text.Replace("%", "").Replace("'", "''") & "'", "NULL")
             strSQL = strSQL & "," & IIf(cmbStatus.SelectedValue <> Nothing, cmbStatus.SelectedValue, "NULL")
             strSQL = strSQL & "," & IIf(txtCliente.Text <> "", "'" & txtCliente.Text.Trim.Replace("'", "''") & "'", "NULL")
 
@@ -171,12 +171,12 @@ Public Class ClientesBol
 
         ElseIf cmbOrganismo.Text = "" And cmbPais.Text = "" And cmbPorcentaje.Text <> "" And cmbStatus.Text <> "" And txtCliente.Text = "" Then
             opc = 7
-            porcentaje = "'" & cmbPorcentaje.Text & "', "
+            porcentaje = "'" & Replace(cmbPorcentaje.Text, "%", "") & "', "
             status = cmbStatus.SelectedValue & ", "
 
         ElseIf cmbOrganismo.Text = "" And cmbPais.Text = "" And cmbPorcentaje.Text <> "" And cmbStatus.Text <> "" And txtCliente.Text <> "" Then
             opc = 8
-            porcentaje = cmbPorcentaje.Text & "', "
+            porcentaje = "'" & Replace(cmbPorcentaje.Text, "%", "") & "', "
             status = cmbStatus.SelectedValue & ", "
             Nombre = nombreBusqueda
 
@@ -404,6 +404,7 @@ Public Class ClientesBol
             Frm.pb5 = IIf(IsDBNull(dataGrid1.Columns("id_status").CellValue(dataGrid1.Row)), "0", dataGrid1.Columns("id_status").CellValue(dataGrid1.Row))
             Frm.pb7 = IIf(IsDBNull(dataGrid1.Columns("Nombre Figura").CellValue(dataGrid1.Row)), "", dataGrid1.Columns("Nombre Figura").CellValue(dataGrid1.Row))
             Frm.ShowDialog()
+            Frm.Dispose()
 
             sbBuscar()
 
