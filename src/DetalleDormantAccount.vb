@@ -32,11 +32,11 @@ Public Class DetalleDormantAccount
             'Se define SQL del SP a ejecutar
             StrSql = fsDefineSQL("spDetalleDormantAcount ")
 
-            ' A failure here is swallowed, leaving the grid unbound with no message.
+            ' A failure here is shown to the user and leaves the grid unbound.
             clCmpDDA.fdtDataSetTabla(StrSql)
             DataGrid1.SetDataBinding(clCmpDDA.ds, "Tabla")
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "ZENLERIO", MessageBoxButtons.OK, MessageBoxIcon.Hand)
         End Try
     End Sub
     Private Function fsDefineSQL(ByVal SP As String) As String
