@@ -155,8 +155,9 @@ Public Class DormatAccount
             ds = clCmp.fdtDataSet(SP)
 
             DataGrid1.DataSource = ds.Tables(0)
-            ' An empty result writes no audit record and leaves the count in gpoBox unchanged.
+            ' An empty result writes no audit record and shows a count of 0 in gpoBox.
             If ds.Tables(0).Rows.Count = 0 Then
+                gpoBox.Text = "Resultados: 0"
 
             Else
                 ' Columns are addressed by position, so these lines depend on the column order
