@@ -174,7 +174,7 @@ Public Class FRCalificacion
     End Sub
 
     Private Sub CHKr24_CheckedChanged(sender As Object, e As EventArgs) Handles CHKr24.CheckedChanged
-        Dim strNota As String
+        Static strNota As String
 
         If TXTDescripcion.Text <> "Reporte de 24 horas" Then
             strNota = TXTDescripcion.Text.Trim
