@@ -19,6 +19,8 @@ Public Class FRMFraccionadas
     Dim clsVar As New clsVaribles
     Dim strVariables As New clsVaribles
     Dim limpiando As Boolean = False
+    Dim productoBuscado As Object = Nothing
+    Dim productoBuscadoTexto As String = ""
 
     ''' <summary>
     ''' Toolbar actions are dispatched on the button's Text, so renaming a button's caption in the
@@ -130,6 +132,8 @@ Public Class FRMFraccionadas
             ' The last statement run is kept in the shared clsVaribles.varProceso, where other
             ' code can read it.
             clsVaribles.varProceso = strSQL
+            productoBuscado = cboProducto.SelectedValue
+            productoBuscadoTexto = cboProducto.Text
 
             Cliente.fdtDataSetTabla(strSQL)
             If Cliente.ds.Tables(0).Rows.Count > 0 Then
@@ -313,7 +317,7 @@ Public Class FRMFraccionadas
     ' A double-click on a cell opens the detail of that fractioned alarm.
     Private Sub dgvFraccionada_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvFraccionada.CellDoubleClick
         If e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Exit Sub
-        strProdFraccionada = cboProducto.Text.Replace(" ", "")
+        strProdFraccionada = productoBuscadoTexto.Replace(" ", "")
         lngIDFraccionada = CLng(dgvFraccionada.Item("IDTRANSACCION", e.RowIndex).Value)
         Dim frm As New FrmFraccionadaDET
         frm.ShowDialog()
@@ -332,7 +336,7 @@ Public Class FRMFraccionadas
 
                 ' The detail procedure is chosen by the product id, while sbBuscar chooses by
                 ' product text. The two lists have to name the same products.
-                Select Case cboProducto.SelectedValue
+                Select Case productoBuscado
                     Case 1
                         strSQL = "sp_ReportFraccionadasBT_Detalle "
                     Case 2
@@ -343,20 +347,25 @@ Public Class FRMFraccionadas
                         strSQL = "sp_ReportFraccionadasCDTO_Detalle "
                     Case 11
                         strSQL = "sp_ReportFraccionadasDIV_Detalle "
+                    Case Else
+                        Exit Function
 
                 End Select
 
                 strSQL = strSQL & strIdTran
                 ds = clsCmp.fdtDataSetTabla(strSQL)
                 clsCmp = Nothing
-                ' An empty detail result leaves Flgdetalle and txtTotFraccionada as they were.
+                ' An empty detail result empties Flgdetalle and sets txtTotFraccionada to 0.
+                'Transacciones
+                clsVaribles.Nombre = dgvFraccionada.Item(2, dgvFraccionada.CurrentCell.RowIndex).Value.ToString()
+                clsVaribles.Id_Transaccion = dgvFraccionada.Item(0, dgvFraccionada.CurrentCell.RowIndex).Value.ToString
                 If ds.Tables(0).Rows.Count > 0 Then
                     Flgdetalle.SetDataBinding(ds, "Tabla")
                     txtTotFraccionada.Text = ds.Tables(0).Rows.Count
-                    'Transacciones
-                    clsVaribles.Nombre = dgvFraccionada.Item(2, dgvFraccionada.CurrentCell.RowIndex).Value.ToString()
-                    clsVaribles.Id_Transaccion = dgvFraccionada.Item(0, dgvFraccionada.CurrentCell.RowIndex).Value.ToString
 
+                Else
+                    Flgdetalle.DataSource = Nothing
+                    txtTotFraccionada.Text = 0
                 End If
             End If
 
@@ -403,7 +412,7 @@ Public Class FRMFraccionadas
             clsVaribles.Nombre = dgvFraccionada.Item("NOMBREORAZONS", Row).Value.ToString()
             clsVaribles.No_Referencia = dgvFraccionada.Item("NUMEROREFERENCIA", Row).Value.ToString()
             clsVaribles.Id_Transaccion = dgvFraccionada.Item("IDTRANSACCION", Row).Value.ToString()
-            clsVaribles.Id_Producto = cboProducto.SelectedValue
+            clsVaribles.Id_Producto = productoBuscado
             clsVaribles.Id_SubProducto = dgvFraccionada.Item("IDSUBPRODUCTO", Row).Value.ToString()
             clsVaribles.Id_Patron = 104
             clsVaribles.Id_EstatusTransaccion = dgvFraccionada.Item("idestatusalarma", Row).Value.ToString()
