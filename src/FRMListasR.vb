@@ -17,15 +17,17 @@ Public Class FRMListasR
                 opt_Free.Enabled = False     'Aproximada
                 opt_Contents.Enabled = True   'Porcentaje
                 opt_Exact.Checked = True         'Exacta
+            Else
+                opt_Free.Enabled = True    'Aproximada
+                opt_Contents.Enabled = True  'Porcentaje
+                opt_Exact.Checked = True         'Exacta
             End If
-            opt_Free.Enabled = True    'Aproximada
-            opt_Contents.Enabled = True  'Porcentaje
-            opt_Exact.Checked = True         'Exacta
             chk_Field0.Checked = True
             chk_Field3.Checked = True
             opt_EstatusTodos.Checked = True
             Me.Text = "Búsqueda en Listas Restringidas"
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Zenlerio")
         End Try
     End Sub
 
@@ -41,6 +43,9 @@ Public Class FRMListasR
             If cls.ds.Tables(0).Rows.Count = 0 Then
                 lbFullTextIndex = False
             ElseIf cls.ds.Tables(0).Rows.Count = 1 Then
+                If IsDBNull(cls.ds.Tables(0).Rows(0).Item(0)) OrElse Convert.ToInt32(cls.ds.Tables(0).Rows(0).Item(0)) <> 1 Then
+                    lbFullTextIndex = False
+                End If
             Else
                 lbFullTextIndex = False
             End If
@@ -50,8 +55,11 @@ Public Class FRMListasR
                  "Las opciones de búsqueda avanzada no estarán disponibles.", MsgBoxStyle.Information, "Zenlerio")
             Else
                 sqlstatement = "Select DATABASEPROPERTYEX('" & cls.cn.Database & "','IsFulltextEnabled')"
+                cls.ds.Tables.Clear()
                 cls.fdtDataSet(sqlstatement)
                 If cls.ds.Tables(0).Rows.Count = 0 Then
+                    lbFullTextIndex = False
+                ElseIf IsDBNull(cls.ds.Tables(0).Rows(0).Item(0)) OrElse Convert.ToInt32(cls.ds.Tables(0).Rows(0).Item(0)) <> 1 Then
                     lbFullTextIndex = False
                 End If
                 If lbFullTextIndex = False Then
@@ -172,7 +180,7 @@ SigProc:
             If TT > 0 Then
 
 
-                For j = 0 To TT - 1
+                For j = 0 To TT
                     If j <> 0 Then
                         CadTemp = CadTemp & " OR nombre like '%" & Replace(Campos(j), "'", "''") & "%'"
                     Else
@@ -260,6 +268,7 @@ SigProc:
                 PerPals = 0
             End If
         Catch ex As Exception
+            Throw
         End Try
         Return blnRetorno
     End Function
@@ -371,7 +380,9 @@ SigProc:
             lbl_Records.Text = lRecords & " Registros."
             lbl_Records.Visible = True
         Catch ex As Exception
-
+            grd_Busqueda.Visible = False
+            lbl_Records.Visible = False
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Zenlerio")
         End Try
     End Sub
 
