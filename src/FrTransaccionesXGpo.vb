@@ -394,7 +394,7 @@ Public Class FrTransaccionesXGpo
                         strSQL = strSQL & " AND P.Idcuenta = (SELECT IdCuenta FROM Cuenta WHERE NumeroCuenta ='" & cmbCuenta.SelectedValue & "') "
                     Else
                         strSQL = strSQL & " AND  P.Idcuenta in (SELECT IdCuenta FROM Cuenta WHERE NumeroCuenta IN "
-                        strSQL = strSQL & "(select noCuenta from CuentaAsociada where idgrupo = '" & RTrim(CMBGrupo.Text) & "')) "
+                        strSQL = strSQL & "(select noCuenta from CuentaAsociada where idgrupo = '" & Replace(RTrim(CMBGrupo.Text), "'", "''") & "')) "
                     End If
                 Else
                     Label7.Text = "Reporte de Transacciones, Estadistico de Operaciones por Grupo y/o Cuenta"
@@ -406,7 +406,7 @@ Public Class FrTransaccionesXGpo
             Next
         End If
 
-        pSentencia = Mid(strSQL, 1, Len(strSQL) - 5)
+        pSentencia = Mid(strSQL, 1, Math.Max(Len(strSQL) - 5, 0))
         Return pSentencia
     End Function
 
@@ -460,7 +460,7 @@ Public Class FrTransaccionesXGpo
                     strSQL = strSQL & " ,cta.numCuenta as 'Numero Cuenta'"
                     strSQL = strSQL & " ,cl.IdCliente as 'No. Cliente ZENLERIO', "
                     strSQL = strSQL & "'" & drArmaQuery("Producto") & "'" & " as  'Producto',"
-                    strSQL = strSQL & " (SELECT subproducto FROM cat_subproducto WHERE idproducto = " & CMBProducto.SelectedValue & " and alias = p.IdSubProducto) 'SubProducto' "
+                    strSQL = strSQL & " (SELECT subproducto FROM cat_subproducto WHERE idproducto = " & drArmaQuery("idproducto") & " and alias = p.IdSubProducto) 'SubProducto' "
                     strSQL = strSQL & " ,p.IdTransaccion,p.idCuenta,p.IdSubProducto,p.Fecha,p.NumeroReferencia,p.IdTipoOperacion,  "
                     strSQL = strSQL & " p.IdMoneda,p.IDInstrumentoMonetario,p.Monto,p.MontoMB, "
                     If drArmaQuery("Producto") = "BANCATRADICIONAL" Then
@@ -481,7 +481,7 @@ Public Class FrTransaccionesXGpo
                         Else
                             Label7.Text = "Reporte de Transacciones de TODOS los productos del grupo: " & CMBGrupo.Text
                             strSQL = strSQL & " AND  P.Idcuenta in (SELECT IdCuenta FROM Cuenta WHERE NumeroCuenta IN "
-                            strSQL = strSQL & " (select noCuenta from CuentaAsociada where idgrupo = '" & RTrim(CMBGrupo.Text) & "')) "
+                            strSQL = strSQL & " (select noCuenta from CuentaAsociada where idgrupo = '" & Replace(RTrim(CMBGrupo.Text), "'", "''") & "')) "
                         End If
                     Else
                         If cmbCuenta.Text <> "" Then
@@ -496,7 +496,7 @@ Public Class FrTransaccionesXGpo
                     strSQL = strSQL & " ,cta.numCuenta as 'Numero Cuenta'"
                     strSQL = strSQL & " ,c.IdCliente as 'No. Cliente ZENLERIO', "
                     strSQL = strSQL & "'" & drArmaQuery("Producto") & "'" & " as  'Producto',"
-                    strSQL = strSQL & " (SELECT subproducto FROM cat_subproducto WHERE idproducto = " & CMBProducto.SelectedValue & " and alias = p.IdSubProducto) 'SubProducto' "
+                    strSQL = strSQL & " (SELECT subproducto FROM cat_subproducto WHERE idproducto = " & drArmaQuery("idproducto") & " and alias = p.IdSubProducto) 'SubProducto' "
                     strSQL = strSQL & " ,p.IdTransaccion,p.idCuenta,p.IdSubProducto,p.Fecha,p.NumeroReferencia,p.IdTipoOperacion,  "
                     strSQL = strSQL & " p.IdMoneda,p.IDInstrumentoMonetario,p.Monto,p.MontoMB, "
                     If drArmaQuery("Producto") = "BANCATRADICIONAL" Then
@@ -515,7 +515,7 @@ Public Class FrTransaccionesXGpo
                         Else
                             Label7.Text = "Reporte de TODAS las Transacciones del grupo: " & CMBGrupo.Text
                             strSQL = strSQL & " AND  P.Idcuenta in (SELECT IdCuenta FROM Cuenta WHERE NumeroCuenta IN "
-                            strSQL = strSQL & "(select noCuenta from CuentaAsociada where idgrupo = '" & RTrim(CMBGrupo.Text) & "')) "
+                            strSQL = strSQL & "(select noCuenta from CuentaAsociada where idgrupo = '" & Replace(RTrim(CMBGrupo.Text), "'", "''") & "')) "
                         End If
                     Else
                         If cmbCuenta.Text <> "" Then
@@ -563,7 +563,7 @@ Public Class FrTransaccionesXGpo
                         Else
                             Label7.Text = "Reporte de Transacciones del grupo: " & CMBGrupo.Text
                             strSQL = strSQL & " AND  PROD.Idcuenta in (SELECT IdCuenta FROM Cuenta WHERE NumeroCuenta IN "
-                            strSQL = strSQL & "(select noCuenta from CuentaAsociada where idgrupo = '" & RTrim(CMBGrupo.Text) & "')) "
+                            strSQL = strSQL & "(select noCuenta from CuentaAsociada where idgrupo = '" & Replace(RTrim(CMBGrupo.Text), "'", "''") & "')) "
                         End If
                     Else
                         If cmbCuenta.Text <> "" Then
@@ -575,7 +575,7 @@ Public Class FrTransaccionesXGpo
             Next
         End If
 
-        pSentencia = Mid(strSQL, 1, Len(strSQL) - 5)
+        pSentencia = Mid(strSQL, 1, Math.Max(Len(strSQL) - 5, 0))
         Return pSentencia
     End Function
 
