@@ -173,7 +173,7 @@ Partial Class FrmAgentes
         '
         Me.txtLinea.BackColor = System.Drawing.Color.White
         Me.txtLinea.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtLinea.Location = New System.Drawing.Point(143, 155)
+        Me.txtLinea.Location = New System.Drawing.Point(405, 39)
         Me.txtLinea.MaxLength = 4
         Me.txtLinea.Name = "txtLinea"
         Me.txtLinea.Size = New System.Drawing.Size(120, 20)
@@ -183,7 +183,7 @@ Partial Class FrmAgentes
         '
         Me.Label3.AutoSize = True
         Me.Label3.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label3.Location = New System.Drawing.Point(24, 163)
+        Me.Label3.Location = New System.Drawing.Point(286, 42)
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(113, 13)
         Me.Label3.TabIndex = 58
