@@ -11,7 +11,7 @@ Public Class FrmAlarmas
         ' changed.
         meses_bajo = rsClase_riesgo.BuscaValores("mesesverificacion", "verifriesgo", "Riesgo = 'BAJO'")
         ' A missing setting becomes 0. The threshold is then the due month itself, and POR VENCER
-        ' looks for -1.
+        ' looks for 1.
         If IsDBNull(meses_bajo) Then
             meses_bajo = 0
         End If
@@ -78,9 +78,9 @@ Public Class FrmAlarmas
         cad_sql = cad_sql & " AND A.idcliente = C.idcliente"
         cad_sql = cad_sql & " AND B.fecha_prorroga IS NOT NULL"
         cad_sql = cad_sql & " AND C.RIESGO = 'BAJO RIESGO'"
-        ' POR VENCER is the month just below the overdue threshold. meses_bajo is an Object, so
-        ' this subtraction is late-bound.
-        cad_sql = cad_sql & " AND DATEDIFF(MONTH,GETDATE(),dateadd(month,36,fecha_prorroga)) = " & (meses_bajo - 1)
+        ' POR VENCER is the month just above the overdue threshold. meses_bajo is an Object, so
+        ' this addition is late-bound.
+        cad_sql = cad_sql & " AND DATEDIFF(MONTH,GETDATE(),dateadd(month,36,fecha_prorroga)) = " & (meses_bajo + 1)
         ' UNION, not UNION ALL, merges the repeated client rows that the checklist join produces.
         cad_sql = cad_sql & " UNION "
 
@@ -100,7 +100,7 @@ Public Class FrmAlarmas
         cad_sql = cad_sql & " AND A.idcliente = C.idcliente"
         cad_sql = cad_sql & " AND B.fecha_prorroga IS NOT NULL"
         cad_sql = cad_sql & " AND C.RIESGO = 'MEDIO RIESGO'"
-        cad_sql = cad_sql & " AND DATEDIFF(MONTH,GETDATE(),dateadd(month,18,fecha_prorroga)) = " & (meses_medio - 1)
+        cad_sql = cad_sql & " AND DATEDIFF(MONTH,GETDATE(),dateadd(month,18,fecha_prorroga)) = " & (meses_medio + 1)
 
         cad_sql = cad_sql & " UNION "
         cad_sql = cad_sql & "SELECT  'VENCIDO' AS ESTATUS,"
@@ -119,7 +119,7 @@ Public Class FrmAlarmas
         cad_sql = cad_sql & " AND A.idcliente = C.idcliente"
         cad_sql = cad_sql & " AND B.fecha_prorroga IS NOT NULL"
         cad_sql = cad_sql & " AND C.RIESGO = 'ALTO RIESGO'"
-        cad_sql = cad_sql & " AND DATEDIFF(MONTH,GETDATE(),dateadd(month,12,fecha_prorroga)) = " & (meses_Alto - 1)
+        cad_sql = cad_sql & " AND DATEDIFF(MONTH,GETDATE(),dateadd(month,12,fecha_prorroga)) = " & (meses_Alto + 1)
 
         clsc.fdtDataSetTabla(cad_sql)
         If (clsc.ds.Tables(0).Rows.Count() = 0) Then
@@ -154,6 +154,7 @@ Public Class FrmAlarmas
             clsVaribles.IDCliente = 0
         End If
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Private Sub C1TrueDBGrid1_FetchCellStyle(ByVal sender As System.Object, ByVal e As C1.Win.C1TrueDBGrid.FetchCellStyleEventArgs) Handles C1TrueDBGrid1.FetchCellStyle
