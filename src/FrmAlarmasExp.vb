@@ -132,7 +132,7 @@ Public Class FrmAlarmasExp
             ' exception.
             C1TrueDBGrid1.Visible = True
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -146,7 +146,7 @@ Public Class FrmAlarmasExp
         ' opens.
         If CMBRango.Items.Count <> 0 Then
             CMBRango.SelectedIndex = 0
-            BTConsultar.PerformClick()
+            BTConsultar_Click(BTConsultar, EventArgs.Empty)
         End If
     End Sub
 
@@ -167,6 +167,7 @@ Public Class FrmAlarmasExp
         End If
 
         Frmcartas.ShowDialog()
+        Frmcartas.Dispose()
     End Sub
 
 End Class
