@@ -229,29 +229,31 @@ Partial Public Class FrmAvisos
             End If
 
             If Me.VIDAvisos = 0 Then
+                ResultadoDs = ClaseBd.fdtDataSet("SELECT ISNULL(MAX(IDAVISO),0) + 1 FROM IEF_AVISOS")
+                id = ResultadoDs.Tables(0).Rows(0)(0)
                 Sql = "INSERT INTO IEF_AVISOS (IDAVISO,ID_ORG_REGULADOR,CLAVE_INSTITUCION,FECHA_FIRMA,TIPO_VIGENCIA,INICIO_VIGENCIA,FIN_VIGENCIA,OBJETO_CONVENIO,CLAVE_PAIS,UNIFICADO,DOMICILIO_UNIFICADO,CIUDAD_POBLACIONU,COLONIAU,CODIGO_POSTALU,ESTADO_PROVINCIAS,CODIGO_POSTALS,CIUDAD_POBLACIONS,COLONIAS,CALLES,NUM_EXTS,NUM_INTS,NOM_ENT_FIN_EXT,ESTATUS) "
                 ' An aggregate without GROUP BY returns exactly one row even when IEF_AVISOS is
-                ' empty, so this inserts one row. ISNULL makes the first id 1, and a maximum of 41
-                ' gives 42. Dates are written as dd-MM-yyyy and read back with style 103 (day
-                ' first), so the format string and the style must change together.
-                Sql = Sql & "SELECT ISNULL(MAX(IDAVISO),0) + 1,'" & CmbOrg.SelectedValue & "','" & CmbInst.SelectedValue & "',CONVERT(DATETIME,'" & DtpFechaConvenio.Value.ToString("dd-MM-yyyy") & "', 103) ,'" & CmbVigencia.SelectedValue & "',CONVERT(DATETIME,'" & DtpFechaIni.Value.ToString("dd-MM-yyyy") & "', 103),CONVERT(DATETIME,'" & DtpFechaFin.Value.ToString("dd-MM-yyyy") & "', 103),"
+                ' empty. ISNULL makes the first id 1, and a maximum of 41 gives 42. Dates are
+                ' written as dd-MM-yyyy and read back with style 103 (day first), so the format
+                ' string and the style must change together.
+                Sql = Sql & "SELECT " & id & ",'" & CmbOrg.SelectedValue & "','" & CmbInst.SelectedValue & "',CONVERT(DATETIME,'" & DtpFechaConvenio.Value.ToString("dd-MM-yyyy") & "', 103) ,'" & CmbVigencia.SelectedValue & "',CONVERT(DATETIME,'" & DtpFechaIni.Value.ToString("dd-MM-yyyy") & "', 103),CONVERT(DATETIME,'" & DtpFechaFin.Value.ToString("dd-MM-yyyy") & "', 103),"
                 ' Single quotes are doubled so the text stays inside its SQL literal. New notices
                 ' always start with status 'A'.
-                Sql = Sql & "'" & TxtObjeto.Text.Replace("'", "''") & "','" & pais & "','" & Unificado & "','" & TxtDomicilioU.Text.Replace("'", "''") & "','" & TxtCiudadU.Text.Replace("'", "''") & "','" & TxtColoniaU.Text.Replace("'", "''") & "','" & TxtCPU.Text.Replace("'", "''") & "','" & TxtEstadoS.Text.Replace("'", "''") & "','" & TxtCPS.Text.Replace("'", "''") & "','" & TxtCiudadS.Text.Replace("'", "''") & "','" & TxtColoniaS.Text.Replace("'", "''") & "','" & TxtCalleS.Text.Replace("'", "''") & "','" & TxtNumExtS.Text.Replace("'", "''") & "','" & TxtNumIntS.Text.Replace("'", "''") & "','" & TxtNombreEFE.Text.Replace("'", "''") & "','A' FROM IEF_AVISOS"
+                Sql = Sql & "'" & TxtObjeto.Text.Replace("'", "''") & "','" & pais & "','" & Unificado & "','" & TxtDomicilioU.Text.Replace("'", "''") & "','" & TxtCiudadU.Text.Replace("'", "''") & "','" & TxtColoniaU.Text.Replace("'", "''") & "','" & TxtCPU.Text.Replace("'", "''") & "','" & TxtEstadoS.Text.Replace("'", "''") & "','" & TxtCPS.Text.Replace("'", "''") & "','" & TxtCiudadS.Text.Replace("'", "''") & "','" & TxtColoniaS.Text.Replace("'", "''") & "','" & TxtCalleS.Text.Replace("'", "''") & "','" & TxtNumExtS.Text.Replace("'", "''") & "','" & TxtNumIntS.Text.Replace("'", "''") & "','" & TxtNombreEFE.Text.Replace("'", "''") & "','A'"
             Else
                 ' ESTATUS is left as it is, so editing a notice does not change whether it was
                 ' sent.
                 Sql = "UPDATE IEF_AVISOS SET ID_ORG_REGULADOR='" & CmbOrg.SelectedValue & "',CLAVE_INSTITUCION='" & CmbInst.SelectedValue & "',FECHA_FIRMA=CONVERT(DATETIME,'" & DtpFechaConvenio.Value.ToString("dd-MM-yyyy") & "', 103),TIPO_VIGENCIA= '" & CmbVigencia.SelectedValue & "',INICIO_VIGENCIA=CONVERT(DATETIME,'" & DtpFechaIni.Value.ToString("dd-MM-yyyy") & "', 103),FIN_VIGENCIA=CONVERT(DATETIME,'" & DtpFechaFin.Value.ToString("dd-MM-yyyy") & "', 103),OBJETO_CONVENIO= '" & TxtObjeto.Text.Replace("'", "''") & "',CLAVE_PAIS= '" & pais & "',UNIFICADO= '" & Unificado & "',DOMICILIO_UNIFICADO= '" & TxtDomicilioU.Text.Replace("'", "''") & "',CIUDAD_POBLACIONU= '" & TxtCiudadU.Text.Replace("'", "''") & "',COLONIAU='" & TxtColoniaU.Text.Replace("'", "''") & "',CODIGO_POSTALU= '" & TxtCPU.Text.Replace("'", "''") & "',ESTADO_PROVINCIAS= '" & TxtEstadoS.Text.Replace("'", "''") & "',CODIGO_POSTALS='" & TxtCPS.Text.Replace("'", "''") & "',CIUDAD_POBLACIONS= '" & TxtCiudadS.Text.Replace("'", "''") & "',COLONIAS= '" & TxtColoniaS.Text.Replace("'", "''") & "',CALLES='" & TxtCalleS.Text.Replace("'", "''") & "',NUM_EXTS='" & TxtNumExtS.Text.Replace("'", "''") & "',NUM_INTS='" & TxtNumIntS.Text.Replace("'", "''") & "',NOM_ENT_FIN_EXT='" & TxtNombreEFE.Text.Replace("'", "''") & "' WHERE IDAVISO= " & Me.VIDAvisos
             End If
 
-            ClaseFunc.sbModifica2(Sql)
-
             If Me.VIDAvisos = 0 Then
-                ' The new id is read back as the current maximum and then used to link the
-                ' persons.
-                Sql = "SELECT MAX(IDAVISO) FROM IEF_AVISOS"
-                ResultadoDs = ClaseBd.fdtDataSet(Sql)
-                Me.VIDAvisos = ResultadoDs.Tables(0).Rows(0)(0)
+                ' The new id is kept only once its own insert has run, so a failed insert never
+                ' links the persons to another user's notice.
+                sqla = ClaseFunc.fnInserta(Sql)
+                If sqla <> "" Then Throw New Exception(sqla)
+                Me.VIDAvisos = id
+            Else
+                ClaseFunc.sbModifica2(Sql)
             End If
 
             ' Authorized persons are replaced as a whole set: the old rows are deleted, then both
