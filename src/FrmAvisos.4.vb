@@ -33,7 +33,7 @@ Partial Public Class FrmAvisos
                 VIDAvisos = Tabla.Tables(0).Rows(0).Item("IDAVISO")
                 Me.CmbOrg.SelectedValue = Tabla.Tables(0).Rows(0).Item("ID_ORG_REGULADOR")
                 Me.CmbInst.SelectedValue = Tabla.Tables(0).Rows(0).Item("CLAVE_INSTITUCION")
-                Me.DtpFechaConvenio.Value = IIf(IsDBNull(Tabla.Tables(0).Rows(0).Item("FECHA_FIRMA")), "", Tabla.Tables(0).Rows(0).Item("FECHA_FIRMA"))
+                Me.DtpFechaConvenio.Value = IIf(IsDBNull(Tabla.Tables(0).Rows(0).Item("FECHA_FIRMA")), Me.DtpFechaConvenio.Value, Tabla.Tables(0).Rows(0).Item("FECHA_FIRMA"))
                 ' Prefixes a zero so a stored type matches the combo's two-character values, e.g.
                 ' TIPO_VIGENCIA 2 becomes "02".
                 Me.CmbVigencia.SelectedValue = "0" & Tabla.Tables(0).Rows(0).Item("TIPO_VIGENCIA")
@@ -41,8 +41,8 @@ Partial Public Class FrmAvisos
                 ' Start and end dates are loaded only for validity type "02". For other types the
                 ' pickers keep whatever value they already had.
                 If Me.CmbVigencia.SelectedValue = "02" Then
-                    Me.DtpFechaIni.Value = IIf(IsDBNull(Tabla.Tables(0).Rows(0).Item("INICIO_VIGENCIA")), "", Tabla.Tables(0).Rows(0).Item("INICIO_VIGENCIA"))
-                    Me.DtpFechaFin.Value = IIf(IsDBNull(Tabla.Tables(0).Rows(0).Item("FIN_VIGENCIA")), "", Tabla.Tables(0).Rows(0).Item("FIN_VIGENCIA"))
+                    Me.DtpFechaIni.Value = IIf(IsDBNull(Tabla.Tables(0).Rows(0).Item("INICIO_VIGENCIA")), Me.DtpFechaIni.Value, Tabla.Tables(0).Rows(0).Item("INICIO_VIGENCIA"))
+                    Me.DtpFechaFin.Value = IIf(IsDBNull(Tabla.Tables(0).Rows(0).Item("FIN_VIGENCIA")), Me.DtpFechaFin.Value, Tabla.Tables(0).Rows(0).Item("FIN_VIGENCIA"))
                 End If
                 Me.TxtObjeto.Text = IIf(IsDBNull(Tabla.Tables(0).Rows(0).Item("OBJETO_CONVENIO")), "", Tabla.Tables(0).Rows(0).Item("OBJETO_CONVENIO"))
                 Me.TxtNombreEFE.Text = IIf(IsDBNull(Tabla.Tables(0).Rows(0).Item("NOM_ENT_FIN_EXT")), "", Tabla.Tables(0).Rows(0).Item("NOM_ENT_FIN_EXT"))
