@@ -32,13 +32,13 @@ Partial Public Class FrmAvisos
                 VIDAvisos = ds.Tables(0).Rows(0)("IDAVISO")
                 CmbOrg.SelectedValue = ds.Tables(0).Rows(0)("ID_ORG_REGULADOR")
                 CmbInst.SelectedValue = ds.Tables(0).Rows(0)("CLAVE_INSTITUCION")
-                DtpFechaConvenio.Value = IIf(IsDBNull(ds.Tables(0).Rows(0)("FECHA_FIRMA")), "", ds.Tables(0).Rows(0)("FECHA_FIRMA"))
+                If Not IsDBNull(ds.Tables(0).Rows(0)("FECHA_FIRMA")) Then DtpFechaConvenio.Value = ds.Tables(0).Rows(0)("FECHA_FIRMA")
                 ' The combo values are two-character codes, so a stored TIPO_VIGENCIA of 2 becomes
                 ' "02". A value already stored as "02" would become "002" and match no item.
                 CmbVigencia.SelectedValue = "0" & ds.Tables(0).Rows(0)("TIPO_VIGENCIA")
                 If CmbVigencia.SelectedValue = "02" Then
-                    DtpFechaIni.Value = IIf(IsDBNull(ds.Tables(0).Rows(0)("INICIO_VIGENCIA")), "", ds.Tables(0).Rows(0)("INICIO_VIGENCIA"))
-                    DtpFechaFin.Value = IIf(IsDBNull(ds.Tables(0).Rows(0)("FIN_VIGENCIA")), "", ds.Tables(0).Rows(0)("FIN_VIGENCIA"))
+                    If Not IsDBNull(ds.Tables(0).Rows(0)("INICIO_VIGENCIA")) Then DtpFechaIni.Value = ds.Tables(0).Rows(0)("INICIO_VIGENCIA")
+                    If Not IsDBNull(ds.Tables(0).Rows(0)("FIN_VIGENCIA")) Then DtpFechaFin.Value = ds.Tables(0).Rows(0)("FIN_VIGENCIA")
                 End If
                 TxtObjeto.Text = IIf(IsDBNull(ds.Tables(0).Rows(0)("OBJETO_CONVENIO")), "", ds.Tables(0).Rows(0)("OBJETO_CONVENIO"))
                 TxtNombreEFE.Text = IIf(IsDBNull(ds.Tables(0).Rows(0)("NOM_ENT_FIN_EXT")), "", ds.Tables(0).Rows(0)("NOM_ENT_FIN_EXT"))
