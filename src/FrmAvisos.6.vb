@@ -141,6 +141,7 @@ Partial Public Class FrmAvisos
 
         Dim path As String = NombreArchivo
         Dim writer As New XmlTextWriter(path, System.Text.Encoding.UTF8)
+        Try
         writer.Formatting = Formatting.Indented
         writer.WriteStartDocument()
 
@@ -263,7 +264,9 @@ Partial Public Class FrmAvisos
         writer.WriteEndElement()
 
         writer.Flush()
-        writer.Close()
+        Finally
+            writer.Close()
+        End Try
 
     End Sub
 
