@@ -81,7 +81,7 @@ Partial Public Class FrmAvisos
                 Consulta = Consulta + " OR ESTATUS = 'E'"
             End If
             objDataSet = cConexion.fdtDataSet(Consulta)
-            If objDataSet.Tables(0).Rows.Count > 0 Then
+            If objDataSet.Tables(0).Rows.Count > 0 AndAlso DgvAvisos.CurrentRow IsNot Nothing Then
                 DgvAvisos.CurrentRow.Selected = True
             End If
 
