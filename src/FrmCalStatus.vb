@@ -87,8 +87,8 @@ Public Class FrmCalStatus
             vlstrsql = vlstrsql & "id_Status = " & varest & ", "
             vlstrsql = vlstrsql & "status = '" & cmbstatus.Text.Replace("'", "''") & "', "
             vlstrsql = vlstrsql & "fechaCambio= Convert(VARCHAR, GETDATE(), 112)  "
-            vlstrsql = vlstrsql & "Where ID_ListaRestringida = " & txtidlistarestringida.Text & " "
-            vlstrsql = vlstrsql & "and id_figura=" & TxtId_Figura.Text
+            vlstrsql = vlstrsql & "Where ID_ListaRestringida = " & CLng(txtidlistarestringida.Text) & " "
+            vlstrsql = vlstrsql & "and id_figura=" & CLng(TxtId_Figura.Text)
 
 
             cll.sbGuardaModifica(vlstrsql)
