@@ -49,6 +49,7 @@ Public Class FrmCanales
         txtClave.Text = Me.GridMaster.Columns("CLAVE").Value
         txtNombre.Text = Me.GridMaster.Columns("Nombre").Value
         chkActivo.Checked = Me.GridMaster.Columns("ACTIVO").Value
+        TXTAlias.Text = New clsComplejo().BuscaValores("AliasId", "Cat_Canal", "IdCanal = " & txtClave.Text) & ""
         'cargar campos 
         txtClave.Visible = True
         txtClave.Enabled = False
@@ -171,6 +172,8 @@ Public Class FrmCanales
                 Else 'Se actualizan los datos
                     cQuery = "sp_CargarCanal " & txtClave.Text & ",'" & Replace(txtNombre.Text, "'", "''") & "'," & chkActivo.CheckState
                     cs.sbInserta(cQuery)
+                    cQuery = "UPDATE Cat_Canal SET AliasId = NULLIF('" & Replace(TXTAlias.Text, "'", "''") & "', '') where IdCanal = " & txtClave.Text
+                    csAudit.sbInserta(cQuery)
                     clsUtilis.RT_Auditoria(varUsuario, 15, 1, lsValAnt & " | Valores Nuevos: IdCanal: " & txtClave.Text & ", Canal = " & txtNombre.Text & ",Activo = " & chkActivo.CheckState & ",aliasid = " & TXTAlias.Text)
                     'Se inserta en la auditoria
                     MessageBox.Show("Operacion Satisfactoria ", "ZENLERIO", MessageBoxButtons.OK, MessageBoxIcon.Information)
