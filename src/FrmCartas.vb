@@ -27,6 +27,8 @@ Public Class FrmCartas
             GrdBusqueda.DataSource = Nothing
             ' The member name must match the table name inside oCte.ds, or the grid shows nothing.
             GrdBusqueda.SetDataBinding(oCte.ds, ("Tabla"))
+        Else
+            GrdBusqueda.DataSource = Nothing
         End If
 
     End Sub
@@ -45,8 +47,7 @@ Public Class FrmCartas
                           " FROM cliente x ,kyc_datosgenerales a, plaza p, estado e" & _
                           " WHERE isnull(x.id_plaza,0) = p.id_plaza AND a.id_estado = e.id_estado "
         strConsulta = strConsulta & " AND a.idcliente = x.idcliente "
-        ' Unlike the other two status buttons, this one also clears the grid when nothing matches;
-        ' they keep the previous results.
+        ' Like the other two status buttons, this one also clears the grid when nothing matches.
         strConsulta = strConsulta & " AND a.id_estatusKYC = 7 "
         strConsulta = strConsulta & " order by X.clientenom "
 
@@ -94,6 +95,8 @@ Public Class FrmCartas
         If oCte.ds.Tables(0).Rows.Count <> 0 Then
             GrdBusqueda.DataSource = Nothing
             GrdBusqueda.SetDataBinding(oCte.ds, ("Tabla"))
+        Else
+            GrdBusqueda.DataSource = Nothing
         End If
 
     End Sub
@@ -158,17 +161,17 @@ Public Class FrmCartas
         Try
             ' With an empty grid CurrentRowIndex is -1 and this throws; the Catch leaves the
             ' previous selection in place.
-            clsVaribles.IDCliente = GrdBusqueda.Item(GrdBusqueda.CurrentRowIndex, 0)
-            ' If this lookup fails, IDCliente already holds the new client but TipoPersona keeps
-            ' the previous one.
-            clsVaribles.TipoPersona = oCliente.BuscaValores("tipopersona", "cliente", "idcliente = " & clsVaribles.IDCliente)
+            Dim objID As Object = GrdBusqueda.Item(GrdBusqueda.CurrentRowIndex, 0)
+            ' If this lookup fails, IDCliente and TipoPersona both keep the previous client.
+            clsVaribles.TipoPersona = oCliente.BuscaValores("tipopersona", "cliente", "idcliente = " & objID)
+            clsVaribles.IDCliente = objID
         Catch ex As Exception
 
         End Try
     End Sub
 
     Private Sub GrdBusqueda_Move(ByVal sender As Object, ByVal e As System.EventArgs) Handles GrdBusqueda.Move
-        If GrdBusqueda.DataSource <> Nothing Then
+        If GrdBusqueda.DataSource IsNot Nothing Then
             clsVaribles.IDCliente = GrdBusqueda.Item(GrdBusqueda.CurrentRowIndex, 0)
         End If
     End Sub
@@ -215,7 +218,7 @@ Public Class FrmCartas
             End If
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
 
     End Sub
