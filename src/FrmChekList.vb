@@ -119,17 +119,18 @@ Public Class FrmChekList
                     _query = "SELECT idcliente as NumeroCliente,NIC 'Numero Socio',Clientenom as 'Nombre Cliente',apaterno as 'Apellido Paterno',amaterno as 'Apellido Materno',tipopersona as 'Tipo de Persona'"
                     _query = _query & " FROM CLIENTE"
                     _query = _query & " WHERE idcliente IN ("
-                    _query = _query & " SELECT DISTINCT(idcliente)"
-                    _query = _query & " FROM kyc_checklist"
-                    _query = _query & " WHERE idcliente in (SELECT  idcliente FROM  cliente WHERE tipopersona = " & _TipoPersona & ")"
-                    _query = _query & " GROUP BY idcliente"
+                    _query = _query & " SELECT DISTINCT(a.idcliente)"
+                    _query = _query & " FROM kyc_checklist a,doctoschecklist b "
+                    _query = _query & " WHERE a.idcliente in (SELECT  idcliente FROM  cliente WHERE tipopersona = " & _TipoPersona & ")"
+                    _query = _query & " and a.id_doctochecklist = b.id_doctochecklist"
+                    _query = _query & " and isnull(obligatorio,0) <> 0 "
+                    _query = _query & " GROUP BY a.idcliente"
                     ' _MaxDoctos is the number of obligatory documents for the type. For example,
                     ' with 5 obligatory documents, a customer whose cumple values add up to 5 is
                     ' listed and one adding up to 3 is not. If the count is 0, every customer with
-                    ' any checklist row qualifies. For Fisica, the sum covers all of the
-                    ' customer's kyc_checklist rows. For Moral, the join limits it to obligatory
-                    ' documents.
-                    _query = _query & " HAVING(SUM(cumple) >= " & _MaxDoctos
+                    ' any obligatory checklist row qualifies. For both Fisica and Moral, the join
+                    ' limits the sum to obligatory documents.
+                    _query = _query & " HAVING(SUM(a.cumple) >= " & _MaxDoctos
                     _query = _query & " ) )"
                     _query = _query & " ORDER BY CLIENTENOM"
 
@@ -202,11 +203,13 @@ Public Class FrmChekList
                     _query = "SELECT idcliente as NumeroCliente, NIC 'Numero Socio',Clientenom as 'Nombre Cliente',apaterno as 'Apellido Paterno',amaterno as 'Apellido Materno',tipopersona as 'Tipo de Persona'"
                     _query = _query & " FROM CLIENTE"
                     _query = _query & " WHERE idcliente IN ("
-                    _query = _query & " SELECT DISTINCT(idcliente)"
-                    _query = _query & " FROM kyc_checklist"
-                    _query = _query & " WHERE idcliente in (SELECT  idcliente FROM  cliente WHERE tipopersona = " & _TipoPersona & ")"
-                    _query = _query & " GROUP BY idcliente"
-                    _query = _query & " HAVING(SUM(cumple) < " & _MaxDoctos
+                    _query = _query & " SELECT DISTINCT(a.idcliente)"
+                    _query = _query & " FROM kyc_checklist a,doctoschecklist b "
+                    _query = _query & " WHERE a.idcliente in (SELECT  idcliente FROM  cliente WHERE tipopersona = " & _TipoPersona & ")"
+                    _query = _query & " and a.id_doctochecklist = b.id_doctochecklist"
+                    _query = _query & " and isnull(obligatorio,0) <> 0 "
+                    _query = _query & " GROUP BY a.idcliente"
+                    _query = _query & " HAVING(SUM(a.cumple) < " & _MaxDoctos
                     _query = _query & " ) )"
                     _query = _query & " ORDER BY CLIENTENOM"
 
@@ -350,6 +353,7 @@ Public Class FrmChekList
             ' The grid is only rebound when rows exist. With none, it keeps whatever the
             ' CheckedChanged refresh bound.
             If _clscomplejo.ds.Tables(0).Rows.Count <> 0 Then
+                LBLComodin.Text = _query
                 GrdBusqueda.SetDataBinding(_clscomplejo.ds, "Tabla")
             End If
         End If
@@ -410,6 +414,9 @@ Public Class FrmChekList
         Dim _Doctos As DataRow
         Dim _query As String
 
+        If GrdBusqueda.CurrentRowIndex < 0 Then
+            Exit Sub
+        End If
         _query = "SELECT idcliente,tipopersona FROM Cliente"
         ' Column 0 of every grid query is idcliente, so this reads the customer id of the current
         ' row. Single quotes are doubled so the value stays inside the SQL string literal.
