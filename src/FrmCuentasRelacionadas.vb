@@ -132,6 +132,7 @@ Public Class FrmCuentasRelacionadas
 
             Btnbaja.Enabled = True
         Catch ex As Exception
+            MessageBox.Show("Error Busqueda; sbBuscas: " + ex.Message, "ZENLERIO", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -168,8 +169,7 @@ Public Class FrmCuentasRelacionadas
                 MsgBox("Operacion Satisfactoria")
                 clComplejo = New clsComplejo
                 BtnLimpiar.PerformClick()
-                strSQL = "SELECT * FROM cuentasrel WHERE " & _
-                         "idtransaccion = " & idtransaccion & " and idproducto = " & idproducto
+                strSQL = "Select" & vbTab & "CtaR.id ID, Cta.numCuenta Cuenta, CtaR.Clave, CtaR.Nombre, CtaR.APaterno 'Apellido Paterno', CtaR.AMaterno 'Apellido Materno', " & " CtaR.IDTransaccion Transaccion From CuentasRel CtaR Inner Join Cuenta Cta on Cta.idCuenta = CtaR.idCuenta Where cta.IdCuenta =" & idCuenta
                 clComplejo.fdtDataSetTabla(strSQL)
                 Me.GRDContactos.SetDataBinding(clComplejo.ds, "Tabla")
 
