@@ -76,7 +76,7 @@ Public Class FrmDirAgencia
 
             lsValAnt = clsUtilerias.FnObtenValAnterior("SpConValoresAnteriores 17," & Val(Me.txtid.Text))
 
-            lscomando = "spGrabaDirAgencias " & "'E'," & txtid.Text
+            lscomando = "spGrabaDirAgencias " & "'E'," & Val(txtid.Text)
 
             cls = New clsComplejo
             cls.sbInserta(lscomando)
