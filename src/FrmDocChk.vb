@@ -849,7 +849,8 @@ Public Class FrmDocChk
             End If
 
         Catch ex As Exception
-
+            clsVaribles.blnActualizaFecha = False
+            MessageBox.Show("Error al cargar el CheckList : " & ex.Message, "ZENLERIO", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
 
     End Sub
@@ -920,12 +921,28 @@ Public Class FrmDocChk
         End If
     End Sub
 
+    Private Sub RDBExento15_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RDBExento15.CheckedChanged
+
+        If Me.RDBExento15.Checked = True Then
+            Me.Panel45.Visible = False
+            Me.TXT0FechaId15.Text = ""
+        End If
+    End Sub
+
     Private Sub RDBvigente16_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RDBvigente16.CheckedChanged
 
         If Me.RDBvigente16.Checked = True Then
             Me.Panel48.Visible = True
         Else
             Me.Panel48.Visible = False
+        End If
+    End Sub
+
+    Private Sub RDBExento16_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RDBExento16.CheckedChanged
+
+        If Me.RDBExento16.Checked = True Then
+            Me.Panel48.Visible = False
+            Me.TXT0FechaId16.Text = ""
         End If
     End Sub
 
