@@ -199,7 +199,7 @@ Public Class FrmDoctosCh
 
                 ' fecha_prorroga is rewritten from the picker on every update. CONVERT style 103
                 ' expects day/month/year text.
-                lsstrSQL += ", fecha_prorroga = convert(datetime,'" & DTPfecha_vigencia.Value.Date() & "',103)"
+                lsstrSQL += ", fecha_prorroga = convert(datetime,'" & DTPfecha_vigencia.Value.Date().ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "',103)"
 
                 lsstrSQL += " WHERE idcliente = " & IDCliente
                 lsstrSQL += " AND Id_DoctoCheckList = " & LSTDoctos.SelectedValue
