@@ -90,6 +90,7 @@ Public Class FrmFraccionadaDET
                 Me.cboEstatus.SelectedValue = clsMetodos.ds.Tables(0).Rows(0)("idestatustransaccion")
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "ZENLERIO", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
