@@ -203,7 +203,7 @@ Public Class FrmFuncionario
         cboNacionalidad.SelectedValue = IIf(GridMaster.Columns.Item("IdNacionalidad").Value.ToString = "", -1, GridMaster.Columns.Item("IdNacionalidad").Value)
         cbobPlaza.SelectedValue = IIf(GridMaster.Columns.Item("IdPlaza").Value.ToString = "", -1, GridMaster.Columns.Item("IdPlaza").Value)
         cboDelegacion.SelectedValue = IIf(GridMaster.Columns.Item("IDMUNICIPIO").Value.ToString = "", -1, GridMaster.Columns.Item("IDMUNICIPIO").Value)
-        txtEmail.Text = GridMaster.Columns.Item("EMAIL").Value
+        txtEmail.Text = GridMaster.Columns.Item("EMAIL").Value.ToString
         chkActivo.Checked = IIf(IsDBNull(GridMaster.Columns.Item("ESTATUS").Value) = True, 0, GridMaster.Columns.Item("ESTATUS").Value)
         chkActivo.Enabled = True
         txtClave.Enabled = False
@@ -421,6 +421,7 @@ Public Class FrmFuncionario
             objExportarExcel.Titulo = "Funcionarios"
             objExportarExcel.ExportDataset(ObjetoDataSet)        ' exportamos el DataSet
         Catch ex As Exception
+            MessageBox.Show("Hubo un error al exportar los datos." & vbCrLf & ex.Message, "ZENLERIO", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 End Class
