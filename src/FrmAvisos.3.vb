@@ -21,6 +21,7 @@ Partial Public Class FrmAvisos
         ' column last. The Visible lines below depend on these positions, so adding or reordering
         ' SELECT columns shifts them. CargaGridA writes to this column only for status "C", so the
         ' first load with "A" can run before it exists.
+        If DgvAvisos.Columns.Count >= 23 Then
         DgvAvisos.Columns.Insert(23, chkc)
 
         chkc.HeaderText = "ENVIADO"
@@ -48,6 +49,7 @@ Partial Public Class FrmAvisos
         DgvAvisos.Columns(20).Visible = False
         DgvAvisos.Columns(22).Visible = False
         DgvAvisos.Columns(23).Visible = False
+        End If
 
 
         ' Setting this fires RDBUnificado_CheckedChanged, which selects the first country. It must

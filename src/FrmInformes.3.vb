@@ -21,6 +21,7 @@ Partial Public Class FrmInformes
         CargaGridA("A")
 
         '*****************************************
+        If DgvInformes.Columns.Count >= 23 Then
         DgvInformes.Columns.Insert(23, chk)
 
         chk.HeaderText = "ENVIADO"
@@ -50,6 +51,7 @@ Partial Public Class FrmInformes
 
         DgvInformes.Columns(22).Visible = False
         DgvInformes.Columns(23).Visible = False
+        End If
 
         ' CheckedChanged fires only if the value actually changes. When it does, the handler shows
         ' the block-address group and picks the first country.
@@ -168,8 +170,8 @@ Partial Public Class FrmInformes
             End If
 
         Catch ex As Exception
-            ' On failure the grid keeps whatever it held before, and Load goes on to insert column
-            ' 23 regardless.
+            ' On failure the grid keeps whatever it held before, and Load inserts column 23 only
+            ' when the grid already has the query's columns.
             MessageBox.Show("Error al cargar llenar Grid" & ex.Message, "Zenlerio", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
         End Try
