@@ -29,9 +29,10 @@ Partial Public Class FrmInformes
         Unificado = "0"
         Pais = CmbPaisS.SelectedValue
       End If
-      ' The new id is computed inside the INSERT as the highest existing IDINFORME plus one. On an
+      ' The new id is computed before the INSERT as the highest existing IDINFORME plus one. On an
       ' empty table, ISNULL makes the first id 1.
       If VIDInf = 0 Then
+        Id = cmbsql.fdtDataSet("SELECT ISNULL(MAX(IDINFORME),0) + 1 FROM IEF_INFORMES").Tables(0).Rows(0).Item(0)
         ' Dates are sent as day-first text, for example "07-11-2023", and read with style 103
         ' (dd/mm/yyyy). This way the server's language setting cannot swap day and month. Each
         ' single quote in a value is doubled to stay inside its SQL literal, so "d'Ivoire" is sent
@@ -61,7 +62,7 @@ Partial Public Class FrmInformes
               "NOM_ENT_FIN_EXT," & _
               "ESTATUS" & _
               ") " & _
-              "SELECT ISNULL(MAX(IDINFORME),0) + 1,'" & Convert.ToString(Me.CmbOrg.SelectedValue).Replace("'", "''") & "','" & Convert.ToString(Me.CmbInst.SelectedValue).Replace("'", "''") & "', CONVERT(DATETIME,'" & Me.DtpFechaConvenio.Value.ToString("dd-MM-yyyy") & "', 103),'" & Convert.ToString(Me.CmbVigencia.SelectedValue).Replace("'", "''") & "', CONVERT(DATETIME,'" & Me.DtpFechaIni.Value.ToString("dd-MM-yyyy") & "', 103),  CONVERT(DATETIME,'" & Me.DtpFechaFin.Value.ToString("dd-MM-yyyy") & "', 103)," & _
+              "SELECT " & Id & ",'" & Convert.ToString(Me.CmbOrg.SelectedValue).Replace("'", "''") & "','" & Convert.ToString(Me.CmbInst.SelectedValue).Replace("'", "''") & "', CONVERT(DATETIME,'" & Me.DtpFechaConvenio.Value.ToString("dd-MM-yyyy") & "', 103),'" & Convert.ToString(Me.CmbVigencia.SelectedValue).Replace("'", "''") & "', CONVERT(DATETIME,'" & Me.DtpFechaIni.Value.ToString("dd-MM-yyyy") & "', 103),  CONVERT(DATETIME,'" & Me.DtpFechaFin.Value.ToString("dd-MM-yyyy") & "', 103)," & _
               "'" & Me.TxtObjeto.Text.Replace("'", "''") & "'," & _
               "'" & Convert.ToString(Pais).Replace("'", "''") & "'," & _
               "'" & Unificado & "'," & _
@@ -77,7 +78,7 @@ Partial Public Class FrmInformes
               "'" & Me.TxtNumExtS.Text.Replace("'", "''") & "'," & _
               "'" & Me.TxtNumIntS.Text.Replace("'", "''") & "'," & _
               "'" & Me.TxtNombreEFE.Text.Replace("'", "''") & "'" & _
-              ",'A' FROM IEF_INFORMES"
+              ",'A'"
       Else
         ' ESTATUS is left untouched here; only the INSERT sets it, to 'A'.
         sql = "UPDATE IEF_INFORMES SET " & _
@@ -104,17 +105,16 @@ Partial Public Class FrmInformes
               "NOM_ENT_FIN_EXT='" & Me.TxtNombreEFE.Text.Replace("'", "''") & "'" & _
               " WHERE IDINFORME= " & VIDInf
       End If
-      ' The INSERT or UPDATE must run before the id lookup and the position rows. Those steps rely
-      ' on the report row already existing.
-      cmbsql.sbModifica2(sql)
+      ' The INSERT or UPDATE must run before the position rows. Those rows rely on the report row
+      ' already existing.
       If VIDInf = 0 Then
-        Dim cmbsql2 As New clsComplejo
-        Dim Ds As New DataSet
-        ' Reads back the highest id and keeps it in VIDInf. Later saves on this form then update
-        ' this row, and the positions below are linked to it.
-        sql = "SELECT MAX(IDINFORME) FROM IEF_INFORMES"
-        Ds = cmbsql2.fdtDataSet(sql)
-        VIDInf = Ds.Tables(0).Rows(0).Item(0)
+        ' Keeps the id in VIDInf only once its own INSERT has run, so a failed INSERT never links
+        ' the positions to another client's report. Later saves on this form then update this row.
+        Desc = cmbsql.fnInserta(sql)
+        If Desc <> "" Then Throw New Exception(Desc)
+        VIDInf = Id
+      Else
+        cmbsql.sbModifica2(sql)
       End If
       'CARGOS AUTORIZADOS
       sql = "DELETE FROM IEF_CARGOSAUT WHERE IDINFORME= " & VIDInf
