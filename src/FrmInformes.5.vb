@@ -36,7 +36,7 @@ Partial Public Class FrmInformes
                 VIDInf = Datos.Tables(0).Rows(0).Item("IDINFORME")
                 CmbOrg.SelectedValue = Datos.Tables(0).Rows(0).Item("ID_ORG_REGULADOR")
                 CmbInst.SelectedValue = Datos.Tables(0).Rows(0).Item("CLAVE_INSTITUCION")
-                DtpFechaConvenio.Value = IIf(IsDBNull(Datos.Tables(0).Rows(0).Item("FECHA_FIRMA")) = True, "", Datos.Tables(0).Rows(0).Item("FECHA_FIRMA"))
+                If Not IsDBNull(Datos.Tables(0).Rows(0).Item("FECHA_FIRMA")) Then DtpFechaConvenio.Value = Datos.Tables(0).Rows(0).Item("FECHA_FIRMA")
                 ' The stored code is prefixed with "0" to match the combo values. A stored 2
                 ' becomes "02", the type that uses start and end dates. A two-digit code such as
                 ' 12 would become "012" and select nothing.
@@ -44,8 +44,8 @@ Partial Public Class FrmInformes
                 ' The range dates are loaded only for "02". For other types the pickers keep
                 ' whatever Limpiar left.
                 If CmbVigencia.SelectedValue = "02" Then
-                    DtpFechaIni.Value = IIf(IsDBNull(Datos.Tables(0).Rows(0).Item("INICIO_VIGENCIA")) = True, "", Datos.Tables(0).Rows(0).Item("INICIO_VIGENCIA"))
-                    DtpFechaFin.Value = IIf(IsDBNull(Datos.Tables(0).Rows(0).Item("FIN_VIGENCIA")) = True, "", Datos.Tables(0).Rows(0).Item("FIN_VIGENCIA"))
+                    If Not IsDBNull(Datos.Tables(0).Rows(0).Item("INICIO_VIGENCIA")) Then DtpFechaIni.Value = Datos.Tables(0).Rows(0).Item("INICIO_VIGENCIA")
+                    If Not IsDBNull(Datos.Tables(0).Rows(0).Item("FIN_VIGENCIA")) Then DtpFechaFin.Value = Datos.Tables(0).Rows(0).Item("FIN_VIGENCIA")
                 End If
                 TxtObjeto.Text = IIf(IsDBNull(Datos.Tables(0).Rows(0).Item("OBJETO_CONVENIO")) = True, "", Datos.Tables(0).Rows(0).Item("OBJETO_CONVENIO"))
                 TxtNombreEFE.Text = IIf(IsDBNull(Datos.Tables(0).Rows(0).Item("NOM_ENT_FIN_EXT")) = True, "", Datos.Tables(0).Rows(0).Item("NOM_ENT_FIN_EXT"))
