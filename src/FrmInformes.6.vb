@@ -33,15 +33,15 @@ Partial Public Class FrmInformes
                 VIDInf = DsDatosGen.Tables(0).Rows(0).Item("IDINFORME")
                 CmbOrg.SelectedValue = DsDatosGen.Tables(0).Rows(0).Item("ID_ORG_REGULADOR")
                 CmbInst.SelectedValue = DsDatosGen.Tables(0).Rows(0).Item("CLAVE_INSTITUCION")
-                DtpFechaConvenio.Value = IIf(IsDBNull(DsDatosGen.Tables(0).Rows(0).Item("FECHA_FIRMA")), "", DsDatosGen.Tables(0).Rows(0).Item("FECHA_FIRMA"))
+                DtpFechaConvenio.Value = IIf(IsDBNull(DsDatosGen.Tables(0).Rows(0).Item("FECHA_FIRMA")), DtpFechaConvenio.Value, DsDatosGen.Tables(0).Rows(0).Item("FECHA_FIRMA"))
                 ' TIPO_VIGENCIA comes back as a single digit while the combo values have two
                 ' characters. A stored 2 becomes "02".
                 CmbVigencia.SelectedValue = "0" & DsDatosGen.Tables(0).Rows(0).Item("TIPO_VIGENCIA")
                 ' Only type "02" carries start and end dates. For any other type, the pickers keep
                 ' whatever Limpiar left.
                 If CmbVigencia.SelectedValue = "02" Then
-                    DtpFechaIni.Value = IIf(IsDBNull(DsDatosGen.Tables(0).Rows(0).Item("INICIO_VIGENCIA")), "", DsDatosGen.Tables(0).Rows(0).Item("INICIO_VIGENCIA"))
-                    DtpFechaFin.Value = IIf(IsDBNull(DsDatosGen.Tables(0).Rows(0).Item("FIN_VIGENCIA")), "", DsDatosGen.Tables(0).Rows(0).Item("FIN_VIGENCIA"))
+                    DtpFechaIni.Value = IIf(IsDBNull(DsDatosGen.Tables(0).Rows(0).Item("INICIO_VIGENCIA")), DtpFechaIni.Value, DsDatosGen.Tables(0).Rows(0).Item("INICIO_VIGENCIA"))
+                    DtpFechaFin.Value = IIf(IsDBNull(DsDatosGen.Tables(0).Rows(0).Item("FIN_VIGENCIA")), DtpFechaFin.Value, DsDatosGen.Tables(0).Rows(0).Item("FIN_VIGENCIA"))
                 End If
                 TxtObjeto.Text = IIf(IsDBNull(DsDatosGen.Tables(0).Rows(0).Item("OBJETO_CONVENIO")), "", DsDatosGen.Tables(0).Rows(0).Item("OBJETO_CONVENIO"))
                 TxtNombreEFE.Text = IIf(IsDBNull(DsDatosGen.Tables(0).Rows(0).Item("NOM_ENT_FIN_EXT")), "", DsDatosGen.Tables(0).Rows(0).Item("NOM_ENT_FIN_EXT"))
