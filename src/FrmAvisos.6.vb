@@ -17,6 +17,7 @@ Partial Public Class FrmAvisos
 
         Resultado = False
         Datos = GetData()
+        If Datos Is Nothing Then Return False
         Personas = GetPersonas()
         PersonasE = GetPersonasE()
 
@@ -413,6 +414,11 @@ Partial Public Class FrmAvisos
         DtpFechaConvenio.Value = Now.Date
         ' "01" is the same code AddData writes for an indefinite term.
         CmbVigencia.SelectedValue = "01"
+        ' An end date still in place before today is moved to today first, so the start-date check
+        ' never pushes the start back to an old end date.
+        If DtpFechaFin.Value < Now.Date Then
+            DtpFechaFin.Value = Now.Date
+        End If
         DtpFechaIni.Value = Now.Date
         DtpFechaFin.Value = Now.Date
         TxtObjeto.Text = ""

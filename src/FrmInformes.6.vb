@@ -352,6 +352,7 @@ Partial Public Class FrmInformes
         ' Checks the data returned by GetData, GetCargos and GetCargosE rather than reading the
         ' controls directly.
         Data = GetData()
+        If Data Is Nothing Then Return False
         Cargos = GetCargos()
         CargosE = GetCargosE()
 

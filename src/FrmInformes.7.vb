@@ -28,6 +28,7 @@ Partial Public Class FrmInformes
         ArchivoConv = NombreArchivo
         ' The writer creates the file at NombreArchivo, or overwrites it if it exists.
         Dim writer As New XmlTextWriter(ArchivoConv, System.Text.Encoding.UTF8)
+        Try
         writer.Formatting = Formatting.Indented
         writer.WriteStartDocument()
         objDataSet = GetData()
@@ -144,6 +145,11 @@ Partial Public Class FrmInformes
         ' Close releases the file. Until then, the file may be incomplete.
         writer.Flush()
         writer.Close()
+        Catch
+            writer.Close()
+            System.IO.File.Delete(ArchivoConv)
+            Throw
+        End Try
 
 
     End Sub
@@ -320,9 +326,11 @@ Partial Public Class FrmInformes
         Me.CmbInst.SelectedIndex = 0
         Me.DtpFechaConvenio.Value = Now.Date
         Me.CmbVigencia.SelectedValue = "01"
-        ' The start date is set before the end date, so the start-date check compares against the
-        ' end date still in place. If that end date is before today, the start is moved back to
-        ' it.
+        ' If the end date still in place is before today, it is moved to today first, so the
+        ' start-date check never pushes the start back to an old end date.
+        If Me.DtpFechaFin.Value < Now.Date Then
+            Me.DtpFechaFin.Value = Now.Date
+        End If
         Me.DtpFechaIni.Value = Now.Date
         Me.DtpFechaFin.Value = Now.Date
         Me.TxtObjeto.Text = ""
