@@ -270,8 +270,9 @@ Partial Public Class FrmInformes
             End If
 
             ds = oComplejos.fdtDataSet(sql)
-            ' The row selection is attempted only when the query returned at least one row.
-            If ds.Tables(0).Rows.Count > 0 Then
+            ' The row selection is attempted only when the query returned at least one row and the
+            ' grid has a current row.
+            If ds.Tables(0).Rows.Count > 0 AndAlso DgvInformes.CurrentRow IsNot Nothing Then
                 DgvInformes.CurrentRow.Selected = True
             End If
 
