@@ -319,6 +319,11 @@ Public Class FrmMasterCatalogo
             Case "AGREGAR"
                 txtClave.Enabled = True
                 
+                If txtNombre.Text = "" Then
+                    MessageBox.Show("Es Necesario Introducir el Nombre del Pais ", "ZENLERIO", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Exit Sub
+                End If
+
                 ' Duplicates are detected by name, because no key exists yet when adding.
                 strSql = "SELECT IDPAIS FROM cat_PAIS WHERE PAIS = '" & Replace(txtNombre.Text, "'", "''") & "'"
                 If clsFun.BuscaDatos(strSql) = True Then
