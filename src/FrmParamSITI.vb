@@ -37,21 +37,24 @@ Public Class FrmParamSITI
         Try
             ' The three buttons share one dialog, so it opens at the folder last picked for any
             ' report.
-            FolderBrowser.ShowDialog()
-            TXTRutaRelevantes.Text = FolderBrowser.SelectedPath.ToString
+            If FolderBrowser.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+                TXTRutaRelevantes.Text = FolderBrowser.SelectedPath.ToString
+            End If
         Catch ex As Exception
 
         End Try
     End Sub
 
     Private Sub BTRutaInu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTRutaInu.Click
-        FolderBrowser.ShowDialog()
-        TXTRutaInu.Text = FolderBrowser.SelectedPath.ToString
+        If FolderBrowser.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+            TXTRutaInu.Text = FolderBrowser.SelectedPath.ToString
+        End If
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTPre.Click
-        FolderBrowser.ShowDialog()
-        TXTRutaPre.Text = FolderBrowser.SelectedPath.ToString
+        If FolderBrowser.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+            TXTRutaPre.Text = FolderBrowser.SelectedPath.ToString
+        End If
     End Sub
 
     Private Sub BTSalir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTSalir.Click
