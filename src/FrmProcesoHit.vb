@@ -27,7 +27,7 @@ Public Class FrmProcesoHit
             ' after the new data is bound.
             SaveColumnFilterText()
             c = New clsComplejo
-            qry = "spS_procesoHIT '" & dtpFecha.Value.Date & "'"
+            qry = "spS_procesoHIT '" & dtpFecha.Value.Date.ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture) & "'"
             ds = c.fdtDataSetTablaESP(qry)
 
             ' The old source and fields are cleared so the columns come from the new "Tabla"
@@ -113,6 +113,8 @@ Public Class FrmProcesoHit
         Catch ex As Exception
             Util.LogProcesoHit("abrirDetalle", "Error: " & ex.Message)
             MessageBox.Show(ex.Message)
+        Finally
+            frm.Dispose()
         End Try
 
     End Function
@@ -139,8 +141,9 @@ Public Class FrmProcesoHit
 
     Private Sub cmdConfig_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdConfig.Click
         Try
-            Dim f As New frmConfigHit
-            f.ShowDialog(Me)
+            Using f As New frmConfigHit
+                f.ShowDialog(Me)
+            End Using
         Catch ex1 As Exception
             MessageBox.Show(ex1.Message)
         End Try
