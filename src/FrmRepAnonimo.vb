@@ -31,8 +31,8 @@ Public Class FrmRepAnonimo
 
         Try
             sSQL = "SELECT IdReporte Id, Reporte, DatosPersona Datos, Fecha, ComentariosOC [Comentarios OC], IdEstatus Estatus, "
-            ' Column order is relied on: the double-click handler reads columns 0 to 5 by position
-            ' (Id, Reporte, Datos, Fecha, Comentarios OC, Estatus). Any IdEstatus other than 1 or
+            ' Column order is relied on: the double-click handler reads columns 0 to 5 and 7 by position
+            ' (Id, Reporte, Datos, Fecha, Comentarios OC, Estatus, Fecha Ultima Modif.). Any IdEstatus other than 1 or
             ' 2 shows NULL here.
             sSQL = sSQL + " (CASE WHEN IdEstatus = 1 THEN 'NO REVISADO' " & _
                 "       WHEN IdEstatus = 2 THEN 'REVISADO' " & _
@@ -59,7 +59,7 @@ Public Class FrmRepAnonimo
                 txtDatosPersona.Text = GRDMasterRep.DataSource.tables(0).Rows(FilaActual)(2) & ""
                 txtComentarios.Text = GRDMasterRep.DataSource.tables(0).Rows(FilaActual)(4) & ""
                 cmbEstatus.SelectedValue = GRDMasterRep.DataSource.tables(0).Rows(FilaActual)(5)
-                txtFechaUltMod.Text = GRDMasterRep.DataSource.tables(0).Rows(FilaActual)(3) & ""
+                txtFechaUltMod.Text = GRDMasterRep.DataSource.tables(0).Rows(FilaActual)(7) & ""
 
                 ' Snapshot of the loaded values, taken after the fields are filled. The no-change
                 ' check and the audit message compare against it.
