@@ -24,7 +24,7 @@ Partial Public Class FrmRepInterExt
         Try
             If Not VALIDACIONES() Then Exit Sub
             If TxtAccion.Text = "ALTA" Then
-                IdCte = IIf(TxtIdCliente.Text.Trim = "", 0, CInt(TxtIdCliente.Text))
+                IdCte = If(TxtIdCliente.Text.Trim = "", 0, CInt(TxtIdCliente.Text))
                 AnioFolio = CStr(dtpFechaRecepcion.Value.Year)
                 ' The consecutive is requested for the year of the reception date, not the current
                 ' year. The pair (AnioFolio, IdConsec) is the key repeated in every insert below.
@@ -67,11 +67,12 @@ Partial Public Class FrmRepInterExt
                                                     Status & "'," & _
                                                     IdTipoPersona & "," & _
                                                     IdCte & ")"
-                ' If the header insert fails, the save ends here with no message, and no client or
-                ' operation rows are written.
+                ' If the header insert fails, the save ends here after showing the error, and no
+                ' client or operation rows are written.
                 Try
                     cls.sbModifica2(Sql)
                 Catch ex As Exception
+                    MsgBox(ex.Message)
                     Exit Sub
                 End Try
                 ' At most one IEF_DATOS_PERSONA row is written, chosen by the same person-type
