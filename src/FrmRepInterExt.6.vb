@@ -55,8 +55,8 @@ Partial Public Class FrmRepInterExt
 
             End If
 
-            ' This branch filters on idTipoPersona = 7 rather than on IdCliente, so every trust
-            ' customer's operations are listed whichever customer was double-clicked.
+            ' This branch filters on idTipoPersona = 7 and on IdCliente, so only the trust
+            ' customer that was double-clicked has its operations listed.
             If CboTipoPersona.Text = "FIDEICOMISO" Then
                 strSQL = "SELECT CL.IDCLIENTE,CL.NOMBREORAZONS,CL.APATERNO,CL.AMATERNO,CL.CURP,CL.RFC,CL.NOMBREORAZONS,CL.NIC,'' FECHAACTA, IDCUENTA,CUENTA,IDINSTRUMENTOMONETARIO, IDTIPOOPERACION, MONTO,IDMONEDA,FECHA,NUMEROREFERENCIA FROM (SELECT IDCLIENTE,CUENTA.IDCUENTA,CUENTA.NOCUENTA CUENTA,IDINSTRUMENTOMONETARIO, IDTIPOOPERACION, MERCADODECAPITALES.MONTO, " & _
                          " MERCADODECAPITALES.IDMONEDA,NUMEROREFERENCIA ,FECHA FROM MERCADODECAPITALES" & _
@@ -69,7 +69,7 @@ Partial Public Class FrmRepInterExt
                          " BANCATRADICIONAL.MONTO, BANCATRADICIONAL.IDMONEDA, NUMEROREFERENCIA ,FECHA FROM BANCATRADICIONAL " & _
                          " INNER JOIN CUENTA ON BANCATRADICIONAL.IDCUENTA = CUENTA.IDCUENTA) TR" & _
                          " INNER JOIN CLIENTE CL ON CL.IDCLIENTE = TR.IDCLIENTE" & _
-                         " WHERE CL.idTipoPersona = 7 "
+                         " WHERE CL.idTipoPersona = 7 AND CL.IDCLIENTE = " & IdCliente & " "
 
                 ' Same day-first literal and style 103 as the branch above; the two must stay in
                 ' step.
