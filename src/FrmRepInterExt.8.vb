@@ -6,14 +6,16 @@ Partial Public Class FrmRepInterExt
     Private Sub DGVDatosReporte_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGVDatosReporte.CellDoubleClick
         Dim opcion As String
         Dim fila As Integer
+        If e.RowIndex < 0 Then
+            Exit Sub
+        End If
         ' Nothing is removed unless the user confirms.
         opcion = MsgBox("¿ Desea eliminar el registro seleccionado ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo)
         If opcion = vbNo Then
             Exit Sub
         End If
-        ' Removes the current row rather than e.RowIndex. The two are normally the same after a
-        ' double click.
-        fila = DGVDatosReporte.CurrentRow.Index
+        ' Removes the row that was double-clicked, given by e.RowIndex.
+        fila = e.RowIndex
         DGVDatosReporte.Rows.RemoveAt(fila)
         DGVDatosReporte.Refresh()
     End Sub
@@ -90,11 +92,11 @@ Partial Public Class FrmRepInterExt
                 caracteres = "ABCDEFGHIJKLMNÑOPQRSTUVWXYZ '." & Convert.ToChar(8)
         End Select
 
-        ' The comparison is case-sensitive, so a lowercase letter makes the result True. An empty
+        ' Each character is uppercased before the lookup, so lowercase letters pass. An empty
         ' string returns False. Only 1, 2 or 3 may be passed; any other value leaves caracteres as
         ' Nothing, and non-empty input then throws.
         For i = 1 To Cadena.Length
-            CarctNoValido = Mid(Cadena, i, 1)
+            CarctNoValido = UCase(Mid(Cadena, i, 1))
             If Not caracteres.Contains(CarctNoValido) Then
                 Invalido = True
                 Exit For
