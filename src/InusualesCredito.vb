@@ -58,6 +58,7 @@ Public Class InusualesCredito
             strSoloQuery = ""
 
             strSoloQuery = fsDefineSQL("ReporteInusualCredito ")
+            If strSoloQuery = "" Then Exit Sub
             clCmp.fdtDataSetTabla(strSoloQuery)
             OcultaColums()
 
@@ -84,7 +85,7 @@ Public Class InusualesCredito
             LblNumReg.Text = "Elementos: " & (sNumReg)
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "ZENLERIO", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -184,6 +185,7 @@ Public Class InusualesCredito
 
             If Not (cmbCliente.Text = "") And cmbCuenta.Text = "" Then
                 MessageBox.Show("Selecciona una cuenta", "ZENLERIO", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Return ""
             ElseIf cmbCliente.Text = "" And cmbPatron.Text = "" And cmbStatus.Text = "" Then
                 NumExecute = 1
             ElseIf cmbCliente.Text = "" And cmbPatron.Text = "" And Not (cmbStatus.Text = "") Then
@@ -240,7 +242,6 @@ Public Class InusualesCredito
         Try
             Dim i As Integer
             i = C1TrueDBGrid1.Row
-            Dim dRow As DataRow = Me.clCmp.ds.Tables(0).Rows(i)
             clsVaribles.ReportadoPor = C1TrueDBGrid1.Columns("ReportadoPor").Text
             clsVaribles.Nombre = C1TrueDBGrid1.Columns("NOMBRE DEL CLIENTE").Text
             clsVaribles.No_Referencia = C1TrueDBGrid1.Columns("NumeroReferencia").Text
@@ -253,6 +254,7 @@ Public Class InusualesCredito
             Dim frmDetalles As New Detalles
             frmDetalles.Text = "Detalle Crédito"
             frmDetalles.ShowDialog()
+            frmDetalles.Dispose()
             sbBuscar()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "ZENLERIO", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -278,7 +280,6 @@ Public Class InusualesCredito
             clsComplejo._NoCuenta = ""
 
             i = C1TrueDBGrid1.Row
-            Dim dRow As DataRow = Me.clCmp.ds.Tables(0).Rows(i)
 
             clsComplejo._NoCuenta = C1TrueDBGrid1.Columns("no_cuenta").Text
             clsComplejo._FechaIni = dtpFechaInicio.Value.ToShortDateString
@@ -286,6 +287,7 @@ Public Class InusualesCredito
 
             Dim montoGra As New MontoGrafica
             montoGra.ShowDialog()
+            montoGra.Dispose()
 
 
         Catch ex As Exception
@@ -313,7 +315,6 @@ Public Class InusualesCredito
             clsComplejo._NoCuenta = ""
 
             i = C1TrueDBGrid1.Row
-            Dim dRow As DataRow = Me.clCmp.ds.Tables(0).Rows(i)
 
             clsComplejo._NoCuenta = C1TrueDBGrid1.Columns("no_cuenta").Text
             clsComplejo._FechaIni = dtpFechaInicio.Value.ToShortDateString
@@ -321,6 +322,7 @@ Public Class InusualesCredito
 
             Dim fechaGra As New FechaGrafica
             fechaGra.ShowDialog()
+            fechaGra.Dispose()
 
 
         Catch ex As Exception
@@ -333,7 +335,7 @@ Public Class InusualesCredito
             Dim mLbl As Label
             mLbl = CType(sender, Label)
             mLbl.Size = New Size(92, 20)
-            mLbl.Font = New Font("Microsoft Sans Serif", 10.5!, FontStyle.Bold, GraphicsUnit.Point, CType(0, Byte))
+            If Not mLbl.Font.Bold Then mLbl.Font = New Font("Microsoft Sans Serif", 10.5!, FontStyle.Bold, GraphicsUnit.Point, CType(0, Byte))
         Catch ex As Exception
             MessageBox.Show(ex.Message, "ZENLERIO", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -369,6 +371,14 @@ Public Class InusualesCredito
 
     End Sub
     Private Sub cmbCuenta_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbCuenta.DropDown
+        Try
+            If cmbCliente.Text <> "" And BanCuenta = False Then
+                Cuenta.sbLlenaCombo1("spLlenaComboCuenta " & CInt(cmbCliente.SelectedValue) & ",1", cmbCuenta)
+                BanCuenta = True
+            End If
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "ZENLERIO", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
     End Sub
 
     Private Sub cmbCliente_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbCliente.SelectedIndexChanged
