@@ -31,6 +31,7 @@ Public Class InusualesDerivados
         Try
             Dim sSql As String = ""
             sSql = fsDefineSQL("ReporteInusualProductos ")
+            If sSql = "" Then Exit Sub
             clCmp.fdtDataSetTabla(sSql)
 
             OcultaColums()
@@ -59,6 +60,7 @@ Public Class InusualesDerivados
             LblNumReg.Text = "Elementos: " & LintNumReg
             clCmp.ColsGridAutosize(Me.C1TrueDBGrid1)
         Catch ex As Exception
+            MessageBox.Show("Error en Reporte Inusuales Derivados " & vbCrLf & Err.Number & " " & Err.Description, "ZENLERIO", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -189,10 +191,11 @@ Public Class InusualesDerivados
 
             ' An account is needed whenever a client is chosen. The account filter is only sent
             ' together with a client, so every branch below that uses a client also checks the
-            ' account. When this message is shown, InPerfil stays 0 and the call text is still
-            ' built.
+            ' account. When this message is shown, no call text is built and the query does not
+            ' run.
             If (cmbCliente.Text <> "" And cmbCuenta.Text = "") Then
                 MessageBox.Show("Selecciona una cuenta", "ZENLERIO", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Return ""
             Else
                 If (cmbCliente.Text = "" And cmbPatron.Text = "" And cmbStatus.Text = "") Then
                     ' The profile code depends on liPerfilB. A value of 1 gives codes 1 to 8 and 2
@@ -223,14 +226,12 @@ Public Class InusualesDerivados
                     Cuenta = "'" & Replace(CStr(cmbCuenta.SelectedValue), "'", "''") & "', "
                     Status = CInt(cmbStatus.SelectedValue)
                 ElseIf (cmbCliente.Text <> "" And cmbCuenta.Text <> "" And cmbPatron.Text <> "" And cmbStatus.Text = "") Then
-                    InPerfil = IIf(clsVaribles.liPerfilB = 1, 7, IIf(clsVaribles.liPerfilB = 2, 17, 7))
-                    InPerfil = IIf(Me.lblAreaUsuario.Text = "True", 7, 17) 'Se selecciono algun patron                
+                    InPerfil = IIf(clsVaribles.liPerfilB = 1, 7, IIf(clsVaribles.liPerfilB = 2, 17, 7)) 'Se selecciono algun patron
                     Cliente = CInt(cmbCliente.SelectedValue) & ", "
                     Cuenta = "'" & Replace(CStr(cmbCuenta.SelectedValue), "'", "''") & "', "
                     Patron = CInt(cmbPatron.SelectedValue) & ", "
                 ElseIf (cmbCliente.Text <> "" And cmbCuenta.Text <> "" And cmbPatron.Text <> "" And cmbStatus.Text <> "") Then
                     InPerfil = IIf(clsVaribles.liPerfilB = 1, 8, IIf(clsVaribles.liPerfilB = 2, 18, 8)) 'Se selecciono algun patron               
-                    InPerfil = IIf(Me.lblAreaUsuario.Text = "True", 8, 18)
                     Cliente = CInt(cmbCliente.SelectedValue) & ", "
                     Cuenta = "'" & Replace(CStr(cmbCuenta.SelectedValue), "'", "''") & "', "
                     Patron = CInt(cmbPatron.SelectedValue) & ", "
@@ -288,6 +289,7 @@ Public Class InusualesDerivados
             Dim det As New Detalles
             det.Text = "Detalle Crédito"
             det.ShowDialog()
+            det.Dispose()
 
             ' Runs the query again with the current filters after the dialog closes, so changes
             ' made there show up in the grid.
@@ -325,6 +327,7 @@ Public Class InusualesDerivados
                     clsComplejo._FechaFin = dtpFechaFin.Value.ToShortDateString
                     Dim Det As New MontoGrafica
                     Det.ShowDialog()
+                    Det.Dispose()
 
                 End If
             End If
@@ -352,11 +355,12 @@ Public Class InusualesDerivados
                     Dim fila As Integer
                     fila = Me.C1TrueDBGrid1.Row
                     Dim dr As DataRow = Me.clCmp.ds.Tables(0).Rows(fila)
-                    clsComplejo._NoCuenta = dr("NUMERO DE CUENTA")
+                    clsComplejo._NoCuenta = Me.C1TrueDBGrid1.Columns("NUMERO DE CUENTA").Text
                     clsComplejo._FechaIni = dtpFechaInicio.Value.ToShortDateString
                     clsComplejo._FechaFin = dtpFechaFin.Value.ToShortDateString
                     Dim Det As New FechaGrafica
                     Det.ShowDialog()
+                    Det.Dispose()
 
                 End If
             End If
