@@ -29,14 +29,14 @@ Public Class InusualesDivisas
     End Sub
 
     ''' <summary>
-    ''' Runs the report, binds it to the grid and shows the row count. Any exception is swallowed
-    ''' with no message, leaving the grid as it was before.
+    ''' Runs the report, binds it to the grid and shows the row count. Any exception is shown in
+    ''' a message, leaving the grid as it was before.
     ''' </summary>
     Public Sub sbBuscar()
         Try
             Dim sSql As String = ""
             sSql = fsDefineSQL("ReporteInusualProductos ")
-
+            If sSql = "" Then Exit Sub
             clCmp.fdtDataSetTabla(sSql)
             OcultaColums()
             C1TrueDBGrid1.SetDataBinding(clCmp.ds, "Tabla")
@@ -60,7 +60,7 @@ Public Class InusualesDivisas
             ' Autosizing runs after the grid is visible and bound.
             clCmp.ColsGridAutosize(Me.C1TrueDBGrid1)
         Catch ex As Exception
-
+            MessageBox.Show("Error en Reporte Inusuales Divisas " & vbCrLf & CStr(Err.Number) & " " & Err.Description, "ZENLERIO", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -113,7 +113,7 @@ Public Class InusualesDivisas
                     clsVaribles.Finicio = dtpFechaInicio.Value
                     clsVaribles.Ffin = dtpFechaFin.Value
                     Dim formato As New aExcel
-                    formato.ExcelExport(clCmp.ds, "Reporte Operaciones Inusuales")
+                    formato.ExcelExport(dsExport, "Reporte Operaciones Inusuales")
                     Me.Cursor = Cursors.Default
                 End If
             End If
@@ -173,10 +173,11 @@ Public Class InusualesDivisas
             clsVaribles.Finicio = CDate(dtpFechaInicio.Value.ToShortDateString)
             clsVaribles.Ffin = CDate(dtpFechaFin.Value.ToShortDateString)
 
-            ' When a client is chosen without an account, only this message is shown. OpLocal
-            ' keeps its default 0, the rest stay NULL, and the command is still returned and run.
+            ' When a client is chosen without an account, only this message is shown and an
+            ' empty command is returned, so nothing runs.
             If Me.cmbCliente.Text <> "" And Me.cmbCuenta.Text = "" Then
                 MessageBox.Show("Selecciona una cuenta", "ZENLERIO", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Return ""
 
             ElseIf Me.cmbCliente.Text = "" And Me.cmbPatron.Text = "" And Me.cmbStatus.Text = "" Then
                 ' Profile 1 selects options 1 to 8 and profile 2 selects 11 to 18. For any other
@@ -209,15 +210,11 @@ Public Class InusualesDivisas
                 lest = CStr(CInt(Me.cmbStatus.SelectedValue))
             ElseIf Me.cmbCliente.Text <> "" And Me.cmbCuenta.Text <> "" And Me.cmbPatron.Text <> "" And Me.cmbStatus.Text = "" Then
                 OpLocal = IIf(clsVaribles.liPerfilB = 1, 7, IIf(clsVaribles.liPerfilB = 2, 17, 7))
-                ' In this case and the next, the option depends only on lblAreaUsuario's text: 7
-                ' or 8 when it reads "True", 17 or 18 otherwise.
-                OpLocal = IIf(lblAreaUsuario.Text = "True", 7, 17)
                 lprod = CInt(Me.cmbCliente.SelectedValue) & ", "
                 lsubprod = "'" & Replace(CStr(Me.cmbCuenta.SelectedValue), "'", "''") & "', "
                 lpat = CInt(Me.cmbPatron.SelectedValue) & ", "
             ElseIf Me.cmbCliente.Text <> "" And Me.cmbCuenta.Text <> "" And Me.cmbPatron.Text <> "" And Me.cmbStatus.Text <> "" Then
                 OpLocal = IIf(clsVaribles.liPerfilB = 1, 8, IIf(clsVaribles.liPerfilB = 2, 18, 8))
-                OpLocal = IIf(lblAreaUsuario.Text = "True", 8, 18)
 
                 lprod = CInt(Me.cmbCliente.SelectedValue) & ", "
                 lsubprod = "'" & Replace(CStr(Me.cmbCuenta.SelectedValue), "'", "''") & "', "
@@ -277,6 +274,7 @@ Public Class InusualesDivisas
             Dim frmOpe As New Detalles
             frmOpe.Text = "Detalle Divisas"
             frmOpe.ShowDialog()
+            frmOpe.Dispose()
 
 
         Catch ex As Exception
@@ -312,6 +310,7 @@ Public Class InusualesDivisas
 
             Dim frmOpe As New MontoGrafica
             frmOpe.ShowDialog()
+            frmOpe.Dispose()
 
 
         Catch ex As Exception
@@ -342,6 +341,7 @@ Public Class InusualesDivisas
 
             Dim frmOpe As New FechaGrafica
             frmOpe.ShowDialog()
+            frmOpe.Dispose()
 
 
         Catch ex As Exception
