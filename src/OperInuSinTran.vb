@@ -260,7 +260,7 @@ Public Class OperInuSinTran
         Dim dRow As DataRow
         Try
 
-            dRow = DataGrid1.DataSource.Tables(0).Rows(DataGrid1.CurrentRowIndex)
+            dRow = CType(Me.BindingContext(DataGrid1.DataSource, DataGrid1.DataMember).Current, DataRowView).Row
 
             lblIdPreocupSinTran.Text = dRow("ID")
             txtNombre.Text = dRow("Nombre")
