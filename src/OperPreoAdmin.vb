@@ -72,6 +72,10 @@ Public Class OperPreoAdmin
 
                     DataGrid1.SetDataBinding(oClase.ds, "tabla")
 
+                Else
+
+                    DataGrid1.SetDataBinding(oClase.ds, "tabla")
+
                 End If
 
                 For Each columna As C1.Win.C1TrueDBGrid.C1DisplayColumn In DataGrid1.Splits(0).DisplayColumns
@@ -177,7 +181,7 @@ Public Class OperPreoAdmin
                 strSQl = strSQl & " CONVERT(DATETIME,'" & oClase.ObtenFecha(Now, "yyyymmdd") & "',112))"
                 oClase.sbInserta(strSQl)
 
-                lsP.RT_Auditoria(varUsuario, 114, 1, "Actualización: Transaccion = " & Label24.Text & " Producto = " & nombreTabla & " Estatus = " & ComboBox1.Text & " razon = " & txtDescripcion.Text.Trim & "  Nota = " & txtRazon.Text)
+                lsP.RT_Auditoria(varUsuario, 114, 1, "Actualización: Transaccion = " & Label24.Text & " Producto = " & nombreTabla & " Estatus = " & ComboBox1.Text & " razon = " & txtRazon.Text.Trim & "  Nota = " & txtDescripcion.Text)
 
             End If
 
@@ -274,6 +278,11 @@ Public Class OperPreoAdmin
         If txtRazon.Text = "" Then
             MsgBox("Ingrese una Razon.")
             txtRazon.Focus()
+            Return False
+        End If
+
+        If Label24.Text = "" Then
+            MsgBox("Primero debes seleccionar una transacción")
             Return False
         End If
 
