@@ -164,9 +164,9 @@ Public Class OperPreoAdminDetalle
             Exit Sub
         End If
 
-        ' Nothing compares equal to an empty string here, so an activity that was never selected
-        ' is refused as well.
-        If cmbActEconom.SelectedValue = "" Then
+        ' An activity that was never selected leaves SelectedValue as Nothing, and it is refused
+        ' as well.
+        If cmbActEconom.SelectedValue Is Nothing OrElse cmbActEconom.SelectedValue.ToString = "" Then
             MessageBox.Show("Definir la actividad económica.", "Zenlerio", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
         End If
