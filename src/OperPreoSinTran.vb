@@ -278,7 +278,7 @@ Public Class OperPreoSinTran
             Dim dr As DataRow
             ' Column names read here must match the aliases produced by the query in
             ' ActualizaGrid.
-            dr = DataGrid1.DataSource.Tables(0).Rows(DataGrid1.CurrentRowIndex)
+            dr = CType(Me.BindingContext(DataGrid1.DataSource, DataGrid1.DataMember).Current, DataRowView).Row
 
             lblIdPreocupSinTran.Text = dr("ID")
             txtNombre.Text = dr("Nombre")
@@ -397,6 +397,10 @@ Public Class OperPreoSinTran
     Private Sub BtnImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnImprimir.Click
 
         Dim clsc As New clsComplejo
+        If DataGrid1.DataSource Is Nothing Then
+            MessageBox.Show("No hay datos para exportar ", "ZENLERIO", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Exit Sub
+        End If
         ' The export works on a copy, so the rows bound to the grid are not touched.
         Dim ds As DataSet = DataGrid1.DataSource.Copy
         Try
