@@ -90,6 +90,9 @@ Public Class OperatividadBaja
         cmbProducto.Items.Clear()
         dtgOperatividadBaja.DataSource = Nothing
         dtgOperatividadBaja.DataBindings.Clear()
+        If Not clCmp.ds Is Nothing Then
+            clCmp.ds.Clear()
+        End If
         Bandera = False
     End Sub
     Public Shared No_Cuenta As String
@@ -98,17 +101,18 @@ Public Class OperatividadBaja
     Public Shared _Fecha As String
     Private Sub NoCuenta()
         Dim miFila As Integer = dtgOperatividadBaja.CurrentRowIndex
-        ' CurrentRowIndex is used directly as an index into Tables(0).Rows. The result must have
-        ' "No_cuenta" and "Fecha" columns; a DBNull in either makes CStr throw, which Grafica
-        ' reports.
-        Dim fila As DataRow = clCmp.ds.Tables(0).Rows(miFila)
+        ' CurrentRowIndex is resolved through the grid's bound view, so sorting is respected. The
+        ' result must have "No_cuenta" and "Fecha" columns; a DBNull in either makes CStr throw,
+        ' which Grafica reports.
+        Dim cm As CurrencyManager = CType(Me.BindingContext(dtgOperatividadBaja.DataSource, dtgOperatividadBaja.DataMember), CurrencyManager)
+        Dim fila As DataRow = CType(cm.List(miFila), DataRowView).Row
         No_Cuenta = CStr(fila("No_cuenta"))
         _Fecha = CStr(fila("Fecha"))
 
     End Sub
     Public Sub sbBuscar()
         Try
-            If cmbProducto.Text = "" Then
+            If cmbProducto.Text = "" OrElse cmbProducto.SelectedIndex = -1 Then
                 MessageBox.Show("Es necesario seleccionar un producto", "ZENLERIO", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit Sub
             End If
