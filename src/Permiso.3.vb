@@ -172,9 +172,10 @@ Partial Public Class Permiso
     Private Sub btnPasaTodos_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPasaTodos.Click
         Dim c As Integer
         For c = 0 To lstDisponibles.Items.Count - 1
-            ' Unlike the single move, there is no Contains check. An item already in
-            ' lstAutorizados is added a second time.
-            lstAutorizados.Items.Add(lstDisponibles.Items.Item(c))
+            ' As in the single move, an item already in lstAutorizados is not added again.
+            If Not lstAutorizados.Items.Contains(lstDisponibles.Items.Item(c)) Then
+                lstAutorizados.Items.Add(lstDisponibles.Items.Item(c))
+            End If
         Next
         lstDisponibles.Items.Clear()
     End Sub
@@ -195,8 +196,10 @@ Partial Public Class Permiso
     Private Sub btnBorraTodos_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBorraTodos.Click
         Dim c As Integer
         For c = 0 To lstAutorizados.Items.Count - 1
-            ' There is no Contains check, so items already in lstDisponibles are duplicated.
-            lstDisponibles.Items.Add(lstAutorizados.Items.Item(c))
+            ' As in the single move, an item already in lstDisponibles is not added again.
+            If Not lstDisponibles.Items.Contains(lstAutorizados.Items.Item(c)) Then
+                lstDisponibles.Items.Add(lstAutorizados.Items.Item(c))
+            End If
         Next
         lstAutorizados.Items.Clear()
     End Sub
@@ -396,8 +399,7 @@ Partial Public Class Permiso
         Exportar()
     End Sub
     ''' <summary>
-    ''' Exports all permissions of profile liperfil. Any failure is swallowed and no message is
-    ''' shown.
+    ''' Exports all permissions of profile liperfil. Any failure is shown in a message.
     ''' </summary>
     Private Sub Exportar()
         Try
@@ -413,7 +415,7 @@ Partial Public Class Permiso
 
             exc.ExportDataset(ds)
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Exportar", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
