@@ -24,6 +24,10 @@ Public Class PersonasBol
         cmbOrganismo.Items.Clear()
         DataGrid1.DataSource = Nothing
         DataGrid1.DataBindings.Clear()
+        If clGrid.ds IsNot Nothing Then
+            clGrid.ds.Tables.Clear()
+        End If
+        lblResultados.Text = ""
         txtPersona.Text = ""
         ' Clearing the flags makes the next drop-down reload its list.
         BanPais = False
@@ -72,11 +76,13 @@ Public Class PersonasBol
         Dim strSQL As String
         Dim intNumParametros As Integer
         Dim strOrg, strPais, strPer As String
+        sbSeleccionaTecleado(cmbOrganismo)
+        sbSeleccionaTecleado(cmbPais)
         Dim strValOrg As String = fsLiteral(cmbOrganismo.SelectedValue)
         Dim strValPais As String = fsLiteral(cmbPais.SelectedValue)
         Dim strValPer As String = fsLiteral(txtPersona.Text)
-        ' Whether a filter counts depends on the shown Text, but its value comes from
-        ' SelectedValue, so typed text that matches no list item is sent as an empty string.
+        ' Whether a filter counts depends on the shown Text; its value comes from SelectedValue,
+        ' so typed text first selects the list item that has it.
         If cmbOrganismo.Text = "" And cmbPais.Text = "" And txtPersona.Text = "" Then
             intNumParametros = 0 'Sin parametro
             strOrg = ", NULL, "
@@ -136,6 +142,14 @@ Public Class PersonasBol
     Private Function fsLiteral(ByVal valor As Object) As String
         Return Convert.ToString(valor).Replace("'", "''")
     End Function
+
+    ''' <summary>
+    ''' Selects the list item whose text was typed into the combo instead of picked from its list.
+    ''' </summary>
+    Private Sub sbSeleccionaTecleado(ByVal combo As ComboBox)
+        Dim i As Integer = combo.FindStringExact(combo.Text)
+        If i >= 0 And i <> combo.SelectedIndex Then combo.SelectedIndex = i
+    End Sub
 
     Private Sub Exportar()
         Try
