@@ -11,6 +11,7 @@ Public Class PersonasRelacionadas
                 Nueva.IdProducto = clsVaribles.Id_Producto
                 Nueva.IdTipoAlarma = IdTipoalarma
                 Nueva.ShowDialog()
+                Nueva.Dispose()
                 CargaGrid()
             Case "Salir"
                 Me.Close()
@@ -64,6 +65,7 @@ Public Class PersonasRelacionadas
             Nueva.ShowDialog()
             CargaGrid()
         End If
+        Nueva.Dispose()
 
     End Sub
 End Class
