@@ -51,8 +51,8 @@ Public Class PopUp
             If fServicios_Bus.ds.Tables(0).Rows.Count <> 0 Then lTotDoctos = lTotDoctos + fServicios_Bus.ds.Tables(0).Rows.Count
 
             ' Checklist documents already expired or expiring within a month. The join with CUENTA
-            ' yields one row per account, so a client with two accounts counts each document
-            ' twice.
+            ' yields one row per account, as the list that Documentos opens (frmConsultaAlarmas)
+            ' does, so a client with two accounts counts each document twice.
             sqlst = "SELECT "
             sqlst += " CT.nic as 'NUMERO DE CLIENTE',A.CLIENTENOM AS 'NOMBRE CLIENTE',D.NOMBRE AS DOCUMENTO,C.RIESGO AS RIESGO "
             sqlst += " FROM CLIENTE A,KYC_CHECKLIST B,KYC_MODELORIESGO C,DOCTOSCHECKLIST D,CUENTA CT"
@@ -128,6 +128,7 @@ Public Class PopUp
                 Me.Close()
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
@@ -138,10 +139,12 @@ Public Class PopUp
     Private Sub BTDocum_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTDocum.Click
         Dim fConsultaAlarmas = New CLIENTE.frmConsultaAlarmas()
         fConsultaAlarmas.ShowDialog()
+        fConsultaAlarmas.Dispose()
     End Sub
 
     Private Sub BTExp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTExp.Click
         Dim fAlarmasExpVencer = New CLIENTE.FrmAlarmasExp()
         fAlarmasExpVencer.ShowDialog()
+        fAlarmasExpVencer.Dispose()
     End Sub
 End Class
