@@ -170,6 +170,7 @@ Public Class RazonAct
 
         Try
             _Accion = "E"
+            mensaje = txtNombre.Text
 
             ' liClave is 0 until a double-click loads a record, and Limpiar, save and delete all
             ' set it back to 0.
