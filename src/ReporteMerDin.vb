@@ -38,6 +38,7 @@ Public Class ReporteMerDin
             Dim Lsql$
             Lsql = ""
             Lsql = fsDefineSQL("ReporteInusualProductos ")
+            If Lsql = "" Then Exit Sub
             clCmp.fdtDataSetTabla(Lsql)
             ' Column hiding runs before binding, using the dataset just filled.
             OcultaColums()
@@ -62,7 +63,8 @@ Public Class ReporteMerDin
             LblNumReg.Text = "Elementos: " & NumReg
             clCmp.ColsGridAutosize(C1TrueDBGrid1)
         Catch ex As Exception
-
+            MessageBox.Show("Error en Reporte Inusuales Mercado Dinero " & vbNewLine & Err.Number & " " & Err.Description, _
+                 "ZENLERIO", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
     Private Sub refrescar()
@@ -177,6 +179,7 @@ Public Class ReporteMerDin
             '======================================Cliente
             If cmbCliente.Text <> "" And cmbCuenta.Text = "" Then
                 MessageBox.Show("Selecciona una cuenta", "ZENLERIO", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Return ""
             ElseIf cmbCliente.Text = "" And cmbPatron.Text = "" And cmbStatus.Text = "" Then
                 ' With nothing picked, the mode code is 1 for profile 1 and 11 for profile 2. Any
                 ' other profile gets 0.
@@ -300,7 +303,7 @@ Public Class ReporteMerDin
                 num = C1TrueDBGrid1.Row
                 Dim drw As DataRow = clCmp.ds.Tables(0).Rows(num)
                 ' This chart takes the account from the grid column "idcuenta". The date chart
-                ' reads "NUMERO DE CUENTA" from the DataRow instead.
+                ' reads the grid column "NUMERO DE CUENTA" instead.
                 clsComplejo._NoCuenta = C1TrueDBGrid1.Columns("idcuenta").Text
                 clsComplejo._FechaIni = dtpFechaInicio.Value.ToShortDateString
                 clsComplejo._FechaFin = dtpFechaFin.Value.ToShortDateString
@@ -328,7 +331,7 @@ Public Class ReporteMerDin
                 Dim drw As DataRow = clCmp.ds.Tables(0).Rows(num)
                 ' The chart form reads the account and period from these shared clsComplejo
                 ' fields.
-                clsComplejo._NoCuenta = drw("NUMERO DE CUENTA")
+                clsComplejo._NoCuenta = C1TrueDBGrid1.Columns("NUMERO DE CUENTA").Text
                 clsComplejo._FechaIni = dtpFechaInicio.Value.ToShortDateString
                 clsComplejo._FechaFin = dtpFechaFin.Value.ToShortDateString
                 Dim frmDetalles As New FechaGrafica
@@ -378,7 +381,7 @@ Public Class ReporteMerDin
             End If
             BanCliente = True
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "ZENLERIO", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
