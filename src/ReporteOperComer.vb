@@ -27,6 +27,7 @@ Public Class ReporteOperComer
         Try
             Dim lsSql As String = ""
             lsSql = fsDefineSQL("ReporteInusualBancaTradicional")
+            If lsSql = "" Then Exit Sub
 
             clCmp.fdtDataSetTabla(lsSql)
 
@@ -57,6 +58,8 @@ Public Class ReporteOperComer
             clCmp.ColsGridAutosize(C1TrueDBGrid1)
 
         Catch ex As System.Exception
+            MessageBox.Show("Error en Reporte Inusuales Operaciones Comerciales " & vbNewLine & Err.Number & " " & Err.Description, "ZENLERIO", _
+                 MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
     ''' <summary>
@@ -182,11 +185,11 @@ Public Class ReporteOperComer
             clsVaribles.Ffin = CDate(dtpFechaFin.Value.ToShortDateString)
 
             ' This branch is tested first, so every later branch that has a client also has an
-            ' account. The message does not stop the build: the string still comes back, with
-            ' selector 0 and NULL client and account.
+            ' account. The message stops the build and an empty string comes back.
             If cmbCliente.Text <> "" And cmbCuenta.Text = "" Then
                 MessageBox.Show("Selecciona una cuenta", "ZENLERIO", _
                  MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Return ""
             ElseIf cmbCliente.Text = "" And cmbPatron.Text = "" And cmbStatus.Text = "" Then
                 ' The selector says which filters are filled. It is 1 to 8 when liPerfilB is 1,
                 ' and 11 to 18 when it is 2. For any other profile it falls back to the 1 to 8
@@ -344,7 +347,7 @@ Public Class ReporteOperComer
                     Dim fila As System.Data.DataRow
                     fila = clCmp.ds.Tables(0).Rows(MiRow)
 
-                    clsComplejo._NoCuenta = fila.Item("NUMERO DE CUENTA")
+                    clsComplejo._NoCuenta = C1TrueDBGrid1.Columns("NUMERO DE CUENTA").Text()
                     clsComplejo._FechaIni = dtpFechaInicio.Value.ToShortDateString
                     clsComplejo._FechaFin = dtpFechaFin.Value.ToShortDateString
 
@@ -392,6 +395,7 @@ Public Class ReporteOperComer
             End If
             BanCliente = True
         Catch ex As System.Exception
+            MessageBox.Show(ex.Message, "ZENLERIO", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
     Private Sub cmbPatron_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbPatron.DropDown
