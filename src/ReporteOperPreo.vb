@@ -238,7 +238,7 @@ Public Class ReporteOperPreo
             Dim OperPreo As New OperPreoAdmin()
             OperPreo.ShowDialog()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Preocupantes", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
