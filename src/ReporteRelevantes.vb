@@ -184,13 +184,14 @@ Public Class ReporteRelevantes
         End Try
     End Sub
     ''' <summary>
-    ''' clCmp is not reset here, so Exportar still finds the previous result set after clearing.
+    ''' clCmp is reset here, so Exportar finds no result set after clearing.
     ''' </summary>
     Private Sub refrescar()
         'Limpia los valores del formulario.
         If lbDemo Then Exit Sub
         C1TrueDBGrid1.DataSource = Nothing
         C1TrueDBGrid1.DataBindings.Clear()
+        clCmp = New clsComplejo
         cmbPatron.SelectedIndex = -1
         cmbCliente.SelectedIndex = -1
         txtCuenta.Text = ""
@@ -487,8 +488,8 @@ Public Class ReporteRelevantes
         If frmBusca.Text <> "0" Then
             frmBusca.ShowDialog()
             If lsClienteNombre <> "" Then
-                sbBuscar()
                 cmbCliente.Text = lsClienteNombreT
+                sbBuscar()
             End If
         Else
             MessageBox.Show("No se Encontraron Coincidencias en Cliente", "Zenlerio", MessageBoxButtons.OK, MessageBoxIcon.Information)
