@@ -67,7 +67,7 @@ Public Class ReporteSITI
         ' Keep this read after the loop. The grid shows this table filtered by the chosen dates,
         ' not what the per-product calls return.
         sQuery = "SELECT * FROM ReporteInusualesPaso "
-        sQuery = sQuery & " WHERE fecha BETWEEN convert(datetime,'" & CStr(Me.DTMFecha1.Value.Date) & "',112) AND convert(datetime,'" & CStr(Me.DTMFecha2.Value.Date) & "',112) "
+        sQuery = sQuery & " WHERE fecha BETWEEN convert(datetime,'" & Me.DTMFecha1.Value.Date.ToString("yyyyMMdd") & "',112) AND convert(datetime,'" & Me.DTMFecha2.Value.Date.ToString("yyyyMMdd") & "',112) "
 
 
         itfa.fdtDataSetTabla(sQuery)
