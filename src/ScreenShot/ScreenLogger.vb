@@ -28,6 +28,7 @@ Public Class ScreenLogger
         sSubPantalla = ""
 
         _i = 0
+        _Datos = Nothing
         For Each oControl As Control In oPantalla.Controls
             If TypeOf oControl Is GroupBox Then
                 sSubPantalla = BuscaControles(oControl)
