@@ -1,4 +1,5 @@
 Imports System.Data.SqlClient
+Imports System.Globalization
 Namespace SenteciasSQL
 Public Class ClassSQL
 
@@ -30,6 +31,7 @@ Public Class ClassSQL
             cm.ExecuteNonQuery()
 
         Catch ex As Exception
+            Conexion.Close()
             MessageBox.Show("Error en ClassSQL; IngresaArchivoAlarma: ", "ZENLERIO", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return False
 
@@ -68,6 +70,7 @@ Public Class ClassSQL
             cm.Connection = Conexion
             cm.CommandText = SQL
             ad.SelectCommand = cm
+            ds.Clear()
             ad.Fill(ds)
 
             If ds.Tables(0).Rows.Count <> 0 Then
@@ -200,7 +203,7 @@ Public Class ClassSQL
 
                                     ElseIf IsNumeric(d.text) Then
 
-                                        Valores = Valores & d.text
+                                        Valores = Valores & CDec(d.text).ToString(CultureInfo.InvariantCulture)
 
                                     ElseIf IsDate(d.Text) Then
 
@@ -224,7 +227,7 @@ Public Class ClassSQL
 
                                     ElseIf IsNumeric(d.Text) Then
 
-                                        Valores = Valores & "," & d.Text
+                                        Valores = Valores & "," & CDec(d.Text).ToString(CultureInfo.InvariantCulture)
 
                                     ElseIf IsDate(d.Text) Then
 
@@ -481,7 +484,7 @@ Public Class ClassSQL
                                     SQLupdate = SQLupdate & " SET " & Mid(Trim(d.name), 5, Len(d.name))
                                     If IsNumeric(d.Text) Then
 
-                                        SQLupdate = SQLupdate & "=" & d.Text
+                                        SQLupdate = SQLupdate & "=" & CDec(d.Text).ToString(CultureInfo.InvariantCulture)
 
                                     ElseIf IsDate(d.Text) Then
                                         SQLupdate = SQLupdate & " = CONVERT(DATETIME,'" & obj.ObtenFecha(d.Text, "YYYYMMDD") & "',112)"
@@ -494,7 +497,7 @@ Public Class ClassSQL
                                     SQLupdate = SQLupdate & " ," & Mid(Trim(d.name), 5, Len(d.name))
 
                                     If IsNumeric(d.Text) Then
-                                        SQLupdate = SQLupdate & " = " & d.Text
+                                        SQLupdate = SQLupdate & " = " & CDec(d.Text).ToString(CultureInfo.InvariantCulture)
 
                                     ElseIf IsDate(d.Text) Then
                                         SQLupdate = SQLupdate & " = CONVERT(DATETIME,'" & obj.ObtenFecha(d.text, "YYYYMMDD") & "',112)"
@@ -898,6 +901,7 @@ Public Class ClassSQL
             Bytes = cm.ExecuteScalar
 
         Catch ex As Exception
+            Conexion.Close()
             MessageBox.Show("Error en ClassSQL; ObtenerArchivoAlarma: ", "ZENLERIO", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return Nothing
 
