@@ -224,7 +224,8 @@ Public Class UsuarioM
             ValorNuevo = ValorNuevo & "'" & FecUltConexion & "', "
             ValorNuevo = ValorNuevo & "'" & _Accion & "'"
             Try
-                scomplemento.sbInserta(ValorNuevo)
+                Dim Funciones As New Command
+                Funciones.Ejecuta(ValorNuevo)
                 auditoria.RT_Auditoria(clsVaribles.varUsuario, N, 13, clsVaribles.lsValAnt & " | Valores Nuevos: Usuario = " & Usuario & " Nombre  = " & nombre & " " & apaterno & " " & amaterno & " Activo = " & ACTIVO & ", Perfil. " & cmbPerfil.Text)
                 If ACTIVO = 0 Then
                     auditoria.RT_Auditoria(clsVaribles.varUsuario, 43, 13, clsVaribles.lsValAnt & " | Valores Nuevos: Usuario = " & Usuario & " Nombre  = " & nombre & " " & apaterno & " " & amaterno & " Activo = " & ACTIVO & ", Perfil. " & cmbPerfil.Text)
@@ -232,6 +233,7 @@ Public Class UsuarioM
 
             Catch ex As SqlException
                 MessageBox.Show("usuario; ModificaAgrega: " & ex.Message, "ZENLERIO", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
             End Try
 
             Limpiar()
