@@ -83,7 +83,7 @@ Public Class ValidaTexto
                 End If
                 ' Counting starts at the first dot and includes it, so "1.123456" plus "7" reaches
                 ' 8 and is refused, while six decimals pass.
-                If (CantidadEnteros >= 8) Or (CantidadDecimal >= 8) Then
+                If (CantidadEnteros >= 8) Or (CantidadDecimal >= 2) Then
                     e.Handled = True
                 End If
             Next
