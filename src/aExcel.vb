@@ -92,7 +92,7 @@ Public Class aExcel
         Count = Tbl.Rows.Count
         frmBarra.pbrAvance.Maximum = Count
 
-        ws.Name = ("ZENLERIO")
+        ws.Name = If(ws.Index = 1, "ZENLERIO", "ZENLERIO" & ws.Index.ToString)
 
         ' Color el primer elemento de la hoja
         ws.Cells(Fila, 1) = Titulo
@@ -212,6 +212,7 @@ Public Class aExcel
         Dim xlWorkSheet As Excel.Worksheet
         Dim band As Boolean
         Dim vTitulo As String
+        Dim culturaPrevia = Threading.Thread.CurrentThread.CurrentCulture
         Try
             xlsApp = New Excel.ApplicationClass
             DsComplejo = New clsComplejo
@@ -245,7 +246,9 @@ Public Class aExcel
             Dim bmp = Image.FromFile(logo)
 
             bmp.Save(ms, bmp.RawFormat)
+            bmp.Dispose()
             Dim arrImage() As Byte = ms.GetBuffer()
+            ms.Position = 0
             Dim bm As Bitmap = Bitmap.FromStream(ms)
             ' The logo goes through the clipboard to be pasted at A1, which replaces whatever the
             ' user had copied.
@@ -255,13 +258,13 @@ Public Class aExcel
             xlWorkSheet.Paste()
             Dim columnas = DsComplejo.ds.Tables(0).Columns.Count
             Dim cell As String
-            ' Chr(columnas + 65) is one column past the last data column. With 3 columns the range
+            ' LetraColumna(columnas) is one column past the last data column. With 3 columns the range
             ' is "A1:D1".
-            xlWorkSheet.Range("A1:" + Chr(columnas + 65) + "1").Merge()
-            xlWorkSheet.Range("A1:" + Chr(columnas + 65) + "1").Value = lstitulo 'Nombre de la compañía
-            xlWorkSheet.Range("A1:" + Chr(columnas + 65) + "1").Font.Bold = True
-            xlWorkSheet.Range("A1:" + Chr(columnas + 65) + "1").Font.Size = 15
-            xlWorkSheet.Range("A1:" + Chr(columnas + 65) + "1").HorizontalAlignment = -4108
+            xlWorkSheet.Range("A1:" + LetraColumna(columnas) + "1").Merge()
+            xlWorkSheet.Range("A1:" + LetraColumna(columnas) + "1").Value = lstitulo 'Nombre de la compañía
+            xlWorkSheet.Range("A1:" + LetraColumna(columnas) + "1").Font.Bold = True
+            xlWorkSheet.Range("A1:" + LetraColumna(columnas) + "1").Font.Size = 15
+            xlWorkSheet.Range("A1:" + LetraColumna(columnas) + "1").HorizontalAlignment = -4108
             xlWorkSheet.Range("A2:g2").Merge()
             xlWorkSheet.Range("A2:g2").Value = ""
             xlWorkSheet.Range("A2:g2").Font.Italic = True
@@ -271,7 +274,7 @@ Public Class aExcel
             Dim headers As String
             For columns = 0 To columnas - 1
                 headers = DsComplejo.ds.Tables(0).Columns(columns).Caption
-                With xlWorkSheet.Range(Chr(ind) & "4")
+                With xlWorkSheet.Range(LetraColumna(ind - 65) & "4")
                     .Value = headers
                     .EntireColumn.AutoFit()
                 End With
@@ -290,14 +293,14 @@ Public Class aExcel
                 ind = 65
                 For columns = 0 To columnas - 1
                     If IsDBNull(DsComplejo.ds.Tables(0).Rows(intFila).Item(columns)) Then
-                        With xlWorkSheet.Range(Chr(ind) + renglon.ToString)
+                        With xlWorkSheet.Range(LetraColumna(ind - 65) + renglon.ToString)
                             .Value = ""
                         End With
                     Else
                         ' The raw value is written first and then replaced by the formatted value
                         ' below.
-                        xlWorkSheet.Cells(renglon, Chr(ind)) = DsComplejo.ds.Tables(0).Rows(intFila).Item(columns)
-                        With xlWorkSheet.Range(Chr(ind) + renglon.ToString)
+                        xlWorkSheet.Cells(renglon, LetraColumna(ind - 65)) = DsComplejo.ds.Tables(0).Rows(intFila).Item(columns)
+                        With xlWorkSheet.Range(LetraColumna(ind - 65) + renglon.ToString)
                             If IsNumeric(DsComplejo.ds.Tables(0).Rows(intFila).Item(columns)) Then
                                 .Value = String.Format("{0:G}", DsComplejo.ds.Tables(0).Rows(intFila).Item(columns))
                                 ' Format "0" shows numbers without decimal places.
@@ -320,7 +323,7 @@ Public Class aExcel
             Dim cellRange As Excel.Range
             ' The range runs from the caption row 4 through the empty row after the data, and
             ' includes the empty row 5.
-            cellRange = xlWorkSheet.Range("A4:" + Chr(columnas + 65) + (renglon - 1).ToString, System.Type.Missing)
+            cellRange = xlWorkSheet.Range("A4:" + LetraColumna(columnas) + (renglon - 1).ToString, System.Type.Missing)
             cellRange.Select()
             cellRange.Columns.AutoFit()
             cellRange.AutoFilter(1, , Excel.XlAutoFilterOperator.xlAnd, , True)
@@ -331,14 +334,26 @@ Public Class aExcel
             cellRange.Font.Bold = True
             cellRange.Font.Italic = True
             xlWorkSheet.Cells(renglon, 1) = "Total de Registros "
-            ' COUNT counts numeric cells in column A from row 6 through the empty row.
-            xlWorkSheet.Cells(renglon, 3) = "=count(A6:a" + (renglon - 1).ToString + ")"
+            ' COUNTA counts non-empty cells in column A from row 6 through the empty row.
+            xlWorkSheet.Cells(renglon, 3) = "=counta(A6:a" + (renglon - 1).ToString + ")"
 
             xlWorkSheet = Nothing
             xlWorkBook = Nothing
             Threading.Thread.CurrentThread.CurrentCulture = culture
         Catch ex As Exception
             MessageBox.Show("Problemas al exportar " & ex.Message, "Zenlerio", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culturaPrevia
         End Try
     End Sub
+
+    Private Function LetraColumna(ByVal indice As Integer) As String
+        Dim s As String = ""
+        Dim n As Integer = indice + 1
+        Do While n > 0
+            s = Chr(65 + ((n - 1) Mod 26)) & s
+            n = (n - 1) \ 26
+        Loop
+        Return s
+    End Function
 End Class

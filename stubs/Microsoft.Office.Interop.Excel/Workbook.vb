@@ -79,6 +79,12 @@ Namespace Microsoft.Office.Interop.Excel
             End Set
         End Property
 
+        Public ReadOnly Property Index As Integer
+            Get
+                Return Sheet.Position
+            End Get
+        End Property
+
         Public Property Visible As XlSheetVisibility
             Get
                 Return If(Sheet.Visibility = XLWorksheetVisibility.Visible, XlSheetVisibility.xlSheetVisible, 0)
