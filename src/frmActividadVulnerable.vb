@@ -80,6 +80,7 @@ Public Class frmActividadVulnerable
             txtNombre.Text = Me.GridMaster.Columns(1).Value
             chkActivo.Checked = Me.GridMaster.Columns(2).Value
             BtnEditar.Enabled = True
+            opcion = False
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
