@@ -26,6 +26,7 @@ Public Class frmAcuerdoTransfeInfo
             frmtransInter.txtC3.Text = objtInter.campo3
 
             frmtransInter.ShowDialog()
+            frmtransInter.Dispose()
         End If
 
     End Sub
