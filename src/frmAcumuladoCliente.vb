@@ -15,7 +15,7 @@ Public Class frmAcumuladoCliente
         mes = Month(Date.Now)
 
 
-        ' The month number is SelectedIndex + 1, so these items must stay in calendar order.
+        ' The month number is the item index + 1, so these items must stay in calendar order.
         Me.ComboMes.Items.Add("Enero")
         Me.ComboMes.Items.Add("Febrero")
         Me.ComboMes.Items.Add("Marzo")
@@ -65,12 +65,12 @@ Public Class frmAcumuladoCliente
 
 
         ' These checks must match the placeholder texts set in Load exactly, spelling included.
-        If Me.ComboMes.Text = "Seleccione Mes" Then
+        If Me.ComboMes.Text = "Seleccione Mes" OrElse Me.ComboMes.FindStringExact(Me.ComboMes.Text) < 0 Then
 
 
             MsgBox("Seleccione el Mes del Proceso")
 
-        ElseIf Me.ComboAño.Text = "Selecccione Año" Then
+        ElseIf Me.ComboAño.Text = "Selecccione Año" OrElse Not IsDate(Me.ComboAño.Text & "/01/01") Then
 
             MsgBox("Seleccione el Año para el Proceso")
 
@@ -79,7 +79,7 @@ Public Class frmAcumuladoCliente
             Dim Fechai As String
             Dim Fechaf As String
 
-            Fechai = Me.ComboAño.Text & "/" & Format(Me.ComboMes.SelectedIndex + 1, "00") & "/" & "01"
+            Fechai = Me.ComboAño.Text & "/" & Format(Me.ComboMes.FindStringExact(Me.ComboMes.Text) + 1, "00") & "/" & "01"
             ' Adding a month and then subtracting a day gives the last day of the month, leap
             ' years included: 2024/02/01 becomes 2024/03/01, then 2024/02/29.
             Fechaf = CStr(DateAdd("d", -1, DateAdd("m", 1, Fechai)))
