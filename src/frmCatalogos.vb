@@ -235,7 +235,7 @@ Public Class frmCatalogos
             Else
                 idchk = Val(txtClave.Text)
             End If
-            sql = "spGrabaCatalogos " & "'E' , " & CLng(CMBGrupo.SelectedValue) & "," & idchk & ",'" & txtValor.Text.Replace("'", "''") & "'," & chkActivo.Checked & "," & clsVaribles.varUsuario & _
+            sql = "spGrabaCatalogos " & "'E' , " & CLng(CMBGrupo.SelectedValue) & "," & idchk & ",'" & txtValor.Text.Replace("'", "''") & "'," & Math.Abs(CInt(chkActivo.Checked)) & "," & clsVaribles.varUsuario & _
                     ",'" & (My.Application.Info.ProductName & "/" & My.User.Name).Replace("'", "''") & "','" & My.Computer.Name.Replace("'", "''") & "','" & da.ObtenFecha(Date.Now.Date, "YYYYMMDD").Replace("'", "''") & "'"
             da = New clsComplejo
             da.sbInserta(sql)
