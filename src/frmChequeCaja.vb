@@ -45,8 +45,8 @@ Public Class frmChequeCaja
             Me.cboYear.Items.Add((yearActual + 3) - i)
         Next
         cboMes.SelectedIndex = 0
-        ' Index 0 is the newest entry, so the default year is three years after the current one.
-        cboYear.SelectedIndex = 0
+        ' Index 0 is the newest entry, so index 3 is the current year.
+        cboYear.SelectedIndex = 3
     End Sub
 
     Private Sub btnGenerarReporte_Click(sender As System.Object, e As System.EventArgs) Handles btnGenerarReporte.Click
@@ -270,6 +270,7 @@ Public Class frmChequeCaja
         ds = dsGral
         'Se crea el archivo XML
         Dim TextWriter As New System.Xml.XmlTextWriter(NombreArchivo, System.Text.Encoding.UTF8)
+        Try
         '--formatea el texto
         TextWriter.Formatting = System.Xml.Formatting.Indented
         '--Escribe el Header
@@ -298,7 +299,7 @@ Public Class frmChequeCaja
         TextWriter.WriteStartElement("operaciones")
 
         ' Nothing here catches errors. A failure partway through the loop leaves a partly written
-        ' file without its closing tags, and the writer stays open.
+        ' file without its closing tags; the Finally below still closes the writer.
         For Each row As DataRow In ds.Tables(0).Rows
 
             'Variables para la información encabezado
@@ -553,7 +554,9 @@ Public Class frmChequeCaja
         TextWriter.Flush()
         ' Close also flushes and releases the file. Without it the file stays locked and may be
         ' incomplete.
+        Finally
         TextWriter.Close()
+        End Try
 
         '---Termina el archivo
     End Sub
