@@ -66,9 +66,11 @@ Partial Public Class frmChequeCaja_Detalle
 
             ' Every text field, including the amounts and dates, is sent as a quoted string
             ' exactly as typed. Only the transaction id goes through SqlNumber.
-            varComplejo.fdtDataSetTabla(query)
+            ' fdtDataSetTabla shows a failure itself and then returns Nothing.
+            If varComplejo.fdtDataSetTabla(query) Is Nothing Then Throw New Exception("No se guardaron los datos.")
         Catch ex As Exception
             MsgBox("Error al cargar los datos:" & ex.Message, MsgBoxStyle.Information, "Aviso")
+            Throw
         End Try
     End Sub
 
