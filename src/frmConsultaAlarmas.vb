@@ -133,6 +133,7 @@ Public Class frmConsultaAlarmas
             Me.Grid2.Visible = True
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
 
@@ -146,7 +147,7 @@ Public Class frmConsultaAlarmas
 
         If Me.CMBRango.Items.Count <> 0 Then
             Me.CMBRango.SelectedIndex = 0
-            Me.BTConsultar.PerformClick()
+            BTConsultar_Click(BTConsultar, EventArgs.Empty)
         End If
 
     End Sub
