@@ -243,15 +243,14 @@ Partial Public Class frmDetalleFTI
             ' The folio is up to the first 11 characters of TextBox4 followed by
             ' MAX(FOLIOGENERAL)+1, the same expression as the last value, so the two must stay in
             ' step. With MAX at 41, FOLIOGENERAL becomes 42 and this folio ends in "42". On an
-            ' empty FTI table MAX is NULL, so both values come out NULL.
-            sql = sql & "'" & EscaparSql(Mid(TextBox4.Text.Trim, 1, 11)) & "' + CONVERT(VARCHAR(10),(SELECT MAX(FOLIOGENERAL) FROM FTI) + 1),"
+            ' empty FTI table MAX is NULL, which is taken as 0, so both values start at 1.
+            sql = sql & "'" & EscaparSql(Mid(TextBox4.Text.Trim, 1, 11)) & "' + CONVERT(VARCHAR(10),(SELECT ISNULL(MAX(FOLIOGENERAL), 0) FROM FTI WITH (UPDLOCK, HOLDLOCK)) + 1),"
             ' folio_previo keeps the whole trimmed TextBox4, while the folio above keeps at most
             ' 11 characters of it.
             sql = sql & "'" & EscaparSql(TextBox4.Text.Trim) & "',"
-            ' FechaSat is turned into text with the client's date format and reparsed by SQL
-            ' Server. Style 112 then stores it as yyyymmdd, so the month has to come out the same
-            ' on both sides.
-            sql = sql & " CONVERT(VARCHAR(500),CONVERT(datetime, '" & FechaSat & "'), 112),"
+            ' FechaSat is turned into text as yyyyMMdd, which SQL Server reads the same under any
+            ' date setting. Style 112 then stores it as yyyymmdd.
+            sql = sql & " CONVERT(VARCHAR(500),CONVERT(datetime, '" & FechaSat.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "'), 112),"
             sql = sql & "'" & EscaparSql(TextBox7.Text.Trim) & "',"
             sql = sql & "'" & EscaparSql(TextBox8.Text.Trim) & "',"
             sql = sql & "'" & EscaparSql(TextBox9.Text.Trim) & "',"
@@ -330,10 +329,11 @@ Partial Public Class frmDetalleFTI
             sql = sql & "'" & Month(Now) & "',"
             ' FOLIOGENERAL is read from the table inside the INSERT itself rather than taken from
             ' the form, so the number is fixed only when the statement runs.
-            sql = sql + "(SELECT MAX(FOLIOGENERAL) FROM FTI) + 1)"
+            sql = sql + "(SELECT ISNULL(MAX(FOLIOGENERAL), 0) FROM FTI WITH (UPDLOCK, HOLDLOCK)) + 1)"
             ' The whole record is one statement. Either the row is inserted with both folio
             ' values, or nothing is, and the error is shown by the Catch below.
-            Complejo.fnInserta(sql)
+            Dim errorInserta As String = Complejo.fnInserta(sql)
+            If errorInserta <> "" Then Throw New Exception(errorInserta)
             ' Resultado is set before the lock and the audit, so the function still returns True
             ' if either of them throws after the row was inserted.
             Resultado = True
@@ -454,9 +454,8 @@ Partial Public Class frmDetalleFTI
             mesN = CInt(resultado.Substring(5, 2))
         End If
 
-        ' The year comes from the untrimmed text, while the month offsets above are taken from the
-        ' trimmed copy.
-        Dim anioN As Integer = Convert.ToInt32(TextBox1.Text.Substring(0, 4))
+        ' The year comes from the same trimmed copy as the month offsets above.
+        Dim anioN As Integer = Convert.ToInt32(resultado.Substring(0, 4))
 
         ' December rolls over to January of the following year, so the year has to be adjusted
         ' here and not only the month.

@@ -202,7 +202,10 @@ Public Module Translator
             Dim k = t(i)
             Dim sp = If(k.Space OrElse (k.Kind = "w"c AndAlso i > a AndAlso t(i - 1).Kind = "n"c), " ", "")
             Dim u As New Unit With {.Kind = "x"c}
-            If k.Kind = "w"c AndAlso i + 1 < b AndAlso t(i + 1).Text = "(" AndAlso Not Keywords.Contains(k.Text) Then
+            If IsWord(k, "WITH") AndAlso i + 1 < b AndAlso t(i + 1).Text = "(" Then
+                ' A table hint (WITH (UPDLOCK, HOLDLOCK)): the engine locks what a statement reads by itself.
+                i = MatchParen(t, i + 1, b) + 1 : Continue While
+            ElseIf k.Kind = "w"c AndAlso i + 1 < b AndAlso t(i + 1).Text = "(" AndAlso Not Keywords.Contains(k.Text) Then
                 Dim close = MatchParen(t, i + 1, b)
                 Dim r = RewriteCall(k.Text, t, i + 2, close, dates)
                 u.Text = sp & r.Text : u.Kind = "o"c : u.Stringy = r.Stringy
