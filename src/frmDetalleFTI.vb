@@ -114,9 +114,11 @@ Partial Public Class frmDetalleFTI
             TextBox76.Text = IIf(IsDBNull(row.Item(76)), "", row.Item(76))
             TextBox77.Text = IIf(IsDBNull(row.Item(77)), "", row.Item(77))
             TextBox78.Text = IIf(IsDBNull(row.Item(78)), "", row.Item(78))
+            Return True
 
         Catch ex As Exception
-
+            MsgBox("Error al cargar los datos:" & ex.Message, MsgBoxStyle.Information, "Aviso")
+            Return False
         End Try
     End Function
    
