@@ -55,12 +55,13 @@ Public Class frmDetalleHistorico
             Me.C1TrueDBGrid1.Splits.Item(0).DisplayColumns.Item("Historico").Width = 30
             Me.C1TrueDBGrid1.Splits.Item(0).DisplayColumns.Item("Historico").Visible = False
             ' The grid starts hidden and is shown only here, so any error above leaves it hidden
-            ' and is silently ignored.
+            ' and is reported by the handler below.
             Me.C1TrueDBGrid1.Visible = True
 
             Dim ContReg As Integer = clCmp.ds.Tables(0).Rows.Count
             Me.LblNumReg.Text = "Elementos: " & ContReg
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "ZENLERIO", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -208,6 +209,7 @@ Public Class frmDetalleHistorico
                 Dim f As New Detalles
                 f.Text = "Detalle Crédito"
                 f.ShowDialog()
+                f.Dispose()
                 ' Reloads after the dialog closes so changes made in the detail are shown.
                 sbBuscar()
             End If
