@@ -71,6 +71,7 @@ Public Class frmDetalleHistoricoBT
             LblNumReg.Text = "Elementos: " & total
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message.ToString, "ZENLERIO", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
     Private Sub Exportar()
@@ -236,6 +237,7 @@ Public Class frmDetalleHistoricoBT
             Dim obj As New Detalles
             obj.Text = "Detalle Crédito"
             obj.ShowDialog()
+            obj.Dispose()
             ' Reloads the list after the detail window closes, so changes made there appear in the
             ' grid.
             Call sbBuscar()
