@@ -33,8 +33,8 @@ Public Class frmDetalleHistoricoDIV
     End Sub
 
     ''' <summary>
-    ''' Builds the query, loads it into clCmp.ds and binds the grid. Any failure is swallowed, and
-    ''' the grid, hidden by the designer, becomes visible only if every step succeeds.
+    ''' Builds the query, loads it into clCmp.ds and binds the grid. Any failure is shown in a
+    ''' message, and the grid, hidden by the designer, becomes visible only if every step succeeds.
     ''' </summary>
     Sub sbBuscar()
         Try
@@ -66,7 +66,7 @@ Public Class frmDetalleHistoricoDIV
             Dim num_reg As Integer = clCmp.ds.Tables(0).Rows.Count
             LblNumReg.Text = "Elementos: " + CType(num_reg, String)
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "ZENLERIO", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -210,6 +210,7 @@ Public Class frmDetalleHistoricoDIV
                 Dim frmDetalles As New Detalles
                 frmDetalles.Text = "Detalle Crédito"
                 frmDetalles.ShowDialog()
+                frmDetalles.Dispose()
                 ' Reloads after the dialog closes so status changes made there appear in the grid.
                 Me.sbBuscar()
             End If
