@@ -179,6 +179,7 @@ Public Class frmDetalleHit
             GuardarRespuestaIntegrador(rst)
             Util.LogProcesoHit("EnviaServicio", "Fin")
         Catch ex As Exception
+            servicio.Abort()
             MessageBox.Show(ex.Message, "EnviaServicio Error")
             ' Undoes the rating when the call itself throws, for example when the endpoint can't
             ' be reached.
