@@ -39,10 +39,9 @@ Public Class frmDolaresEfectivo
             cboYear.Items.Add(iCurrentYear + 3 - index)
         Next
 
-        ' Defaults are the first quarter and the first year item, which is three years ahead of
-        ' the current one.
+        ' Defaults are the first quarter and the fourth year item, which is the current year.
         cboMes.SelectedIndex = 0
-        cboYear.SelectedIndex = 0
+        cboYear.SelectedIndex = 3
     End Sub
 
     Private Sub btnConsultar_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnConsultar.Click
@@ -204,8 +203,8 @@ Public Class frmDolaresEfectivo
     End Sub
 
     ''' <summary>
-    ''' Returns True when the row's quarter digit equals the quarter before the current one. Only
-    ''' the quarter digit is compared, not the year.
+    ''' Returns True when the row's quarter digit equals the quarter before the current one, of
+    ''' that quarter's year.
     ''' </summary>
     Protected Function ValidaTrimestre(ByVal index As Integer) As Boolean
         Dim sTrimestre As String = String.Empty
@@ -234,7 +233,7 @@ Public Class frmDolaresEfectivo
                 sTrimestreALlenar = 3
         End Select
 
-        If sMes = sTrimestreALlenar Then
+        If sMes = sTrimestreALlenar And sTrimestre.Substring(0, 4) = CStr(Date.Now.AddMonths(-3).Year) Then
             Return (True)
         Else
             Return (False)
@@ -310,6 +309,7 @@ Public Class frmDolaresEfectivo
         Dim sNombreArchivo As String = NombreArchivo
 
         Dim xmlWriter As New Xml.XmlTextWriter(sNombreArchivo, System.Text.Encoding.UTF8)
+        Try
 
         ' Escribiendo información en el ScrittoRE
 
@@ -645,7 +645,9 @@ Public Class frmDolaresEfectivo
 
         xmlWriter.WriteEndElement()
         xmlWriter.Flush()
+        Finally
         xmlWriter.Close()
+        End Try
 
     End Sub
 
