@@ -88,6 +88,7 @@ Public Class frmGrupoRiesgo
             idName = CInt(Me.GridMaster.Columns(0).Value)
             txtNombre.Text = CStr(Me.GridMaster.Columns(1).Value)
             Me.BtnEditar.Enabled = True
+            opcion = False
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
@@ -127,10 +128,10 @@ Public Class frmGrupoRiesgo
                 ' group's id as the highest one.
                 If opcion = True Then
                     cadena = "INSERT INTO GRUPOPARAMETRO (IDGRUPORIESGO,IDPARAMETRO,VALOR) "
-                    ' GROUP BY yields one row per distinct parameter and value pair across all
-                    ' groups. If parameter 5 holds 10 in one group and 12 in another, the new
-                    ' group gets both rows.
-                    cadena = cadena + "SELECT MAX(G.IDGRUPORIESGO),A.IDPARAMETRO,A.VALOR FROM GRUPOSRIESGO  G,GRUPOPARAMETRO A GROUP BY IDPARAMETRO,VALOR"
+                    ' Copies the parameter rows of a single existing group, the highest id that
+                    ' holds parameters, so the new group gets one row per parameter.
+                    cadena = cadena + "SELECT (SELECT MAX(G.IDGRUPORIESGO) FROM GRUPOSRIESGO G),A.IDPARAMETRO,A.VALOR FROM GRUPOPARAMETRO A "
+                    cadena = cadena + "WHERE A.IDGRUPORIESGO = (SELECT MAX(B.IDGRUPORIESGO) FROM GRUPOPARAMETRO B)"
                     clase.sbGuardaModifica(cadena)
                 End If
                 MessageBox.Show("Operacion Satisfactoria ", "ZENLERIO", MessageBoxButtons.OK, MessageBoxIcon.Information)
