@@ -279,14 +279,17 @@ Public Class frmHistoricoAlarmasDIV
             Dim StatusAlarma As String
             Renglon = C1TrueDBGrid1.Row
             Dim dRow As DataRow
-            ' Throws if the grid row is outside the table. The Catch reports it.
-            dRow = clCmp.ds.Tables(0).Rows(Renglon)
+            ' Fetched only when the grid row falls inside the table.
+            If Renglon >= 0 AndAlso Renglon < clCmp.ds.Tables(0).Rows.Count Then
+                dRow = clCmp.ds.Tables(0).Rows(Renglon)
+            End If
             clsVaribles.VarIdCliente = C1TrueDBGrid1.Columns("IdCliente").Text
             StatusAlarma = C1TrueDBGrid1.Columns(0).Text
             If StatusAlarma = "X" Then
                 Dim frm As frmDetalleHistoricoDIV = New frmDetalleHistoricoDIV
                 frm.Text = "Detalle Historico de Alarmas"
                 frm.ShowDialog()
+                frm.Dispose()
                 sbBuscar()
             Else
                 StatusAlarma = C1TrueDBGrid1.Columns(1).Text
@@ -304,6 +307,7 @@ Public Class frmHistoricoAlarmasDIV
                     Dim frm As Detalles = New Detalles
                     frm.Text = "Detalle Crédito"
                     frm.ShowDialog()
+                    frm.Dispose()
                     sbBuscar()
                 End If
             End If
@@ -405,8 +409,6 @@ Public Class frmHistoricoAlarmasDIV
                     Try
                         Dim Renglon As Integer
                         Renglon = C1TrueDBGrid1.Row
-                        Dim dRow As DataRow
-                        dRow = clCmp.ds.Tables(0).Rows(Renglon)
                         clsVaribles.ReportadoPor = C1TrueDBGrid1.Columns("ReportadoPor").Text
                         clsVaribles.Nombre = C1TrueDBGrid1.Columns("NOMBRE DEL CLIENTE").Text
                         clsVaribles.No_Referencia = C1TrueDBGrid1.Columns("NumeroReferencia").Text
@@ -418,6 +420,7 @@ Public Class frmHistoricoAlarmasDIV
                         Dim frm As Detalles = New Detalles
                         frm.Text = "Detalle Crédito"
                         frm.ShowDialog()
+                        frm.Dispose()
                         sbBuscar()
 
                     Catch ex As Exception
