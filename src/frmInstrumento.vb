@@ -89,8 +89,9 @@ Public Class frmInstrumento
             ' returns them.
             idName = CInt(GridMaster.Columns(0).Value)
             txtNombre.Text = CStr(GridMaster.Columns(1).Value)
-            chkActivo.Checked = CBool(GridMaster.Columns(2).Value)
+            chkActivo.Checked = Not IsDBNull(GridMaster.Columns(2).Value) AndAlso CBool(GridMaster.Columns(2).Value)
             BtnEditar.Enabled = True
+            opcion = False
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
