@@ -30,6 +30,7 @@ Public Class frmModificarAcuerdoTransInfo
                 Me.Close()
             Else
                 notAuditoria = Nothing
+                MsgBox(strRpta)
             End If
         Else
             Exit Sub
