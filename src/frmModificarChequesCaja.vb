@@ -37,6 +37,7 @@ Public Class frmModificarChequesCaja
 
             Else
                 notAuditoria = Nothing
+                MsgBox(retVal)
             End If
         End If
     End Sub
