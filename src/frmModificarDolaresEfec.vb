@@ -20,7 +20,7 @@ Public Class frmModificarDolaresEfec
             strCons = "sp_CargarTransfeInternacional " & objTransferenciaInt.idTransfencia & ",'" & txtC1.Text.Replace("'", "''") & "','" & txtC2.Text.Replace("'", "''") & "','" & txtC3.Text.Replace("'", "''") & "'"
 
             strRpta = objComplejo.fnInserta(strCons)
-            ' Only an empty reply counts as success; on any other reply nothing is shown and the
+            ' Only an empty reply counts as success; any other reply is shown as the error and the
             ' form stays open.
             If (strRpta = "") Then
                 notAuditoria.RT_Auditoria(varUsuario, 125, 28, "Dolares en Efectivo Datos Actuales: IDTRANSFERENCIA=" & objTransferenciaInt.idTransfencia & ",FECHA=" & objTransferenciaInt.fechaTransferencia & ",CAMPO1=" & txtC1.Text & ",CAMPO2=" & txtC2.Text & ",CAMPO3=" & txtC3.Text)
@@ -29,6 +29,7 @@ Public Class frmModificarDolaresEfec
                 Me.Close()
             Else
                 notAuditoria = Nothing
+                MsgBox(strRpta)
             End If
         Else
             Exit Sub
