@@ -25,6 +25,7 @@ Public Class frmModificarRep6
                 Me.Close()
             Else
                 notAuditoria = Nothing
+                MsgBox(msg)
             End If
         End If
 
