@@ -35,6 +35,7 @@ Public Class frmModificarTI
                 Me.Close()
             Else
                 notAuditoria = Nothing
+                MsgBox(mensaje)
             End If
         End If
     End Sub
