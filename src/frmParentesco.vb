@@ -93,6 +93,7 @@ Public Class frmParentesco
             ' Columns 0, 1 and 2 are taken as id, name and active flag from the current row, in
             ' the order the select returns them.
             idName = CInt(GridMaster.Columns(0).Value)
+            opcion = False
             txtNombre.Text = CStr(GridMaster.Columns(1).Value)
             chkActivo.Checked = CBool(GridMaster.Columns(2).Value)
             BtnEditar.Enabled = True
