@@ -57,6 +57,9 @@ Public Class frmPatrones
         ' pending changes; without it Fill would append duplicates.
         ds.Clear()
         Try
+            If cls IsNot Nothing AndAlso cls.cn IsNot Nothing AndAlso cls.cn.State = ConnectionState.Open Then
+                cls.sbCierraCn()
+            End If
             cls = New clsComplejo
             cls.sbConectaBD()
             Dim sSql As String = "SELECT idPP,NombrePP,Activo FROM CAT_PATRONPRODUCTO WHERE 1=1 "
