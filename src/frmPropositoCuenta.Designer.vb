@@ -140,7 +140,7 @@ Partial Class frmPropositoCuenta
         Me.BtnEditar.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.BtnEditar.UseVisualStyleBackColor = True
         '
-        'frmCuentasUSD
+        'frmPropositoCuenta
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
@@ -157,9 +157,9 @@ Partial Class frmPropositoCuenta
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.MaximizeBox = False
         Me.MinimizeBox = False
-        Me.Name = "frmCuentasUSD"
+        Me.Name = "frmPropositoCuenta"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
-        Me.Text = "Cuentas USD"
+        Me.Text = "Propósito de Cuenta"
         CType(Me.GridMaster, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
         Me.PerformLayout()
