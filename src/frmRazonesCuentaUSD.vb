@@ -97,6 +97,7 @@ Public Class frmRazonesCuentaUSD
             ' Columns are read by position as id, name and active flag, so the grid query must
             ' keep that column order.
             idName = CInt(GridMaster.Columns(0).Value)
+            opcion = False
             txtNombre.Text = GridMaster.Columns(1).Value
             chkActivo.Checked = CBool(GridMaster.Columns(2).Value)
 
