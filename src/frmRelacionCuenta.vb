@@ -88,6 +88,7 @@ Public Class frmRelacionCuenta
             idName = GridMaster.Columns(0).Value
             txtNombre.Text = GridMaster.Columns(1).Value
             chkActivo.Checked = GridMaster.Columns(2).Value
+            opcion = False
             BtnEditar.Enabled = True
         Catch ex As Exception
             MessageBox.Show(ex.Message)
