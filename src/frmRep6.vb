@@ -18,6 +18,7 @@ Public Class frmRep6
             frmMod.txtC2.Text = objTransferenciaInterModificar.campo2
             frmMod.txtC3.Text = objTransferenciaInterModificar.campo3
             frmMod.ShowDialog()
+            frmMod.Dispose()
         End If
     End Sub
 
