@@ -34,6 +34,7 @@ Public Class frmSucursal
             Call oCombos.sbLlenaCombo("sp_ConsultarEstado ", cboEstado)
             cboEstado.SelectedIndex = -1
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
         Flag = True
         Return Flag
@@ -143,6 +144,7 @@ Public Class frmSucursal
         Dim Flag As Boolean = False
         Try
             idName = CInt(GridMaster.Columns(0).Value)
+            opcion = False
             cboEstado.SelectedValue = GridMaster.Columns(1).Value
             cboPlaza.SelectedValue = IIf(IsDBNull(GridMaster.Columns(4).Value), 0, GridMaster.Columns(4).Value)
             txtNombre.Text = GridMaster.Columns(6).Value
@@ -179,7 +181,7 @@ Public Class frmSucursal
                 Dim activo As Integer
 
                 Dim Alias1 As String
-                Dim CP As Integer
+                Dim CP As String
 
                 Dim estado As Integer
                 Dim plaza As Integer
@@ -187,7 +189,7 @@ Public Class frmSucursal
                 nomSucursal = txtNombre.Text.Trim.Replace("'", "''")
                 activo = chkActivo.CheckState
                 Alias1 = txtAlias.Text.Trim.Replace("'", "''")
-                CP = CInt(txtCP.Text.Trim)
+                CP = txtCP.Text.Trim.Replace("'", "''")
                 estado = cboEstado.SelectedValue
                 plaza = cboPlaza.SelectedValue
                 If opcion = True Then   'insert
