@@ -38,13 +38,13 @@ Public Class frmTInternacional
         cboMes.Items.Add("Noviembre")
         cboMes.Items.Add("Diciembre")
         Dim curYear As Integer = Year(Now())
-        ' Seven years, from three ahead of the current year down to three back. Index 0 selects
-        ' the furthest future year.
+        ' Seven years, from three ahead of the current year down to three back. Index 3 selects
+        ' the current year.
         For i As Integer = 0 To 6
             cboYear.Items.Add(curYear + 3 - i)
         Next
         cboMes.SelectedIndex = 0
-        cboYear.SelectedIndex = 0
+        cboYear.SelectedIndex = 3
     End Sub
 
     Private Function llenarGrid() As Boolean
@@ -126,12 +126,12 @@ Public Class frmTInternacional
                     ' FileMode.Create replaces an existing file of the same name.
                     Dim FStream As New IO.FileStream(sdialog.FileName, IO.FileMode.Create, IO.FileAccess.Write)
                     Dim writer As New IO.StreamWriter(FStream)
-                    ' The zero report takes the month from the combos and writes it unpadded, e.g.
-                    ' March as YYYY-3. The entity keys are fixed here, while AddData reads them
+                    ' The zero report takes the month from the combos and writes it padded, e.g.
+                    ' March as YYYY-03. The entity keys are fixed here, while AddData reads them
                     ' from the data.
                     Dim strXML As String = "<?xml version=""1.0"" encoding=""UTF-8""?>" & vbNewLine & _
                                            "<reporte xmlns=""http://www.uif.shcp.gob.mx/recepcion/fti"" xsi:schemaLocation=""http://www.uif.shcp.gob.mx/recepcion/fti fti.xsd"" xmlns:xsi=""http://www.w3.org/2001/XMLSchema-instance"">" & vbNewLine & _
-                                           "<mes_reportado>" & cboYear.Text & "-" & (cboMes.SelectedIndex + 1).ToString() & "</mes_reportado>" & vbNewLine & _
+                                           "<mes_reportado>" & cboYear.Text & "-" & (cboMes.SelectedIndex + 1).ToString("00") & "</mes_reportado>" & vbNewLine & _
                                            "<entidad>" & vbNewLine & _
                                            "<clave_organo_regulador>01-002</clave_organo_regulador>" & vbNewLine & _
                                            "<clave_entidad>40-060</clave_entidad>" & vbNewLine & _
@@ -173,8 +173,8 @@ Public Class frmTInternacional
         Dim mes As String = String.Empty
         Dim año As String = String.Empty
         Dim mesActual As String = String.Empty
-        ' Column 1 must hold the reported month as AAAA-M or AAAA-MM. Only the month part is
-        ' compared; the year is not.
+        ' Column 1 must hold the reported month as AAAA-M or AAAA-MM. Both the month part and
+        ' the year are compared.
         mesReportado = gridFTI.Columns(1).CellValue(gridFTI.Row)
         año = mesReportado.Substring(0, 4)
         mesActual = Month(DateTime.Now)
@@ -184,14 +184,14 @@ Public Class frmTInternacional
             mes = mesReportado.Substring(5, 2)
         End If
         ' This is the previous calendar month, with January wrapping to 12. Run in March, only
-        ' rows for month 2 return True, whatever their year.
+        ' rows for month 2 of the same year return True.
         If mesActual = 1 Then
             mesActual = 12
         Else
             mesActual = mesActual - 1
         End If
 
-        If Int(mes) = mesActual Then
+        If Int(mes) = mesActual And CInt(año) = DateTime.Now.AddMonths(-1).Year Then
             Return True
         Else
             Return False
@@ -224,6 +224,7 @@ Public Class frmTInternacional
         ' create my XML document
         Dim objXmlTextWriter As New Xml.XmlTextWriter(myFileName, System.Text.Encoding.UTF8)
         With objXmlTextWriter
+            Try
             .Formatting = Xml.Formatting.Indented
             .WriteStartDocument()  ' write XML Declaration
             .WriteStartElement("reporte")  ' open root element
@@ -522,7 +523,9 @@ Public Class frmTInternacional
             .WriteEndElement() 'end operaciones
             .WriteEndElement() 'end reporte
             .Flush()
+            Finally
             .Close()
+            End Try
         End With
     End Sub
 
