@@ -95,6 +95,7 @@ Public Class frmTipoCuenta
             chkActivo.Checked = GridMaster.Columns.Item(2).Value
 
             BtnEditar.Enabled = True
+            opcion = False
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)
