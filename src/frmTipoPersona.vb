@@ -101,6 +101,7 @@ Public Class frmTipoPersona
             ' A null MORAL shows as unchecked.
             chkActivo.Checked = CBool(IIf(IsDBNull(GridMaster.Columns(4).Value), 0, GridMaster.Columns(4).Value))
             BtnEditar.Enabled = True
+            opcion = False
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
