@@ -243,6 +243,26 @@ Public Class PreocupantesTests
         Assert.Equal({"Faltante confirmado", "PREOCUPANTE", "1", "US"}, r.Rows(0).ItemArray.Select(Function(x) CStr(x)).ToArray())
     End Sub
 
+    ' With the grid sorted (as a header click does), a double-click loads the row that is shown, not the table's row at that index.
+    <Fact>
+    Public Sub Sin_transaccion_ordenada_carga_el_registro_elegido()
+        Dim p = Plaza("PRE ORDEN", 30)
+        For Each nombre In {"ANA ORDEN", "ZOE ORDEN"}
+            Consulta("INSERT INTO OperacionesSinTran (IDPRODUCTO, IDPATRON, IDALARMA, NOMBRE, ApePaterno, ApeMaterno, RFC, CURP, FECHANACIMIENTO, DOMICILIO, COLONIA, CIUDAD, TELEFONO, ActividadEcon, NOTA, RAZON, IDESTATUSTRANSACCION, FECHADETECCION, FECHAOPERACION, PAISNACIONALIDAD) VALUES (8, 1, 3, @p0, 'X', 'X', 'RFC', 'CURP', @p1, 'Calle', 'Centro', @p2, '555', '9400001', 'nota', 'razon', 1, @p1, @p1, 'MX')", nombre, Dia, p(1))
+        Next
+        EnUI(Sub()
+                 Limpia()
+                 Dim frm As New OperPreoSinTran
+                 frm.Show()
+                 Dim vista = CType(CType(frm.BindingContext(frm.DataGrid1.DataSource, frm.DataGrid1.DataMember), CurrencyManager).List, DataView)
+                 vista.Sort = "NOMBRE DESC"
+                 frm.DataGrid1.CurrentRowIndex = vista.Find("ANA ORDEN")
+                 Invoca(frm.DataGrid1, "OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0))
+                 Assert.Equal("ANA ORDEN", frm.txtNombre.Text)
+                 frm.Close()
+             End Sub)
+    End Sub
+
     <Fact>
     Public Sub Relevantes_lista_por_producto_cliente_y_cuenta_exporta_y_limpia()
         Dim a = Operacion("PRE RELEVANTE", "BANCATRADICIONAL", 1, 180000D)
