@@ -263,6 +263,27 @@ Public Class PreocupantesTests
              End Sub)
     End Sub
 
+    ' The audit entry of a new worrying alarm records the reason as razon and the description as Nota, as the row stores them.
+    <Fact>
+    Public Sub Administracion_audita_razon_y_nota_como_se_guardan()
+        Dim a = Operacion("PRE AUDITA", "CREDITO", 8, 7000D)
+        EnUI(Sub()
+                 Limpia()
+                 Dim adm As New OperPreoAdmin
+                 adm.Show()
+                 adm.cboProducto.SelectedValue = 8
+                 adm.cboFuncionario.SelectedValue = a(0)
+                 adm.dtpFechaInicial.Value = Dia
+                 adm.dtpFechaFinal.Value = Dia
+                 adm.btnConsulta.PerformClick()
+                 Invoca(adm.DataGrid1, "OnDoubleClick", EventArgs.Empty)
+                 adm.txtRazon.Text = "Razon auditada"
+                 adm.txtDescripcion.Text = "Nota auditada"
+                 adm.BtnAlta.PerformClick()
+             End Sub)
+        Assert.Equal(1, Id("SELECT COUNT(*) FROM AUDITORIA WHERE IdSuceso = 114 AND CTxtAud LIKE '%razon = Razon auditada  Nota = Nota auditada'"))
+    End Sub
+
     <Fact>
     Public Sub Relevantes_lista_por_producto_cliente_y_cuenta_exporta_y_limpia()
         Dim a = Operacion("PRE RELEVANTE", "BANCATRADICIONAL", 1, 180000D)
