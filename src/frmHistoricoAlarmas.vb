@@ -320,11 +320,7 @@ Public Class frmHistoricoAlarmas
         Try
 
             Dim sVar As String
-            ' C1TrueDBGrid1.Row is the grid's current row. The values handed on are read from the
-            ' grid columns, not from dtRow.
-            Dim Pos As Integer = C1TrueDBGrid1.Row
-            Dim dtRow As DataRow
-            dtRow = clCmp.ds.Tables(0).Rows(Pos)
+            ' The values handed on are read from the grid columns of the current row.
             clsVaribles.VarIdCliente = C1TrueDBGrid1.Columns("IdCliente").Text
             sVar = C1TrueDBGrid1.Columns(0).Text
             ' "X" in column 0 opens the historic detail. Otherwise, rows whose column 1 is
@@ -448,9 +444,6 @@ Public Class frmHistoricoAlarmas
                 If nMsgBoxResult = MsgBoxResult.Yes Then
                     Try
                         Dim sVar As String
-                        Dim Pos As Integer = C1TrueDBGrid1.Row
-                        Dim dtRow As DataRow
-                        dtRow = clCmp.ds.Tables(0).Rows(Pos)
                         clsVaribles.ReportadoPor = C1TrueDBGrid1.Columns("ReportadoPor").Text
                         clsVaribles.Nombre = C1TrueDBGrid1.Columns("NOMBRE DEL CLIENTE").Text
                         clsVaribles.No_Referencia = C1TrueDBGrid1.Columns("NumeroReferencia").Text
