@@ -302,8 +302,6 @@ Public Class frmHistoricoAlarmasBI
             Dim NoFila As Integer
             Dim celda As String
             NoFila = Me.C1TrueDBGrid1.Row
-            Dim R As DataRow
-            R = clCmp.ds.Tables(0).Rows(NoFila)
             ' Set before either branch. CLng throws when the IdCliente cell is empty.
             clsVaribles.VarIdCliente = CLng(C1TrueDBGrid1.Columns("IdCliente").Text)
 
@@ -461,8 +459,6 @@ Public Class frmHistoricoAlarmasBI
                 Try
                     Dim NoFila As Integer
                     NoFila = Me.C1TrueDBGrid1.Row
-                    Dim R As DataRow
-                    R = clCmp.ds.Tables(0).Rows(NoFila)
                     clsVaribles.ReportadoPor = Me.C1TrueDBGrid1.Columns("ReportadoPor").Text
                     clsVaribles.Nombre = Me.C1TrueDBGrid1.Columns("NOMBRE DEL CLIENTE").Text
                     clsVaribles.No_Referencia = Me.C1TrueDBGrid1.Columns("NumeroReferencia").Text
