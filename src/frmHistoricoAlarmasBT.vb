@@ -393,11 +393,9 @@ Public Class frmHistoricoAlarmasBT
     Private Sub C1TrueDBGrid1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles C1TrueDBGrid1.DoubleClick
         Try
             Dim ActRow As Integer
-            Dim ligar As DataRow
             Dim sts As String
 
             ActRow = C1TrueDBGrid1.Row
-            ligar = clCmp.ds.Tables(0).Rows(ActRow)
             ' Set for both branches before either dialog opens, because the detail forms read the
             ' selection from these shared fields. A blank IdCliente makes CLng throw, and the
             ' Catch reports it.
@@ -579,10 +577,8 @@ Public Class frmHistoricoAlarmasBT
 
                 Try
                     Dim ActRow As Integer
-                    Dim ligar As DataRow
 
                     ActRow = C1TrueDBGrid1.Row
-                    ligar = clCmp.ds.Tables(0).Rows(ActRow)
 
                     clsVaribles.ReportadoPor = C1TrueDBGrid1.Columns("ReportadoPor").Text
                     clsVaribles.Nombre = Me.C1TrueDBGrid1.Columns("NOMBRE DEL CLIENTE").Text
