@@ -59,11 +59,12 @@ Public Class frmDetalleHistoricoBI
             C1TrueDBGrid1.Splits(0).DisplayColumns("Historico").Width = 30
             C1TrueDBGrid1.Splits(0).DisplayColumns("Historico").Visible = False
             ' The grid starts hidden in the designer and is shown only here. Any failure above
-            ' leaves it hidden and the count unchanged, with no message.
+            ' leaves it hidden and the count unchanged, and is shown in a message.
             C1TrueDBGrid1.Visible = True
             Dim nTotRows As Integer = clCmp.ds.Tables(0).Rows.Count
             LblNumReg.Text = "Elementos: " & nTotRows
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "ZENLERIO", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
