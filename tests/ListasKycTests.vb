@@ -467,6 +467,25 @@ Public Class ListasKycTests
     End Sub
 
     <Fact>
+    Public Sub Alarmas_KYC_revision_por_vencer_es_el_mes_anterior_al_vencido()
+        ' verifriesgo gives 1 month for ALTO: review due 12 months after FECHA_PRORROGA, VENCIDO from 1 month before.
+        Dim proximo = Cliente("KYC-PV1", "AAA REVISION POR VENCER", 2)
+        Consulta("INSERT INTO KYC_MODELORIESGO (idcliente, RIESGO) VALUES (@p0, 'ALTO RIESGO')", proximo)
+        Consulta("INSERT INTO KYC_CHECKLIST (idcliente, Id_DoctoCheckList, CUMPLE, FECHA_PRORROGA) VALUES (@p0, 3, 1, @p1)", proximo, Date.Today.AddMonths(-10))
+        Dim vencido = Cliente("KYC-PV2", "AAA REVISION VENCIDA", 2)
+        Consulta("INSERT INTO KYC_MODELORIESGO (idcliente, RIESGO) VALUES (@p0, 'ALTO RIESGO')", vencido)
+        Consulta("INSERT INTO KYC_CHECKLIST (idcliente, Id_DoctoCheckList, CUMPLE, FECHA_PRORROGA) VALUES (@p0, 3, 1, @p1)", vencido, Date.Today.AddMonths(-12))
+        EnUI(Sub()
+                 Limpia()
+                 Dim a As New FrmAlarmas
+                 a.Show()
+                 Dim revision = CType(a.Grid2.DataSource, DataSet).Tables("Tabla").Rows.Cast(Of DataRow).Where(Function(r) CStr(r(1)).StartsWith("AAA REVISION")).Select(Function(r) CStr(r(1)) & "|" & CStr(r(0))).OrderBy(Function(x) x)
+                 Assert.Equal({"AAA REVISION POR VENCER|POR VENCER", "AAA REVISION VENCIDA|VENCIDO"}, revision)
+                 a.Close()
+             End Sub)
+    End Sub
+
+    <Fact>
     Public Sub AlarmasKYC_perfil_transaccional_rebasado_y_mes_sin_tipo_de_cambio()
         Dim id = Cliente("KYC-PT1", "AAA PERFIL REBASADO", 1)
         Consulta("INSERT INTO KYC_PERFILTRANSACCIONAL VALUES (@p0, 1000, 5)", id)
