@@ -171,6 +171,32 @@ Public Class InusualesTests
     End Sub
 
     <Fact>
+    Public Sub Revision_credito_filtra_por_cliente_y_cuenta()
+        Dim dia As New Date(2041, 4, 12)
+        Dim c = Cliente("INU CREDITO FILTRO", "INU-CRF-1")
+        Alarma(Operacion("CREDITO", c(1), 700D, dia, "REF-CRF-1"), 8, 2, 2, dia)
+        Dim otro = Cliente("INU CREDITO OTRO", "INU-CRF-2")
+        Alarma(Operacion("CREDITO", otro(1), 800D, dia, "REF-CRF-2"), 8, 2, 2, dia)
+        EnUI(Sub()
+                 Limpia()
+                 Dim frm As New InusualesCredito
+                 frm.Show()
+                 frm.dtpFechaInicio.Value = dia
+                 frm.dtpFechaFin.Value = dia
+                 frm.cmbPatron.SelectedIndex = -1
+                 frm.cmbStatus.SelectedIndex = -1
+                 frm.cmbCliente.SelectedValue = c(0)
+                 Despliega(frm.cmbCuenta)
+                 frm.cmbCuenta.SelectedValue = "INU-CRF-1"
+                 Pulsa(frm.tlbInusualesDivisas, frm.btnConsultar)
+                 Assert.Equal(1, frm.C1TrueDBGrid1.RowCount)
+                 Assert.Equal("REF-CRF-1", frm.C1TrueDBGrid1.Columns("NumeroReferencia").Text)
+                 frm.Close()
+             End Sub)
+        Assert.Empty(Mensajes)
+    End Sub
+
+    <Fact>
     Public Sub Historico_BI_marca_cliente_con_historia_y_su_detalle_la_muestra()
         Dim c = Cliente("INU HISTORIA", "INU-HIS-1")
         Dim antes = Operacion("BANCAINTERNACIONAL", c(1), 500D, New Date(2041, 1, 5), "REF-HIS-1")
