@@ -322,6 +322,27 @@ Public Class ListasKycTests
              End Sub)
     End Sub
 
+    ' A physical person with one of the two obligatory documents and one not obligatory complies only in part.
+    <Fact>
+    Public Sub ChekList_fisica_cuenta_solo_documentos_obligatorios()
+        Dim id = Cliente("KYC-CK4", "AAA CHECK FISICA PARCIAL", 1)
+        For Each d In {13, 15}
+            Consulta("INSERT INTO KYC_CHECKLIST (idcliente, Id_DoctoCheckList, CUMPLE) VALUES (@p0, @p1, 1)", id, d)
+        Next
+        EnUI(Sub()
+                 Limpia()
+                 Dim f As New FrmChekList
+                 f.Show()
+                 f.RDBFisica.Checked = True
+                 Dim nombres = Function() CType(f.GrdBusqueda.DataSource, DataSet).Tables("Tabla").Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Nombre Cliente"))).ToList()
+                 f.BTCumple.PerformClick()
+                 Assert.DoesNotContain("AAA CHECK FISICA PARCIAL", nombres())
+                 f.BTNCumple.PerformClick()
+                 Assert.Contains("AAA CHECK FISICA PARCIAL", nombres())
+                 f.Close()
+             End Sub)
+    End Sub
+
     <Fact>
     Public Sub Cartas_lista_por_estatus_y_FrmDoctosCh_muestra_e_inserta_documentos_del_cliente_de_ChekList()
         Dim id = Cliente("KYC-DC1", "AAA DOCTOS AUTORIZADO", 1)
