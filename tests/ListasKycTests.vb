@@ -437,6 +437,33 @@ Public Class ListasKycTests
         Assert.Equal(New Date(2026, 4, 3), CDate(r(1)))
     End Sub
 
+    ' A culture that writes the month first still stores the verification date of FrmDoctosCh as the picked day.
+    <Fact>
+    Public Sub Fechas_en_en_US_DoctosCh_guarda_el_dia_elegido()
+        Dim id = Cliente("KYC-US1", "AAA FECHAS US", 1)
+        Consulta("INSERT INTO KYC_CHECKLIST (idcliente, Id_DoctoCheckList, CUMPLE) VALUES (@p0, 16, 0)", id)
+        EnUI(Sub()
+                 Dim cultura = Threading.Thread.CurrentThread.CurrentCulture
+                 Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+                 Try
+                     Limpia()
+                     clsVaribles.IDCliente = id
+                     clsVaribles.TipoPersona = 1
+                     Dim d As New FrmDoctosCh
+                     d.Show()
+                     d.LSTDoctos.SelectedValue = 16
+                     Evento(d.LSTDoctos, "OnClick")
+                     d.DTPfecha_vigencia.Value = New Date(2026, 4, 3)
+                     d.BTActuaizar.PerformClick()
+                     Assert.Equal("Actualizacion Realizada con Exito ", Mensajes.Single())
+                     d.Close()
+                 Finally
+                     Threading.Thread.CurrentThread.CurrentCulture = cultura
+                 End Try
+             End Sub)
+        Assert.Equal(New Date(2026, 4, 3), CDate(Valor("SELECT FECHA_PRORROGA FROM KYC_CHECKLIST WHERE idcliente = @p0", id)))
+    End Sub
+
     <Fact>
     Public Sub Alertas_de_vigencia_y_clientes_sin_KYC()
         Dim vencido = Cliente("KYC-AL1", "AAA ALERTA VENCIDO", 2)
