@@ -39,6 +39,7 @@ Public Class frmModificarTransfeInfo
 
             Else
                 notAuditoria = Nothing
+                MsgBox(retVal)
             End If
         End If
     End Sub
