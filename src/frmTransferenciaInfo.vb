@@ -24,6 +24,7 @@ Public Class frmTransferenciaInfo
             Nw.txtC2.Text = objTInt.campo2
             Nw.txtC3.Text = objTInt.campo3
             Nw.ShowDialog()
+            Nw.Dispose()
         End If
 
     End Sub
