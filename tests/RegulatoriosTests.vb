@@ -170,6 +170,35 @@ Public Class RegulatoriosTests
     End Sub
 
     <Fact>
+    Public Sub FTI_modificatorio_sin_folio_general_previo_numera_desde_uno_y_lee_el_mes_sin_espacios()
+        Dim mes = Now.AddMonths(-1)
+        Consulta("DELETE FROM FTI")
+        Consulta("INSERT INTO FTI (mes_reportado, clave_organo_regulador, clave_entidad, folio_consecutivo, fecha, nombre_pf) VALUES (@p0, '01-002', '40-060', 'FTI00000009', @p1, 'ROSA')", mes.ToString("yyyy-MM"), mes.ToString("yyyyMM") & "15")
+        Try
+            EnUI(Sub()
+                     Limpia()
+                     Dim fti As New frmTInternacional
+                     fti.Show()
+                     fti.cboYear.SelectedItem = mes.Year
+                     fti.cboMes.SelectedIndex = mes.Month - 1
+                     fti.btnConsultar.PerformClick()
+                     Elige(fti.gridFTI, "IdFTI", CInt(Consulta("SELECT IdFTI FROM FTI").Rows(0)(0)))
+                     AlAbrir(Of frmDetalleFTI)(Sub(d)
+                                                     d.TextBox1.Text = " " & d.TextBox1.Text
+                                                     d.cmdGen.PerformClick()
+                                                 End Sub)
+                     fti.btnModificatorio.PerformClick()
+                     fti.Close()
+                     Assert.Equal({"Se actualizaron los datos"}, Mensajes.ToArray())
+                 End Sub)
+            Dim nuevo = Consulta("SELECT mes_reportado, folio_consecutivo, FOLIOGENERAL FROM FTI WHERE folio_previo = 'FTI00000009'").Rows(0)
+            Assert.Equal({Now.ToString("yyyy-MM"), "FTI000000091", "1"}, nuevo.ItemArray.Select(Function(v) Convert.ToString(v)).ToArray())
+        Finally
+            Consulta("DELETE FROM FTI")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub FCC_consulta_el_trimestre_genera_su_XML_y_crea_el_modificatorio()
         Consulta("INSERT INTO FCC (trimestre_reportado, clave_organo_regulador, clave_entidad, folio_consecutivo, fecha, clave_sucursal, numero_cheque, moneda_cheque, monto_cheque, nombre_beneficiario, medio_liquidacion_expedicion, nombre_cliente_pf, apellido_paterno_cliente_pf, actividad_economica_cliente_pf, domicilio_nacional_unificado, numero_telefono, IdTransaccion) VALUES (@p0, '01-002', '40-060', 'FCC1', '20310415', '001', 'CH-77', 'MXN', '9000.00', 'PEDRO SOL', '01', 'MARIA', 'GIL', '1234567', 'AV UNO 5', '5557777', 77)", (Now.Year + 1) & "-2")
         Dim archivo = Path.Combine(Carpeta("fcc"), "FCC.xml")
