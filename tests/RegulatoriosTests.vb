@@ -199,6 +199,29 @@ Public Class RegulatoriosTests
     End Sub
 
     <Fact>
+    Public Sub FTI_del_mes_anterior_de_otro_año_no_se_modifica()
+        Dim mes = Now.AddMonths(-13)
+        Consulta("INSERT INTO FTI (mes_reportado, folio_consecutivo, fecha) VALUES (@p0, 'FTI00000011', @p1)", mes.ToString("yyyy-MM"), mes.ToString("yyyyMM") & "15")
+        Try
+            EnUI(Sub()
+                     Dim fti As New frmTInternacional
+                     fti.Show()
+                     fti.cboYear.SelectedItem = mes.Year
+                     fti.cboMes.SelectedIndex = mes.Month - 1
+                     fti.btnConsultar.PerformClick()
+                     Elige(fti.gridFTI, "IdFTI", CInt(Consulta("SELECT IdFTI FROM FTI WHERE folio_consecutivo = 'FTI00000011'").Rows(0)(0)))
+                     Dim habilitado As Boolean = True
+                     AlAbrir(Of frmDetalleFTI)(Sub(d) habilitado = d.cmdGen.Enabled)
+                     fti.btnModificatorio.PerformClick()
+                     fti.Close()
+                     Assert.False(habilitado)
+                 End Sub)
+        Finally
+            Consulta("DELETE FROM FTI WHERE folio_consecutivo = 'FTI00000011'")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub FCC_consulta_el_trimestre_genera_su_XML_y_crea_el_modificatorio()
         Consulta("INSERT INTO FCC (trimestre_reportado, clave_organo_regulador, clave_entidad, folio_consecutivo, fecha, clave_sucursal, numero_cheque, moneda_cheque, monto_cheque, nombre_beneficiario, medio_liquidacion_expedicion, nombre_cliente_pf, apellido_paterno_cliente_pf, actividad_economica_cliente_pf, domicilio_nacional_unificado, numero_telefono, IdTransaccion) VALUES (@p0, '01-002', '40-060', 'FCC1', '20310415', '001', 'CH-77', 'MXN', '9000.00', 'PEDRO SOL', '01', 'MARIA', 'GIL', '1234567', 'AV UNO 5', '5557777', 77)", (Now.Year + 1) & "-2")
         Dim archivo = Path.Combine(Carpeta("fcc"), "FCC.xml")
