@@ -105,6 +105,7 @@ Public Class frmFiguraLegal
             txtNombre.Text = GridMaster.Columns(1).Value
             txtTraducion.Text = GridMaster.Columns(2).Value
             BtnEditar.Enabled = True
+            opcion = False
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
