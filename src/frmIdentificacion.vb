@@ -91,6 +91,7 @@ Public Class frmIdentificacion
             ' A null Activo is shown as unchecked.
             chkActivo.Checked = IIf(IsDBNull(GridMaster.Columns(2).Value), 0, GridMaster.Columns(2).Value)
             BtnEditar.Enabled = True
+            opcion = False
         Catch ex As Exception
             MessageBox.Show(ex.Message)
 
