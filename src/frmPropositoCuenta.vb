@@ -92,6 +92,7 @@ Public Class frmPropositoCuenta
             Me.txtNombre.Text = Me.GridMaster.Columns(1).Value
             Me.chkActivo.Checked = Me.GridMaster.Columns(2).Value
             Me.BtnEditar.Enabled = True
+            opcion = False
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
