@@ -100,6 +100,7 @@ Public Class frmRazonesUSDMX
             txtNombre.Text = GridMaster.Columns(1).Value
             chkActivo.Checked = GridMaster.Columns(2).Value
             BtnEditar.Enabled = True
+            opcion = False
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
