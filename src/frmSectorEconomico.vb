@@ -104,6 +104,7 @@ Public Class frmSectorEconomico
             txtNombre.Text = GridMaster.Columns(1).Value
             chkActivo.Checked = GridMaster.Columns(2).Value
             BtnEditar.Enabled = True
+            opcion = False
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
