@@ -97,6 +97,7 @@ Public Class frmTipoDomicilio
             txtNombre.Text = CStr(GridMaster.Columns(1).Value)
 
             Me.BtnEditar.Enabled = True
+            opcion = False
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
