@@ -140,7 +140,7 @@ Partial Class frmRelacionCuenta
         Me.BtnEditar.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.BtnEditar.UseVisualStyleBackColor = True
         '
-        'frmCuentasUSD
+        'frmRelacionCuenta
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
@@ -157,9 +157,9 @@ Partial Class frmRelacionCuenta
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.MaximizeBox = False
         Me.MinimizeBox = False
-        Me.Name = "frmCuentasUSD"
+        Me.Name = "frmRelacionCuenta"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
-        Me.Text = "Cuentas USD"
+        Me.Text = "Relación de Cuenta"
         CType(Me.GridMaster, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
         Me.PerformLayout()
