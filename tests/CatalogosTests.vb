@@ -97,6 +97,31 @@ Public Class CatalogosTests
     End Sub
 
     <Fact>
+    Public Sub Catalogos_simples_tras_Agregar_actualizan_la_fila_cargada_sin_duplicarla()
+        EnSesion(Sub()
+                     For Each s In Simples
+                         Dim tabla As String = s(1), id As String = s(2), campo As String = s(3)
+                         Dim f = Abre(Activator.CreateInstance(CType(s(0), Type)))
+                         Clic(f, "BtnAgregar")
+                         C(f, "txtNombre").Text = "Fila " & tabla
+                         If f.Controls.Find("txtTraducion", True).Any Then C(f, "txtTraducion").Text = "Legal figure"
+                         If f.Controls.Find("txtId", True).Any Then C(f, "txtId").Text = "9102"
+                         If f.Controls.Find("txtAlias", True).Any Then C(f, "txtAlias").Text = "AL" : C(f, "txtCalif").Text = "7"
+                         Clic(f, "BtnOk")
+                         Dim clave = Consulta("SELECT " & id & " FROM " & tabla & " WHERE " & campo & " = @p0", "Fila " & tabla).Rows(0)(0)
+
+                         Clic(f, "BtnAgregar")
+                         DobleClic(CType(C(f, "GridMaster"), C1TrueDBGrid), 0, clave)
+                         C(f, "txtNombre").Text = "Otra " & tabla
+                         Clic(f, "BtnOk")
+                         Dim filas = Consulta("SELECT " & id & " FROM " & tabla & " WHERE " & campo & " IN (@p0, @p1)", "Fila " & tabla, "Otra " & tabla)
+                         Assert.True(1 = filas.Rows.Count AndAlso CStr(clave) = CStr(filas.Rows(0)(0)), tabla & " " & String.Join("|", Mensajes))
+                         f.Close()
+                     Next
+                 End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Catalogo_simple_rechaza_nombre_vacio_y_no_graba()
         EnSesion(Sub()
                      Dim f = Abre(New frmTipoPersona)
