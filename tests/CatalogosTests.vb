@@ -122,6 +122,31 @@ Public Class CatalogosTests
     End Sub
 
     <Fact>
+    Public Sub Sucursal_guarda_el_CP_con_su_cero_y_tras_Agregar_actualiza_la_cargada()
+        Consulta("INSERT INTO Cat_Estado (IdEstado, Estado) VALUES (9501, 'ESTADO SUCURSAL')")
+        Consulta("INSERT INTO CAT_PLAZA (IDPLAZA, PLAZA, ALIASID, IdEstado) VALUES (9501, 'PLAZA SUCURSAL', '9501', 9501)")
+        EnSesion(Sub()
+                     Dim f As New frmSucursal
+                     Abre(f)
+                     f.BtnAgregar.PerformClick()
+                     f.cboEstado.SelectedValue = 9501
+                     f.cboPlaza.SelectedValue = "9501"
+                     f.txtNombre.Text = "SUCURSAL CENTRO"
+                     f.txtAlias.Text = "CEN"
+                     f.txtCP.Text = "01000"
+                     f.BtnOk.PerformClick()
+                     Dim id = Consulta("SELECT IDSUCURSAL FROM CAT_SUCURSAL WHERE NOMBRESUCURSAL = 'SUCURSAL CENTRO' AND CODIGOPOSTAL = '01000'").Rows(0)(0)
+                     f.BtnAgregar.PerformClick()
+                     DobleClic(f.GridMaster, 0, id)
+                     f.txtNombre.Text = "SUCURSAL NORTE"
+                     f.BtnOk.PerformClick()
+                     Assert.Equal(CStr(id), String.Join("|", Consulta("SELECT IDSUCURSAL FROM CAT_SUCURSAL WHERE NOMBRESUCURSAL LIKE 'SUCURSAL %'").Rows.Cast(Of DataRow).Select(Function(r) r(0))))
+                     Assert.Equal({"Operacion Satisfactoria ", "Operacion Satisfactoria "}, Mensajes.ToArray())
+                     f.Close()
+                 End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Catalogo_simple_rechaza_nombre_vacio_y_no_graba()
         EnSesion(Sub()
                      Dim f = Abre(New frmTipoPersona)
