@@ -147,6 +147,27 @@ Public Class CatalogosTests
     End Sub
 
     <Fact>
+    Public Sub Canal_editado_guarda_su_alias_y_lo_conserva_si_no_cambia()
+        Consulta("INSERT INTO Cat_Canal (Canal, AliasId, Activo) VALUES ('CANAL CON ALIAS', 'CA1', 1)")
+        Dim id = Consulta("SELECT IdCanal FROM Cat_Canal WHERE Canal = 'CANAL CON ALIAS'").Rows(0)(0)
+        EnSesion(Sub()
+                     Dim f As New FrmCanales
+                     Abre(f)
+                     DobleClic(f.GridMaster, "CLAVE", id)
+                     f.BtnEditar.PerformClick()
+                     f.txtNombre.Text = "CANAL RENOMBRADO"
+                     f.BtnOk.PerformClick()
+                     Assert.Equal("CANAL RENOMBRADO|CA1", String.Join("|", Consulta("SELECT Canal, AliasId FROM Cat_Canal WHERE IdCanal = @p0", id).Rows(0).ItemArray))
+                     DobleClic(f.GridMaster, "CLAVE", id)
+                     f.BtnEditar.PerformClick()
+                     f.TXTAlias.Text = "CA2"
+                     f.BtnOk.PerformClick()
+                     Assert.Equal("CANAL RENOMBRADO|CA2", String.Join("|", Consulta("SELECT Canal, AliasId FROM Cat_Canal WHERE IdCanal = @p0", id).Rows(0).ItemArray))
+                     f.Close()
+                 End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Catalogo_simple_rechaza_nombre_vacio_y_no_graba()
         EnSesion(Sub()
                      Dim f = Abre(New frmTipoPersona)
