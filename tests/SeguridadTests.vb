@@ -221,6 +221,31 @@ Public Class SeguridadTests
     End Sub
 
     <Fact>
+    Public Sub Grupo_de_riesgo_nuevo_copia_un_solo_valor_por_parametro_y_tras_Agregar_renombra_el_cargado()
+        Consulta("INSERT INTO GRUPOSRIESGO (Descripcion) VALUES ('UNO SEC')")
+        Consulta("INSERT INTO GRUPOPARAMETRO SELECT MAX(IdGrupoRiesgo), 5, 100 FROM GRUPOSRIESGO")
+        Consulta("INSERT INTO GRUPOSRIESGO (Descripcion) VALUES ('DOS SEC')")
+        Consulta("INSERT INTO GRUPOPARAMETRO SELECT MAX(IdGrupoRiesgo), 5, 300 FROM GRUPOSRIESGO")
+        EnUI(Sub()
+                 Limpia()
+                 Dim f As New frmGrupoRiesgo
+                 f.Show()
+                 f.BtnAgregar.PerformClick()
+                 f.txtNombre.Text = "TRES SEC"
+                 f.BtnOk.PerformClick()
+                 Dim id = CInt(Valor("SELECT IdGrupoRiesgo FROM GRUPOSRIESGO WHERE Descripcion = 'TRES SEC'"))
+                 Assert.Equal("300.0000", String.Join("|", Consulta("SELECT VALOR FROM GRUPOPARAMETRO WHERE IDGRUPORIESGO = @p0 AND IDPARAMETRO = 5", id).Rows.Cast(Of DataRow).Select(Function(r) r(0))))
+                 f.BtnAgregar.PerformClick()
+                 Selecciona(f.GridMaster, "IdGrupoRiesgo", id)
+                 Invoca(f.GridMaster, "OnDoubleClick", EventArgs.Empty)
+                 f.txtNombre.Text = "CUATRO SEC"
+                 f.BtnOk.PerformClick()
+                 Assert.Equal(CStr(id), String.Join("|", Consulta("SELECT IdGrupoRiesgo FROM GRUPOSRIESGO WHERE Descripcion IN ('TRES SEC', 'CUATRO SEC')").Rows.Cast(Of DataRow).Select(Function(r) r(0))))
+                 f.Close()
+             End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Parametro_de_grupo_se_guarda_carga_y_borra()
         Consulta("INSERT INTO GRUPOSRIESGO (Descripcion) VALUES ('MEDIO SEC')")
         Dim grupo = CInt(Valor("SELECT MAX(IdGrupoRiesgo) FROM GRUPOSRIESGO"))
