@@ -549,6 +549,34 @@ Public Class RegulatoriosTests
     End Sub
 
     <Fact>
+    Public Sub Solicitud_de_informacion_de_un_fideicomiso_lista_solo_las_operaciones_del_elegido()
+        Catalogos()
+        For Each id In {93601, 93602}
+            Consulta("INSERT INTO CLIENTE (idcliente, NIC, CLIENTENOM, TipoPersona, RFC) VALUES (@p0, @p1, @p1, 7, 'FPR900101AB1')", id, "N" & id)
+            Consulta("INSERT INTO CUENTA (IdCuenta, idcliente, no_cuenta, IdProducto) VALUES (@p0, @p0, @p1, 1)", id, "CTA" & id)
+            Consulta("INSERT INTO BANCATRADICIONAL (IdTransaccion, IdCuenta, IdTipoOperacion, IdInstrumentoMonetario, IdMoneda, Monto, Fecha, NumeroReferencia) VALUES (@p0, @p0, 1, 2, 1, 700, '2034-02-01 10:00:00', @p1)", id, "FI" & id)
+        Next
+        EnUI(Sub()
+                 Dim cultura = Threading.Thread.CurrentThread.CurrentCulture
+                 Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-MX") ' the date search writes dates as the culture does
+                 Try
+                     Limpia()
+                     Dim f As New FrmRepInterExt
+                     f.Show()
+                     f.CboTipoPersona.Text = "FIDEICOMISO"
+                     f.DTOperFeInicio.Value = #2/1/2034#
+                     f.DTOperFeFin.Value = #2/28/2034#
+                     CeldaDobleClic(f.DGVClientes, f.DGVClientes.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells("IDCLIENTE").Value) = 93601).Index)
+                     Assert.Equal({"FI93601"}, f.DGVOperaciones.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("NUMEROREFERENCIA").Value)).ToArray())
+                     f.Close()
+                     Assert.Empty(Mensajes)
+                 Finally
+                     Threading.Thread.CurrentThread.CurrentCulture = cultura
+                 End Try
+             End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Solicitud_de_informacion_de_un_fideicomiso_guardada_se_carga_con_sus_operaciones()
         Catalogos()
         Consulta("INSERT INTO CLIENTE (idcliente, NIC, CLIENTENOM, TipoPersona, RFC) VALUES (93501, 'N93501', 'FIDEICOMISO PRUEBA', 7, 'FPR900101AB1')")
