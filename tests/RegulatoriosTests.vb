@@ -458,6 +458,27 @@ Public Class RegulatoriosTests
     End Sub
 
     <Fact>
+    Public Sub Correo_de_reporte_anonimo_cargado_tras_agregar_se_actualiza_sin_duplicarse()
+        Consulta("DELETE FROM EMailReporteAnonimo")
+        Consulta("INSERT INTO EMailReporteAnonimo (EMail_RA, Estatus) VALUES ('oc@banco.mx', 1)")
+        EnUI(Sub()
+                 Limpia()
+                 Dim m As New frmEmailAnonimo
+                 m.Show()
+                 m.BtnAgregar.PerformClick()
+                 m.GridMaster.Row = 0
+                 DobleClic(m.GridMaster)
+                 m.chkActivo.Checked = False
+                 m.BtnOk.PerformClick()
+                 m.Close()
+                 Assert.Equal({"Operacion Satisfactoria "}, Mensajes.ToArray())
+             End Sub)
+        Dim correos = Consulta("SELECT EMail_RA, Estatus FROM EMailReporteAnonimo").Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & CBool(r(1))).ToArray()
+        Consulta("DELETE FROM EMailReporteAnonimo") ' the list test expects only its own addresses
+        Assert.Equal({"oc@banco.mx False"}, correos)
+    End Sub
+
+    <Fact>
     Public Sub SITI_inusuales_muestra_las_alarmas_del_periodo_elegido()
         Alarma(92001, 2, #6/3/2032#, 0)
         Alarma(92002, 2, #6/20/2032#, 0)
