@@ -388,6 +388,28 @@ Public Class RegulatoriosTests
     End Sub
 
     <Fact>
+    Public Sub Aviso_sin_fecha_de_firma_se_carga_con_sus_personas()
+        Catalogos()
+        Consulta("INSERT INTO IEF_AVISOS (IDAVISO, ID_ORG_REGULADOR, CLAVE_INSTITUCION, FECHA_FIRMA, TIPO_VIGENCIA, OBJETO_CONVENIO, CLAVE_PAIS, UNIFICADO, ESTATUS) VALUES (9001, '1002', '40060', NULL, 1, 'CONVENIO SIN FECHA', 'US', 1, 'A')")
+        Consulta("INSERT INTO IEF_PERSONASAUT (IDAVISO, NOMBRE, AP_PAT, AP_MAT, RFC, CURP, CARGO, TIPO) VALUES (9001, 'LUIS', 'DIAZ', 'MORA', 'DIML800101AB1', '', '', '1')")
+        Try
+            EnUI(Sub()
+                     Limpia()
+                     Dim f As New FrmAvisos
+                     f.Show()
+                     Elige(f.DgvAvisos, "IDAVISO", 9001)
+                     Assert.Equal("CONVENIO SIN FECHA", f.TxtObjeto.Text)
+                     Assert.Equal("LUIS", CStr(f.DgvPersonas.Rows(0).Cells("nombre").Value))
+                     f.Close()
+                     Assert.Empty(Mensajes)
+                 End Sub)
+        Finally
+            Consulta("DELETE FROM IEF_PERSONASAUT WHERE IDAVISO = 9001")
+            Consulta("DELETE FROM IEF_AVISOS WHERE IDAVISO = 9001")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Lineas_de_transferencia_se_consultan_por_mes_y_se_editan_en_su_dialogo()
         Consulta("INSERT INTO TransferenciaInternacional (Fecha, Campo1, Campo2, Campo3) VALUES ('2029-03-05', 'A1', 'B1', 'C1'), ('2029-03-20', 'A2', 'B2', 'C2'), ('2029-04-01', 'A3', 'B3', 'C3')")
         Dim pantallas As New Dictionary(Of Form, Type) From {{New frmTransferenciaInfo, GetType(frmModificarTransfeInfo)}, {New frmAcuerdoTransfeInfo, GetType(frmModificarAcuerdoTransInfo)}, {New frmRep6, GetType(frmModificarRep6)}}
