@@ -410,6 +410,27 @@ Public Class RegulatoriosTests
     End Sub
 
     <Fact>
+    Public Sub Informe_nuevo_tras_uno_vencido_empieza_hoy()
+        Catalogos()
+        Consulta("INSERT INTO IEF_INFORMES (IDINFORME, ID_ORG_REGULADOR, CLAVE_INSTITUCION, FECHA_FIRMA, TIPO_VIGENCIA, INICIO_VIGENCIA, FIN_VIGENCIA, OBJETO_CONVENIO, CLAVE_PAIS, UNIFICADO, ESTATUS) VALUES (9001, '1002', '40060', '2020-01-01', 2, '2020-01-01', '2020-12-31', 'INFORME VENCIDO', 'US', 1, 'A')")
+        Try
+            EnUI(Sub()
+                     Limpia()
+                     Dim f As New FrmInformes
+                     f.Show()
+                     Elige(f.DgvInformes, "IDINFORME", 9001)
+                     Assert.Equal(#12/31/2020#, f.DtpFechaFin.Value)
+                     f.BtnNuevo.PerformClick()
+                     Assert.Equal(Today, f.DtpFechaIni.Value)
+                     f.Close()
+                     Assert.Empty(Mensajes)
+                 End Sub)
+        Finally
+            Consulta("DELETE FROM IEF_INFORMES WHERE IDINFORME = 9001")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Lineas_de_transferencia_se_consultan_por_mes_y_se_editan_en_su_dialogo()
         Consulta("INSERT INTO TransferenciaInternacional (Fecha, Campo1, Campo2, Campo3) VALUES ('2029-03-05', 'A1', 'B1', 'C1'), ('2029-03-20', 'A2', 'B2', 'C2'), ('2029-04-01', 'A3', 'B3', 'C3')")
         Dim pantallas As New Dictionary(Of Form, Type) From {{New frmTransferenciaInfo, GetType(frmModificarTransfeInfo)}, {New frmAcuerdoTransfeInfo, GetType(frmModificarAcuerdoTransInfo)}, {New frmRep6, GetType(frmModificarRep6)}}
