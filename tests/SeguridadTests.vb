@@ -76,6 +76,24 @@ Public Class SeguridadTests
     End Sub
 
     <Fact>
+    Public Sub Usuario_repetido_no_se_da_por_guardado()
+        Consulta("INSERT INTO USUARIO (Nombre, Usuario, IdPerfil, ACTIVO) VALUES ('Repetido', 'repsec', 1, 1)")
+        EnUI(Sub()
+                 Limpia()
+                 Dim f As New UsuarioM
+                 f.Show()
+                 f.txtNombre.Text = "Otro" : f.txtAPaterno.Text = "Sec" : f.txtAMaterno.Text = "Dos" : f.txtUsuario.Text = "repsec"
+                 f.cmbPerfil.SelectedValue = 1
+                 f.chkBloquear.Checked = True
+                 f.BtnAlta.PerformClick()
+                 Assert.DoesNotContain("Operacion Satisfactoria ", Mensajes)
+                 Assert.Equal("Repetido", Valor("SELECT Nombre FROM USUARIO WHERE Usuario = 'repsec'"))
+                 Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM AUDITORIA WHERE CTxtAud LIKE '%Usuario = repsec%'")))
+                 f.Close()
+             End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Perfil_nuevo_guarda_sus_permisos_y_el_menu_los_respeta()
         EnUI(Sub()
                  Limpia()
