@@ -25,7 +25,7 @@ CREATE TABLE USUARIO (
   FecUltConexion DATETIME
 );
 -- One check box of the Permiso screen: IdPermiso is its Tag, Control its Name, Etiqueta its Text,
--- Modulo the module Permiso.2.vb saves it under, Boton the button of the SIARA module it enables.
+-- Modulo the module Permiso.GuardarYCasillas.vb saves it under, Boton the button of the SIARA module it enables.
 CREATE TABLE CAT_PERMISO (
   IdPermiso INT PRIMARY KEY,
   Modulo INT NOT NULL,
@@ -265,7 +265,7 @@ CREATE TABLE DIRAGENCIA (iddiragencia INT AUTO_INCREMENT PRIMARY KEY, nombre VAR
 CREATE TABLE OFICINA (Idoficina INT AUTO_INCREMENT PRIMARY KEY, nombre VARCHAR(200), lineadenegocio VARCHAR(100), IdAplicativoVELDAZO INT);
 
 -- Clients and accounts. CLIENTENOM is the name (persona fisica) or razon social (moral); TipoPersona 1 fisica, 2 moral,
--- 7 fideicomiso as FrmChekList/Popup/FrmRepInterExt.7 read it (FrmRepInterExt.5 reads the opposite, see notes).
+-- 7 fideicomiso as FrmChekList/Popup/FrmRepInterExt.RenglonesYBusquedas read it (FrmRepInterExt.Rutinas reads the opposite, see notes).
 CREATE TABLE CLIENTE (
   idcliente INT AUTO_INCREMENT PRIMARY KEY,
   NIC VARCHAR(20),
