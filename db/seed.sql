@@ -3,7 +3,7 @@
 SET SESSION sql_mode = 'MSSQL';
 SET NAMES utf8mb4;
 
--- Check boxes of the Permiso screen (Permiso*.Designer.vb): Tag, the module Permiso.2.vb saves it under, Name, Text;
+-- Check boxes of the Permiso screen (Permiso*.Designer.vb): Tag, the module Permiso.GuardarYCasillas.vb saves it under, Name, Text;
 -- Boton is the SIARA button each oficio permission enables (Permiso.vb, spPerfilPermisoOficio).
 INSERT INTO CAT_PERMISO (IdPermiso, Modulo, Control, Etiqueta, Boton) VALUES
 (1,1,'chkInusuales','Inusuales',NULL),
