@@ -2,7 +2,7 @@ Imports CLIENTE
 Imports C1.Win.C1TrueDBGrid
 
 ''' <summary>
-''' The catalogue screens (issue 6): the simple catalogue pattern once per form, then the screens with their own procedures.
+''' The catalogue screens: the simple catalogue pattern once per form, then the screens with their own procedures.
 ''' </summary>
 <Collection("UI")>
 Public Class CatalogosTests
