@@ -1,6 +1,6 @@
 ''' <summary>
-''' Audit codes of the report screens: the event and the operation type that the other report
-''' screens pass as numbers (125, 28) when they audit their entry.
+''' Audit codes of the report screens: the event and the operation type with which they audit
+''' their entry.
 ''' </summary>
 Public Class EntSistemas
     Public Enum EnumSistemas As Long

@@ -33,7 +33,7 @@ Public Class frmAcuerdoTransfeInfo
 
     Private Sub frmTInternacional_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         notAuditoria = New ClassMyUtils
-        notAuditoria.RT_Auditoria(varUsuario, 125, 28, "Entro Reporte Acuerdo de Transferencia de Información")
+        notAuditoria.RT_Auditoria(varUsuario, EntSistemas.EnumSistemas.REPORTES_RELEVANTES_y_UNUSUALES, CATEnOpPerAud.ENT_REPORTES, "Entro Reporte Acuerdo de Transferencia de Información")
         notAuditoria = Nothing
         ' Keep the months in order from January to December, because the query turns the selected
         ' index into the month number.

@@ -19,7 +19,7 @@ Public Class frmChequeCaja
     Private Sub frmTInternacional_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         notAuditoria = New ClassMyUtils
         'SECCION DE AUDITORIA
-        notAuditoria.RT_Auditoria(clsVaribles.varUsuario, 125, 28, "Ingreso Reporte Cheques de Caja")
+        notAuditoria.RT_Auditoria(clsVaribles.varUsuario, EntSistemas.EnumSistemas.REPORTES_RELEVANTES_y_UNUSUALES, CATEnOpPerAud.ENT_REPORTES, "Ingreso Reporte Cheques de Caja")
         notAuditoria = Nothing
 
         ' Keys are shown to the user and values are the quarter numbers 1 to 4 sent to the query.

@@ -24,7 +24,7 @@ Public Class frmRep6
 
     Private Sub frmTInternacional_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         notAuditoria = New ClassMyUtils
-        notAuditoria.RT_Auditoria(varUsuario, 125, 28, "Ingreso a Reporte 6")
+        notAuditoria.RT_Auditoria(varUsuario, EntSistemas.EnumSistemas.REPORTES_RELEVANTES_y_UNUSUALES, CATEnOpPerAud.ENT_REPORTES, "Ingreso a Reporte 6")
         notAuditoria = Nothing
 
         Me.cboMes.Items.Add("Enero")

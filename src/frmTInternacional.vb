@@ -21,7 +21,7 @@ Public Class frmTInternacional
 
     Private Sub frmTInternacional_Load(sender As Object, e As System.EventArgs) Handles Me.Load
         notAuditoria = New ClassMyUtils
-        notAuditoria.RT_Auditoria(clsVaribles.varUsuario, 125, 28, "Entrada Reporte Transferencia Internacional")
+        notAuditoria.RT_Auditoria(clsVaribles.varUsuario, EntSistemas.EnumSistemas.REPORTES_RELEVANTES_y_UNUSUALES, CATEnOpPerAud.ENT_REPORTES, "Entrada Reporte Transferencia Internacional")
         notAuditoria = Nothing
 
         ' The order matters, because SelectedIndex + 1 is used as the month number throughout.

@@ -32,7 +32,7 @@ Public Class frmTransferenciaInfo
     Private Sub frmTInternacional_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         notAuditoria = New ClassMyUtils
         ' Records entry to the report once per load, before the month and year lists are filled.
-        notAuditoria.RT_Auditoria(varUsuario, 125, 28, "Ingreso a Reporte de Transferencia de Información")
+        notAuditoria.RT_Auditoria(varUsuario, EntSistemas.EnumSistemas.REPORTES_RELEVANTES_y_UNUSUALES, CATEnOpPerAud.ENT_REPORTES, "Ingreso a Reporte de Transferencia de Información")
         notAuditoria = Nothing
 
         cboMes.Items.Add("Enero")
