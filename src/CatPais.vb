@@ -225,7 +225,7 @@ LblError:
         Dim strClasif As String
         Dim clCmpClasif As New clsComplejo
 
-        strClasif = CStr("spGridPais " & Me.cmbClasificacion.SelectedValue)
+        strClasif = "spGridPais " & Me.cmbClasificacion.SelectedValue
         Call clCmpClasif.sbLlenaMSFGrid(strClasif, grdPaises)
     End Sub
 

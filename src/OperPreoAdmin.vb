@@ -146,7 +146,7 @@ Public Class OperPreoAdmin
         Dim nombreTabla As String
         Dim varglobal As New VariablesGlobales
 
-        idAlarma = CInt(3)
+        idAlarma = 3
 
         If validar() Then
 

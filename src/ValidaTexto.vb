@@ -48,7 +48,7 @@ Public Class ValidaTexto
 
         ' This is the length once the key is appended; for example, "12" plus "5" gives 3.
         UltimoCaracter = Len(Text.Text & e.KeyChar)
-        If (Char.IsDigit(e.KeyChar) = True) Or (e.KeyChar = CStr(".")) Then
+        If (Char.IsDigit(e.KeyChar) = True) Or (e.KeyChar = ".") Then
             e.Handled = False
         Else
             ' Control keys such as Backspace pass and skip every later check.
@@ -60,21 +60,21 @@ Public Class ValidaTexto
             End If
         End If
         ' While text is selected, a dot is refused and the length checks below are skipped.
-        If Text.SelectedText <> CStr("") Then
-            If e.KeyChar = CStr(".") Then
+        If Text.SelectedText <> "" Then
+            If e.KeyChar = "." Then
                 e.Handled = True
                 Exit Function
             End If
         End If
         '*************************************************************************************'
-        If (UltimoCaracter = 1) And (e.KeyChar = CStr(".")) Then
+        If (UltimoCaracter = 1) And (e.KeyChar = ".") Then
             e.Handled = True
             Exit Function
         End If
         '*************************************************************************************'
-        If Text.SelectedText = CStr("") Then
+        If Text.SelectedText = "" Then
             For i = 0 To UltimoCaracter - 1
-                If (Text.Text & e.KeyChar).Substring(i, 1) = CStr(".") Then
+                If (Text.Text & e.KeyChar).Substring(i, 1) = "." Then
                     CantidadDecimal = CantidadDecimal + 1
                     l = True 'Si existe decimal
                 End If
