@@ -188,7 +188,7 @@ Public Class FrmAlarmas
 
     End Sub
 
-    Private Sub cmdEliminaCotitular_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTSalir.Click
+    Private Sub BTSalir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTSalir.Click
         Me.Hide()
         Me.Close()
     End Sub

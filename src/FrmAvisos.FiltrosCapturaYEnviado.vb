@@ -54,7 +54,7 @@ Partial Public Class FrmAvisos
         End If
     End Sub
 
-    Private Sub GroupBox3_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GbPE.Enter
+    Private Sub GbPE_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GbPE.Enter
 
     End Sub
 

@@ -4,7 +4,7 @@
 ''' </summary>
 Public Class FrmCartas
 
-    Private Sub BTCancelar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BTAutorizacion2.Click
+    Private Sub BTAutorizacion2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BTAutorizacion2.Click
         Dim oCte As New clsComplejo
         Dim strConsulta As String
 
@@ -37,7 +37,7 @@ Public Class FrmCartas
         Close()
     End Sub
 
-    Private Sub BTActuaizar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTBajas.Click
+    Private Sub BTBajas_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTBajas.Click
         Dim oCte As New clsComplejo
         Dim strConsulta As String
 
@@ -62,14 +62,14 @@ Public Class FrmCartas
 
     End Sub
 
-    Private Sub BTActuaizar_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles BTBajas.MouseLeave
+    Private Sub BTBajas_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles BTBajas.MouseLeave
         Dim btn As System.Windows.Forms.Button
 
         btn = sender
         btn.BackColor = Color.MidnightBlue
     End Sub
 
-    Private Sub BTCancelar_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles BTAutorizacion2.MouseLeave
+    Private Sub BTAutorizacion2_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles BTAutorizacion2.MouseLeave
         Dim btn As System.Windows.Forms.Button
 
         btn = sender

@@ -172,7 +172,7 @@ Partial Public Class FrmInformes
     ''' <summary>
     ''' Double-clicking removes the current row of DgvCargos, but only after a Yes answer.
     ''' </summary>
-    Private Sub DgvPersonas_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles DgvCargos.DoubleClick
+    Private Sub DgvCargos_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles DgvCargos.DoubleClick
 
         If DgvCargos.Rows.Count > 0 Then
             Dim response As String = MsgBox("¿ Desea eliminar el registro seleccionado ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo)
@@ -188,7 +188,7 @@ Partial Public Class FrmInformes
 
     End Sub
 
-    Private Sub dgvPersonasE_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvCargosE.DoubleClick
+    Private Sub dgvCargosE_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvCargosE.DoubleClick
 
         ' This check keeps the confirmation prompt from appearing on an empty grid.
         If dgvCargosE.Rows.Count > 0 Then

@@ -245,7 +245,7 @@ Public Class FrmMasterCatalogo
 
     End Sub
 
-    Private Sub BtnConsulta_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAgregar.Click
+    Private Sub BtnAgregar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAgregar.Click
         ' The whole panel is enabled first, and then the add-specific fields are cleared.
         Call enabledCamposPanel(True)
 
