@@ -68,9 +68,10 @@ Public Class PaisesBol
             Dim ifNumFilas As Integer
             Dim fsSQL As String = ""
 
-            sbSeleccionaTecleado(cmbOrganismo)
-            sbSeleccionaTecleado(cmbPais)
-            sbSeleccionaTecleado(cmbTipoPais)
+            ' Typed text that names a list item selects that item, so its value is sent.
+            For Each combo As ComboBox In {cmbOrganismo, cmbPais, cmbTipoPais}
+                If combo.FindStringExact(combo.Text) >= 0 Then clGrid.sbBuscaEnCombo(combo.Text, combo)
+            Next
             fsSQL = fsDefineSQL("spBuscaPaisBol ")
 
             clGrid.fdtDataSetTabla(fsSQL)
@@ -168,13 +169,6 @@ Public Class PaisesBol
         End If
 
     End Function
-    ''' <summary>
-    ''' Selects the list item whose text was typed into the combo instead of picked from its list.
-    ''' </summary>
-    Private Sub sbSeleccionaTecleado(ByVal combo As ComboBox)
-        Dim i As Integer = combo.FindStringExact(combo.Text)
-        If i >= 0 And i <> combo.SelectedIndex Then combo.SelectedIndex = i
-    End Sub
     Private Sub Refrescar()
         ' DataSource must be cleared before Items.Clear, because WinForms rejects changes to Items
         ' while a data source is bound.

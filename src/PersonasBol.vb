@@ -76,8 +76,10 @@ Public Class PersonasBol
         Dim strSQL As String
         Dim intNumParametros As Integer
         Dim strOrg, strPais, strPer As String
-        sbSeleccionaTecleado(cmbOrganismo)
-        sbSeleccionaTecleado(cmbPais)
+        ' Typed text that names a list item selects that item, so its value is sent.
+        For Each combo As ComboBox In {cmbOrganismo, cmbPais}
+            If combo.FindStringExact(combo.Text) >= 0 Then clGrid.sbBuscaEnCombo(combo.Text, combo)
+        Next
         Dim strValOrg As String = fsLiteral(cmbOrganismo.SelectedValue)
         Dim strValPais As String = fsLiteral(cmbPais.SelectedValue)
         Dim strValPer As String = fsLiteral(txtPersona.Text)
@@ -142,14 +144,6 @@ Public Class PersonasBol
     Private Function fsLiteral(ByVal valor As Object) As String
         Return Convert.ToString(valor).Replace("'", "''")
     End Function
-
-    ''' <summary>
-    ''' Selects the list item whose text was typed into the combo instead of picked from its list.
-    ''' </summary>
-    Private Sub sbSeleccionaTecleado(ByVal combo As ComboBox)
-        Dim i As Integer = combo.FindStringExact(combo.Text)
-        If i >= 0 And i <> combo.SelectedIndex Then combo.SelectedIndex = i
-    End Sub
 
     Private Sub Exportar()
         Try
