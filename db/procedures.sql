@@ -1577,14 +1577,14 @@ BEGIN
   WHERE cp.producto = pProducto AND tr.IdTipoAlarma = 2 AND DATE(tr.Fecha) BETWEEN dIni AND dFin;
 END$$
 
--- Reporte SEIVE, Relevantes: the relevant alarms pending report.
-CREATE OR REPLACE PROCEDURE prueba2()
+-- Reporte SEIVE, Relevantes: the relevant alarms of the period pending report.
+CREATE OR REPLACE PROCEDURE prueba2(IN pIni DATE, IN pFin DATE)
 BEGIN
   SELECT tr.IdTransaccion, cp.producto, tr.Fecha, e.ESTATUSALARMA AS Estatus, tr.Nota
   FROM TransaccionReporte tr
   JOIN cat_producto cp ON cp.idproducto = tr.IdProducto
   LEFT JOIN CAT_ESTATUSALARMA e ON e.IDESTATUSALARMA = tr.IdEstatusAlarma
-  WHERE tr.IdTipoAlarma = 1 AND IFNULL(tr.IdEstatusAlarma, 0) <> 5;
+  WHERE tr.IdTipoAlarma = 1 AND IFNULL(tr.IdEstatusAlarma, 0) <> 5 AND DATE(tr.Fecha) BETWEEN pIni AND pFin;
 END$$
 
 -- FTI records of a month ('yyyy-MM'; records saved as 'yyyy-M' match too).

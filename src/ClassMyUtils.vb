@@ -1,6 +1,6 @@
 Public Class ClassMyUtils
 
-    Public Function ISNull(ByVal Comodin As String, ByVal VarValReplace As Object) As Object
+    Public Function ISNull(ByVal Comodin As Object, ByVal VarValReplace As Object) As Object
         If IsDBNull(Comodin) Then
             ISNull = VarValReplace
         Else

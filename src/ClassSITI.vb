@@ -577,7 +577,7 @@ Public Class ClassSITI
 
             If operA.ds.Tables(0).Rows.Count <> 0 Then
                 drR = operA.ds.Tables(0).Rows(0)
-                varArchivoTxt = "1" + operA.ds.Tables(0).Rows(0)("id_institucionfin").ToString.PadLeft(6, "0") + Format(Date.Today, "YYMMDD") + ".002"
+                varArchivoTxt = "1" + operA.ds.Tables(0).Rows(0)("id_institucionfin").ToString.PadLeft(6, "0") + Format(fFinal, "yyMMdd") + ".002"
                 varNombreArchivo = operA.ds.Tables(0).Rows(0)("rutainusuales") + varArchivoTxt
 
                 If System.IO.Directory.Exists(operA.ds.Tables(0).Rows(0)("rutainusuales")) = False Then
@@ -591,7 +591,7 @@ Public Class ClassSITI
                 W_book = File.Create(varNombreArchivo)
             End If
 
-            strSQL = "SELECT producto,idproducto FROM cat_PRODUCTO WHERE activo = 1)"
+            strSQL = "SELECT producto,idproducto FROM cat_PRODUCTO WHERE activo = 1"
 
             operA = New clsComplejo
             operA.fdtDataSet(strSQL)
@@ -605,15 +605,15 @@ Public Class ClassSITI
                     strSQL = strSQL + "cli.tipopersona, cli.telefono, cli.colonia, cli.clientenom, cli.apaterno, cli.amaterno, cli.rfc, cli.curp, "
                     strSQL = strSQL + "    cli.domicilio,ISNULL(trans.nota,'Sin Notas') nota, isnull(cli.id_actividad,'0000000') id_actividad,"
                     strSQL = strSQL + "    ISNULL(trans.razon,'Sin Razon') razon"
-                    strSQL = strSQL + "   FROM " + drA("nombreproducto") + " Prod, TransaccionReporte Trans, sucursal suc,cliente cli,cuenta ct, cat_pais"
-                    strSQL = strSQL + "    WHERE trans.idproducto =  " + drA("idproducto")
+                    strSQL = strSQL + "   FROM " + drA("producto") + " Prod, TransaccionReporte Trans, sucursal suc,cliente cli,cuenta ct, cat_pais"
+                    strSQL = strSQL + "    WHERE trans.idproducto =  " + drA("idproducto").ToString
                     strSQL = strSQL + "     AND trans.id_alarma = 4 "
                     strSQL = strSQL + "      AND prod.idtransaccion = trans.idtransaccion "
                     strSQL = strSQL + "       AND prod.id_sucursal = suc.id_sucursal "
                     strSQL = strSQL + "       AND prod.no_cuenta = ct.no_cuenta "
                     strSQL = strSQL + "      AND ct.idcliente = cli.idcliente "
                     strSQL = strSQL + " AND cli.idpaisnacionalidad = cat_pais.idpais "
-                    strSQL = strSQL + "       AND prod.fecha BETWEEN convert(datetime,'20090601',112) AND convert(datetime,'20090701' ,112) "
+                    strSQL = strSQL + "       AND prod.fecha BETWEEN convert(datetime,'" + Format(fInicio, "yyyyMMdd") + "',112) AND convert(datetime,'" + Format(fFinal, "yyyyMMdd") + "' ,112) "
                     strSQL = strSQL + " GROUP BY [prod].Fecha,[ct].idcliente,[prod].No_Cuenta,suc.id_plaza,prod.id_sucursal,prod.id_tipooperacion,"
                     strSQL = strSQL + " prod.id_insmonetario,prod.idmoneda,cli.nacionalidad,cli.tipopersona,cli.telefono,cli.colonia,cli.clientenom,"
                     strSQL = strSQL + " cli.apaterno, cli.amaterno, cli.rfc,cli.curp, cli.domicilio,trans.nota,cli.id_actividad,trans.razon"

@@ -383,7 +383,7 @@ Public Class FrTransaccionesXGpo
                 strSQL = strSQL & " ,count( CASE t.idalarma WHEN 1 THEN t.idalarma  END ) Relevantes"
                 strSQL = strSQL & " ,count( CASE t.idalarma WHEN 2 THEN t.idalarma  END ) Inusuales"
                 strSQL = strSQL & " ,count( CASE t.idalarma WHEN 3 THEN t.idalarma  END ) Preocupantes"
-                strSQL = strSQL & " ,count( CASE t.idalarma WHEN 3 THEN t.idalarma  END ) Fraccionadas"
+                strSQL = strSQL & " ,count( CASE t.idalarma WHEN 4 THEN t.idalarma  END ) Fraccionadas"
                 strSQL = strSQL & "  from " & drArmaQuery("Producto") & "  p"
                 strSQL = strSQL & " inner join transaccionreporte t on t.idTransaccion = p.idTransaccion  and idproducto = " & drArmaQuery("idproducto")
                 strSQL = strSQL & " AND t.Nota <> 'DECREMENTO SU OPERATIVIDAD' "

@@ -296,6 +296,9 @@ Partial Public Class FrmRepInterExt
             wr.WriteStartElement(ET_NumRefFideFI)
             wr.WriteString(NumRefFideFI)
             wr.WriteEndElement()
+            wr.WriteStartElement(ET_RFCFI)
+            wr.WriteString(RFCFI)
+            wr.WriteEndElement()
             wr.WriteEndElement()
         End If
         wr.WriteEndElement() ' ET_DatosTipoPersona

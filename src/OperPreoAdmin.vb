@@ -114,7 +114,7 @@ Public Class OperPreoAdmin
             Label18.Text = DataGrid1.Columns("FECHA").Value
             Label20.Text = DataGrid1.Columns("IDTIPOPERSONA").Value
             Label20.Tag = DataGrid1.Columns("IDTIPOPERSONA").Value
-            Label21.Text = IIf(DataGrid1.Columns("IDTIPOPERSONA").Value = 1, "Mexicana", "Extranjera")
+            Label21.Text = IIf(DataGrid1.Columns("IDNACIONALIDAD").Value.ToString = "1", "Mexicana", "Extranjera")
             Label21.Tag = DataGrid1.Columns("IDNACIONALIDAD").Value
             Label19.Text = DataGrid1.Columns("NOMBREORAZONS").Value
             Label25.Text = DataGrid1.Columns("MONTOMB").Value

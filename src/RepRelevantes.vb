@@ -65,7 +65,7 @@ Public Class RepRelevantes
             sp += " FROM reporterelevantes f,moneda div,cuenta ct,PRODUCTO PROD,cliente c "
             ' Only the date part of each picker is used, and BETWEEN includes both ends of the
             ' range.
-            sp += " WHERE fecha BETWEEN convert(datetime,'" & DTMInicio.Value.Date & "',112) AND convert(datetime,'" & DTMFinal.Value.Date & "',112)"
+            sp += " WHERE fecha BETWEEN convert(datetime,'" & DTMInicio.Value.Date.ToString("yyyyMMdd") & "',112) AND convert(datetime,'" & DTMFinal.Value.Date.ToString("yyyyMMdd") & "',112)"
             sp += " AND f.idproducto = prod.idproducto "
             sp += " AND f.idmoneda = div.idmoneda "
             sp += " AND f.no_cuenta = ct.no_cuenta "

@@ -23,7 +23,7 @@ Public Class ReporteSITI
         Dim sQuery As String
         Dim itfa As New clsComplejo
         LBLTitulo.Text = "Reporte de Operaciones Relevantes del Periodo de " & CStr(DTMFecha1.Value.Date) & " AL " & CStr(DTMFecha2.Value.Date)
-        sQuery = "prueba2 "
+        sQuery = "prueba2 '" & DTMFecha1.Value.Date.ToString("yyyyMMdd") & "','" & DTMFecha2.Value.Date.ToString("yyyyMMdd") & "'"
         itfa.fdtDataSetTabla(sQuery)
         ' Each click creates a new clsComplejo, so the grid is rebound to that instance's "tabla".
         GridPrincipal.SetDataBinding(itfa.ds, "tabla", False)

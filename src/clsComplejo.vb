@@ -61,7 +61,9 @@ Public Class clsComplejo
             cm.Connection = cn
             cm.CommandText = SQL
             ad.SelectCommand = cm
+            dt.Clear()
             ad.Fill(dt)
+            sbCierraCn()
             Return dt.Rows.Count
         Catch ex As Exception
             MessageBox.Show("Error en ClsComplejo; fiCuantosRegistros: ", "ZENLERIO", _
@@ -78,6 +80,7 @@ Public Class clsComplejo
             cm.CommandTimeout = 0
             ad.SelectCommand = cm
             ad.Fill(dt)
+            sbCierraCn()
             Return dt
         Catch ex As Exception
             MessageBox.Show("Error en ClsComplejo; fdtDataTable: ", "ZENLERIO", _
@@ -95,6 +98,7 @@ Public Class clsComplejo
             cm.CommandTimeout = 0
             ad.SelectCommand = cm
             ad.Fill(ds)
+            sbCierraCn()
             Return ds
         Catch ex As Exception
             MessageBox.Show("Error en ClsComplejo; fdtDataSet: ", "ZENLERIO", _

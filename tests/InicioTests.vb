@@ -71,4 +71,20 @@ Public Class InicioTests
                  Assert.Contains("user id=" & Usuario & ";", cadena)
              End Sub)
     End Sub
+
+    ' Every screen queries through clsComplejo, often on a new instance per query.
+    <Fact>
+    Public Sub Consultas_cierran_su_conexion_y_cuentan_solo_sus_filas()
+        EnUI(Sub()
+                 Limpia()
+                 Dim c As New clsComplejo
+                 c.fdtDataSet("SELECT 1")
+                 Assert.Equal(ConnectionState.Closed, c.cn.State)
+                 c.fdtDataTable("SELECT 1")
+                 Assert.Equal(ConnectionState.Closed, c.cn.State)
+                 Assert.Equal({1, 1}, {c.fiCuantosRegistros("SELECT 1"), c.fiCuantosRegistros("SELECT 1")})
+                 Assert.Equal(ConnectionState.Closed, c.cn.State)
+                 Assert.Empty(Mensajes)
+             End Sub)
+    End Sub
 End Class

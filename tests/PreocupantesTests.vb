@@ -164,6 +164,7 @@ Public Class PreocupantesTests
     Public Sub Cuentas_relacionadas_alta_y_cambio()
         Dim a = Operacion("PRE CTAREL", "CREDITO", 8, 5000D)
         Alarma(a(1), 8, 1, 3)
+        Consulta("UPDATE CLIENTE SET idpaisnacionalidad = 2 WHERE idcliente = (SELECT idcliente FROM CUENTA WHERE IdCuenta = @p0)", a(2))
         EnUI(Sub()
                  Limpia()
                  Dim adm As New OperPreoAdmin
@@ -176,6 +177,7 @@ Public Class PreocupantesTests
                  adm.dtpFechaFinal.Value = Dia
                  adm.btnConsulta.PerformClick()
                  Invoca(adm.DataGrid1, "OnDoubleClick", EventArgs.Empty)
+                 Assert.Equal({"1", "Extranjera"}, {adm.Label20.Text, adm.Label21.Text}) ' a natural person of another nationality
                  AlAbrir(Of FrmCuentasRelacionadas)(Sub(c)
                                                         c.txtNumCuenta.Text = "REL-77"
                                                         c.txtNombre.Text = "Mario"
@@ -321,7 +323,7 @@ Public Class PreocupantesTests
         EnUI(Sub()
                  Limpia()
                  Dim cultura = Threading.Thread.CurrentThread.CurrentCulture
-                 Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-MX") ' its SQL writes dates as the culture does
+                 Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-MX") ' a day-first culture
                  Dim frm As New RepRelevantes
                  frm.Show()
                  frm.DTMInicio.Value = Dia

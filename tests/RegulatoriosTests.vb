@@ -90,6 +90,15 @@ Public Class RegulatoriosTests
              End Sub)
         Dim fila = Consulta("SELECT idorganismointernacional, idinstitucionFinanciera, rutainusuales, COUNT(*) FROM ParamRep").Rows(0)
         Assert.Equal({"1002", "40060", Path.Combine(ruta, "inu"), "1"}, {CStr(fila(0)), CStr(fila(1)), CStr(fila(2)), CStr(fila(3))})
+        Consulta("UPDATE ParamRep SET rutapreocupantes = NULL")
+        EnUI(Sub()
+                 Limpia()
+                 Dim p As New FrmParamSITI
+                 p.Show()
+                 Assert.Equal({"40060", Path.Combine(ruta, "inu"), ""}, {p.TXTIns.Text, p.TXTRutaInu.Text, p.TXTRutaPre.Text}) ' a folder never set loads empty
+                 p.Close()
+                 Assert.Empty(Mensajes)
+             End Sub)
     End Sub
 
     <Fact>
@@ -525,6 +534,8 @@ Public Class RegulatoriosTests
     Public Sub SITI_inusuales_muestra_las_alarmas_del_periodo_elegido()
         Alarma(92001, 2, #6/3/2032#, 0)
         Alarma(92002, 2, #6/20/2032#, 0)
+        Alarma(92003, 1, #6/5/2032#, 0)
+        Alarma(92004, 1, #7/5/2032#, 0)
         EnUI(Sub()
                  Dim cultura = Threading.Thread.CurrentThread.CurrentCulture
                  Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-MX") ' its SQL writes dates as the culture does
@@ -536,6 +547,8 @@ Public Class RegulatoriosTests
                      f.BTAceptar.PerformClick()
                      f.BTInusuales.PerformClick()
                      Assert.Equal({92001}, f.GridPrincipal.Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("idtransaccion").Value)).ToArray())
+                     f.BTRelevantes.PerformClick()
+                     Assert.Equal({92003}, f.GridPrincipal.Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("IdTransaccion").Value)).ToArray())
                      f.Close()
                  Finally
                      Threading.Thread.CurrentThread.CurrentCulture = cultura
@@ -613,13 +626,14 @@ Public Class RegulatoriosTests
     End Sub
 
     <Fact>
-    Public Sub Solicitud_de_informacion_de_un_fideicomiso_lista_solo_las_operaciones_del_elegido()
+    Public Sub Solicitud_de_informacion_de_un_fideicomiso_lista_solo_las_operaciones_del_elegido_y_su_archivo_lleva_su_RFC()
         Catalogos()
         For Each id In {93601, 93602}
             Consulta("INSERT INTO CLIENTE (idcliente, NIC, CLIENTENOM, TipoPersona, RFC) VALUES (@p0, @p1, @p1, 7, 'FPR900101AB1')", id, "N" & id)
             Consulta("INSERT INTO CUENTA (IdCuenta, idcliente, no_cuenta, IdProducto) VALUES (@p0, @p0, @p1, 1)", id, "CTA" & id)
             Consulta("INSERT INTO BANCATRADICIONAL (IdTransaccion, IdCuenta, IdTipoOperacion, IdInstrumentoMonetario, IdMoneda, Monto, Fecha, NumeroReferencia) VALUES (@p0, @p0, 1, 2, 1, 700, '2034-02-01 10:00:00', @p1)", id, "FI" & id)
         Next
+        Dim archivo = Path.Combine(Carpeta("fii-fi"), "fideicomiso.fii")
         EnUI(Sub()
                  Dim cultura = Threading.Thread.CurrentThread.CurrentCulture
                  Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-MX") ' the date search writes dates as the culture does
@@ -632,12 +646,25 @@ Public Class RegulatoriosTests
                      f.DTOperFeFin.Value = #2/28/2034#
                      CeldaDobleClic(f.DGVClientes, f.DGVClientes.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells("IDCLIENTE").Value) = 93601).Index)
                      Assert.Equal({"FI93601"}, f.DGVOperaciones.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("NUMEROREFERENCIA").Value)).ToArray())
-                     f.Close()
                      Assert.Empty(Mensajes)
+                     Dialogos()
+                     f.CboEntidad.SelectedValue = "40060"
+                     f.CmbPais.SelectedValue = Consulta("SELECT IDPAIS FROM CAT_PAIS WHERE ISO = 'US'").Rows(0)(0)
+                     f.TxtNomEntExt.Text = "TRUST BANK"
+                     f.TxtCargoFuncExtra.Text = "OFICIAL"
+                     f.TxtCargoFuncVaDirigido.Text = "DIRECTOR"
+                     f.TxtArchivoAnexo.Text = "ANEXO_F1"
+                     CeldaDobleClic(f.DGVOperaciones, 0)
+                     rutaDialogo = archivo
+                     f.BTGenerar.PerformClick()
+                     f.Close()
                  Finally
                      Threading.Thread.CurrentThread.CurrentCulture = cultura
                  End Try
              End Sub)
+        Dim ns As XNamespace = "http://www.uif.shcp.gob.mx/recepcion/fii"
+        Dim x = XDocument.Load(Directory.GetFiles(Path.GetDirectoryName(archivo)).Single()).Root
+        Assert.Equal({"FPR900101AB1"}, x.Descendants(ns + "rfc_fideicomiso").Select(Function(e) e.Value).ToArray())
     End Sub
 
     <Fact>
