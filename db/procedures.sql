@@ -427,8 +427,9 @@ BEGIN
   IF pOp = 'E' THEN
     DELETE FROM AGENTE WHERE id = pId;
   ELSEIF EXISTS (SELECT 1 FROM AGENTE WHERE id = pId) THEN
-    UPDATE AGENTE SET agencia = pAgencia, oficina = pOficina, lineadenegocio = pLinea, aplicativo = NULLIF(pAplicativo, ''),
-      descripcion = pDescripcion WHERE id = pId;
+    -- FrmAgentes never fills its hidden agency, office and application boxes: an empty value keeps the stored one.
+    UPDATE AGENTE SET agencia = COALESCE(NULLIF(pAgencia, ''), agencia), oficina = COALESCE(NULLIF(pOficina, ''), oficina),
+      lineadenegocio = pLinea, aplicativo = COALESCE(NULLIF(pAplicativo, ''), aplicativo), descripcion = pDescripcion WHERE id = pId;
   ELSE
     INSERT INTO AGENTE (descripcion, agencia, oficina, lineadenegocio, aplicativo)
     VALUES (pDescripcion, pAgencia, pOficina, pLinea, NULLIF(pAplicativo, ''));

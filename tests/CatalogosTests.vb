@@ -333,9 +333,11 @@ Public Class CatalogosTests
                          Dim id = Consulta("SELECT " & caso(2) & " FROM " & tabla & " WHERE " & caso(3) & " = @p0", "ALTA " & tabla).Rows(0)(0)
                          DobleClic(CType(C(f, "GridMaster"), C1TrueDBGrid), "id", id)
                          Assert.Equal(CStr(id), C(f, "txtid").Text)
+                         If tabla = "AGENTE" Then Consulta("UPDATE AGENTE SET agencia = 'AG1', oficina = 'OF1', aplicativo = 1") ' not shown on the screen
                          C(f, "txtNombre").Text = "CAMBIO " & tabla
                          Clic(f, "BtnAlta")
                          Assert.Equal("CAMBIO " & tabla, Consulta("SELECT " & caso(3) & " FROM " & tabla).Rows.Cast(Of DataRow).Single()(0))
+                         If tabla = "AGENTE" Then Assert.Equal("AG1 OF1 1", Consulta("SELECT CONCAT(agencia, ' ', oficina, ' ', aplicativo) FROM AGENTE").Rows(0)(0))
                          DobleClic(CType(C(f, "GridMaster"), C1TrueDBGrid), "id", id)
                          Clic(f, "Btnbaja")
                          Assert.Equal(0, Consulta("SELECT * FROM " & tabla).Rows.Count)
