@@ -578,7 +578,7 @@ Public Class ClassSITI
             If operA.ds.Tables(0).Rows.Count <> 0 Then
                 drR = operA.ds.Tables(0).Rows(0)
                 varArchivoTxt = "1" + operA.ds.Tables(0).Rows(0)("id_institucionfin").ToString.PadLeft(6, "0") + Format(fFinal, "yyMMdd") + ".002"
-                varNombreArchivo = operA.ds.Tables(0).Rows(0)("rutainusuales") + varArchivoTxt
+                varNombreArchivo = operA.ds.Tables(0).Rows(0)("rutainusuales") + "\" + varArchivoTxt
 
                 If System.IO.Directory.Exists(operA.ds.Tables(0).Rows(0)("rutainusuales")) = False Then
                     System.IO.Directory.CreateDirectory(operA.ds.Tables(0).Rows(0)("rutainusuales"))
@@ -633,7 +633,7 @@ Public Class ClassSITI
                             numProc = numProc + 1
                             strProducto = New System.Text.StringBuilder
                             With strProducto
-                                .Append("1;" + CStr(Year(System.DateTime.Now)) + CStr(Month(System.DateTime.Now)) + ";" + CStr(numProc) + ";" + drR("id_organismo") + ";") 'inserta registro de control, secuencial y codigo de organismo internacional
+                                .Append("1;" + CStr(Year(fFinal)) + Format(Month(fFinal), "00") + ";" + Format(numProc, "000000") + ";" + drR("id_organismo") + ";") 'inserta registro de control, secuencial y codigo de organismo internacional
                                 .Append(drR("id_institucionFin") + ";" + drX("plaza") + ";") ' institución financiera, dato tomado de parametros para reportes, y plaza
                                 ' sucursal, dato tomado de la transaccion.
                                 If drX("sucursal") = 0 Then
@@ -650,7 +650,7 @@ Public Class ClassSITI
                                 .Append(Format(Year(drX("fecha")), "0000") + Format(Month(drX("fecha")), "00") + Format(DateAndTime.Day(drX("fecha")), "00") + ";") ' fecha de detección 
                                 .Append(drX("nacionalidad") + ";")  ' el pais
                                 .Append(drX("tipopersona") + ";")
-                                If drX("tipopersona") = 2 Then
+                                If drX("tipopersona") <> 2 And drX("tipopersona") <> 4 Then
                                     .Append(drX("clientenom") + ";;;")
                                 Else
                                     .Append(";" + drX("clienteNom").ToString.Trim + ";" + drX("APaterno").ToString.Trim + ";" + drX("AMaterno").ToString.Trim + ";") ' nombre apellido paterno y materno 

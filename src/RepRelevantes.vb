@@ -279,12 +279,10 @@ Public Class RepRelevantes
         Dim Clvar As New clsVaribles
 
         Dim xFila As Integer
-        ' The grid's row index is used directly as the DataTable index, which holds only while
-        ' both keep the same row order.
         xFila = dtgFraccionadas.Row
 
         Dim dr As DataRow
-        dr = clCmp.ds.Tables(0).Rows(xFila)
+        dr = CType(dtgFraccionadas(xFila), DataRowView).Row
 
         ' DataRow lookup ignores case here, so "cliente" and "Transaccion" reach the CLIENTE and
         ' TRANSACCION aliases.

@@ -27,7 +27,7 @@ Public Class clsComplejo
             cm.CommandText = SQL
             ad.SelectCommand = cm
 
-            dt.Clear()
+            dt = New DataTable
             ad.Fill(dt)
             miCombo.DataSource = dt
             miCombo.DisplayMember = "nombre"
@@ -317,7 +317,7 @@ Public Class clsComplejo
             miCombo.DataBindings.Clear()
             miCombo.DataSource = Nothing
             miCombo.Items.Clear()
-            dt.Clear()
+            dt = New DataTable
 
             cm.Connection = cn
             cm.CommandText = SQL
@@ -374,7 +374,7 @@ Public Class clsComplejo
             cm.CommandText = SQL
             ad.SelectCommand = cm
 
-            dt.Clear()
+            dt = New DataTable
             ad.Fill(dt)
             miCombo.DataSource = dt
             miCombo.DisplayMember = "Nombre"
@@ -474,14 +474,12 @@ Public Class clsComplejo
                 MessageBox.Show("Debes escribir un numero entero", "ZENLERIO", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Caja.Focus()
                 Return False
-            Else
-                MsgBox("si es un numero entero")
-                Return True
             End If
         Next
+        Return True
     End Function
 
-    Public Function fbValidaTexto(ByVal Texto As TextBox, ByVal Var As Object, ByVal Tipo As String) As Boolean
+    Public Function fbValidaTexto(ByVal Texto As TextBox, ByRef Var As Object, ByVal Tipo As String) As Boolean
 
         If Len(Texto.Text) = 0 Then
             Return False
@@ -509,7 +507,7 @@ Public Class clsComplejo
 
     End Function
 
-    Public Function fbValidaCombo(ByVal Combo As ComboBox, ByVal Var As Object) As Boolean
+    Public Function fbValidaCombo(ByVal Combo As ComboBox, ByRef Var As Object) As Boolean
         If Combo.SelectedIndex = -1 Then
             Return False
         Else
@@ -738,7 +736,7 @@ Public Class clsComplejo
 
             objComplejo.fdtDataSet(SQL)
             If objComplejo.ds.Tables(0).Rows.Count <> 0 Then
-                If IsDBNull(objComplejo.ds.Tables(0).Rows(0)) Then
+                If IsDBNull(objComplejo.ds.Tables(0).Rows(0).Item(0)) Then
                     Valor = ""
                 Else
                     Valor = objComplejo.ds.Tables(0).Rows(0).Item(0)
@@ -762,7 +760,7 @@ Public Class clsComplejo
             cm.CommandText = SQL
             ad.SelectCommand = cm
 
-            dt.Clear()
+            dt = New DataTable
             ad.Fill(dt)
             miCombo.DataSource = dt
             miCombo.DisplayMember = "nombre"
@@ -797,7 +795,7 @@ Public Class clsComplejo
             Case "DD/MMM/YY" 'Formato 3
                 ObtenFecha = Format(DateAndTime.Day(FOriginal), "00") & "/" & Format(FOriginal, "MMM") & "/" & Year(FOriginal)
             Case "YYMMDD" 'Formato 7
-                ObtenFecha = Year(FOriginal) & Format(FOriginal, "MM") & Format(DateAndTime.Day(FOriginal), "00")
+                ObtenFecha = Format(FOriginal, "yy") & Format(FOriginal, "MM") & Format(DateAndTime.Day(FOriginal), "00")
             Case "YYYYMMDD" 'Formato 8
                 ObtenFecha = Year(FOriginal) & Format(FOriginal, "MM") & Format(DateAndTime.Day(FOriginal), "00")
         End Select
@@ -814,7 +812,7 @@ Public Class clsComplejo
             cm.CommandText = SQL
             ad.SelectCommand = cm
 
-            dt.Clear()
+            dt = New DataTable
             cm.CommandTimeout = 0
             ad.Fill(dt)
             miCombo.DataSource = dt
@@ -853,6 +851,7 @@ Public Class clsComplejo
             cm.CommandText = SQL
             ad.SelectCommand = cm
             'Cambio para meter la instriccion select en el Dataset
+            ds.Clear()
             ad.Fill(ds)
             If ds.Tables(0).Rows.Count <> 0 Then
                 BuscaDatos = True
